@@ -1,0 +1,212 @@
+Module SQL_採購系統管理
+
+    ''' <summary> 將字串中的單引號加倍，供 SQL 字串常值使用 </summary>
+    Private Function SQL字串(ByVal 值 As String) As String
+        ' Doubling the quote keeps the value inside the literal: O'Neil becomes O''Neil. A % or _
+        ' in the value still acts as a LIKE wildcard.
+        Return Replace(值, "'", "''")
+    End Function
+
+#Region " 供應商資料表 "
+
+    ''' <summary> 供應商資料表 - 清單 </summary>
+    Friend Sub SQL_供應商資料表_清單()
+        ' SQL2 joins the code-prefix test to the address test. Checked means both must match;
+        ' unchecked means either one is enough.
+        If 供應商資料表.精準查詢_ch.Checked = True Then
+            SQL2 = "AND"
+        ElseIf 供應商資料表.精準查詢_ch.Checked = False Then
+            SQL2 = "OR"
+        End If
+
+        ConnOpen()
+        If 供應商資料表.查詢_tb.Text = "" Then
+
+            If 供應商資料表.地區編碼_cb.Text = "" Then
+                SQL1 = "SELECT 編號, 簡稱, 供應商, 公司地址, 電話1, 電話2, 電話3, 電話4, 店面地址, 店面電話, 工廠地址, 聯繫人1, 聯繫人2, 電話 AS 手機, 傳真, POS, 備註1, 備註2, 登入日期, 結算日, 
+                               KR1, KR2, KR3, PEC, 停用
+                        FROM   供應商資料表
+                        ORDER BY   編號"
+
+            ElseIf 供應商資料表.地區編碼_cb.Text <> "9" And 供應商資料表.地區編碼_cb.Text <> "" Then
+                ' The region code matches the start of 編號, and the region name may match anywhere
+                ' in any of the three addresses. An empty name gives '%%', which matches any
+                ' non-null address.
+                SQL1 = "SELECT 編號, 簡稱, 供應商, 公司地址, 電話1, 電話2, 電話3, 電話4, 店面地址, 店面電話, 工廠地址, 聯繫人1, 聯繫人2, 電話 AS 手機, 傳真, POS, 備註1, 備註2, 登入日期, 結算日, 
+                               KR1, KR2, KR3, PEC, 停用
+                        FROM   供應商資料表
+                        WHERE  (編號 LIKE N'" & SQL字串(供應商資料表.地區編碼_cb.Text) & "%') " & SQL2 & " 
+                               (公司地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 店面地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 工廠地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%') 
+                        ORDER BY   編號"
+
+            ElseIf 物料檔案.地區編碼_cb.Text <> "9" Or 物料檔案.地區編碼_cb.Text = "Y" Or 供應商資料表.地區編碼_cb.Text = "Y" Then
+                SQL1 = "SELECT 編號, 簡稱, 供應商, 公司地址, 電話1, 電話2, 電話3, 電話4, 店面地址, 店面電話, 工廠地址, 聯繫人1, 聯繫人2, 電話 AS 手機, 傳真, POS, 備註1, 備註2, 登入日期, 結算日, 
+                               KR1, KR2, KR3, PEC, 停用
+                        FROM   供應商資料表
+                        WHERE  (編號 LIKE N'" & SQL字串(供應商資料表.地區編碼_cb.Text) & "%') ORDER BY   編號"
+            End If
+
+        Else
+            If 供應商資料表.地區編碼_cb.Text = "" Then '全部
+                ' The keyword is a substring match across names, addresses, phones, contacts, fax
+                ' and both notes; one hit is enough.
+                SQL1 = "SELECT 編號, 簡稱, 供應商, 公司地址, 電話1, 電話2, 電話3, 電話4, 店面地址, 店面電話, 工廠地址, 聯繫人1, 聯繫人2, 電話 AS 手機, 傳真, POS, 備註1, 備註2, 登入日期, 結算日, 
+                               KR1, KR2, KR3, PEC, 停用
+                        FROM   供應商資料表
+                        WHERE (供應商 LIKE N'%" & SQL字串(PA) & "%' OR 公司地址 LIKE N'%" & SQL字串(PA) & "%' OR 電話1 LIKE N'%" & SQL字串(PA) & "%' OR 電話2 LIKE N'%" & SQL字串(PA) & "%' OR 電話3 LIKE N'%" & SQL字串(PA) & "%' OR 
+                               電話4 LIKE N'%" & SQL字串(PA) & "%' OR 店面地址 LIKE N'%" & SQL字串(PA) & "%' OR 店面電話 LIKE N'%" & SQL字串(PA) & "%' OR 簡稱 LIKE N'%" & SQL字串(PA) & "%' OR 工廠地址 LIKE N'%" & SQL字串(PA) & "%' OR 
+                               聯繫人1 LIKE N'%" & SQL字串(PA) & "%' OR 聯繫人2 LIKE N'%" & SQL字串(PA) & "%' OR 電話 LIKE N'%" & SQL字串(PA) & "%' OR 傳真 LIKE N'%" & SQL字串(PA) & "%' OR 備註1 LIKE N'%" & SQL字串(PA) & "%' OR 
+                               備註2 LIKE N'%" & SQL字串(PA) & "%')
+                        ORDER BY   編號"
+
+            ElseIf (物料檔案.地區編碼_cb.Text <> "9" Or 物料檔案.地區編碼_cb.Text = "Y") And 供應商資料表.地區編碼_cb.Text <> "" Then
+                ' When SQL2 is OR, SQL applies AND first, so this reads prefix OR (address AND
+                ' keyword). A row with the matching code prefix is returned even when the keyword
+                ' is absent.
+                SQL1 = "SELECT 編號, 簡稱, 供應商, 公司地址, 電話1, 電話2, 電話3, 電話4, 店面地址, 店面電話, 工廠地址, 聯繫人1, 聯繫人2, 電話 AS 手機, 傳真, POS, 備註1, 備註2, 登入日期, 結算日, 
+                               KR1, KR2, KR3, PEC, 停用
+                        FROM   供應商資料表
+                        WHERE (編號 LIKE N'" & SQL字串(供應商資料表.地區編碼_cb.Text) & "%') " & SQL2 & " 
+                              (公司地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 店面地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 工廠地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%') AND 
+                              (供應商 LIKE N'%" & SQL字串(PA) & "%' OR 公司地址 LIKE N'%" & SQL字串(PA) & "%' OR 電話1 LIKE N'%" & SQL字串(PA) & "%' OR 
+                               電話2 LIKE N'%" & SQL字串(PA) & "%' OR 電話3 LIKE N'%" & SQL字串(PA) & "%' OR 電話4 LIKE N'%" & SQL字串(PA) & "%' OR 店面地址 LIKE N'%" & SQL字串(PA) & "%' OR 店面電話 LIKE N'%" & SQL字串(PA) & "%' OR 
+                               簡稱 LIKE N'%" & SQL字串(PA) & "%' OR 工廠地址 LIKE N'%" & SQL字串(PA) & "%' OR 聯繫人1 LIKE N'%" & SQL字串(PA) & "%' OR 聯繫人2 LIKE N'%" & SQL字串(PA) & "%' OR 電話 LIKE N'%" & SQL字串(PA) & "%' OR 
+                               傳真 LIKE N'%" & SQL字串(PA) & "%' OR 備註1 LIKE N'%" & SQL字串(PA) & "%' OR 備註2 LIKE N'%" & SQL字串(PA) & "%')
+                        ORDER BY   編號"
+
+            ElseIf 供應商資料表.地區編碼_cb.Text = "9" Or 供應商資料表.地區編碼_cb.Text = "Y" Then ' 查 9 n Y
+                ' For 9 and Y only the code prefix and the keyword apply; there is no address
+                ' test.
+                SQL1 = "SELECT 編號, 簡稱, 供應商, 公司地址, 電話1, 電話2, 電話3, 電話4, 店面地址, 店面電話, 工廠地址, 聯繫人1, 聯繫人2, 電話 AS 手機, 傳真, POS, 備註1, 備註2, 登入日期, 結算日, 
+                               KR1, KR2, KR3, PEC, 停用
+                        FROM   供應商資料表
+                        WHERE (編號 LIKE N'" & SQL字串(供應商資料表.地區編碼_cb.Text) & "%') AND 
+                              (供應商 LIKE N'%" & SQL字串(PA) & "%' OR 公司地址 LIKE N'%" & SQL字串(PA) & "%' OR 電話1 LIKE N'%" & SQL字串(PA) & "%' OR 
+                               電話2 LIKE N'%" & SQL字串(PA) & "%' OR 電話3 LIKE N'%" & SQL字串(PA) & "%' OR 電話4 LIKE N'%" & SQL字串(PA) & "%' OR 店面地址 LIKE N'%" & SQL字串(PA) & "%' OR 店面電話 LIKE N'%" & SQL字串(PA) & "%' OR 
+                               簡稱 LIKE N'%" & SQL字串(PA) & "%' OR 工廠地址 LIKE N'%" & SQL字串(PA) & "%' OR 聯繫人1 LIKE N'%" & SQL字串(PA) & "%' OR 聯繫人2 LIKE N'%" & SQL字串(PA) & "%' OR 電話 LIKE N'%" & SQL字串(PA) & "%' OR 
+                               傳真 LIKE N'%" & SQL字串(PA) & "%' OR 備註1 LIKE N'%" & SQL字串(PA) & "%' OR 備註2 LIKE N'%" & SQL字串(PA) & "%')
+                        ORDER BY   編號"
+
+            End If
+        End If
+        CmdSet_For_DGV()
+
+    End Sub
+
+    ''' <summary> 供應商資料表 - 編號 - 最後一筆資料 </summary>
+    Friend Sub SQL_供應商資料表_編號_最後一筆資料()
+        ConnOpen()
+        ' 編號 is text, so DESC orders by characters. With unequal lengths, "A9" comes before "A10".
+        ' The query returns no row when no code has the prefix.
+        SQL1 = "SELECT TOP (1) 編號 FROM 供應商資料表 WHERE (編號 LIKE N'" & SQL字串(供應商資料表.地區編碼_cb.Text) & "%') ORDER BY 編號 DESC"
+        CmdSet_For_dr()
+    End Sub
+
+    ''' <summary> 供應商資料表 - 新增 </summary>
+    Friend Sub SQL_供應商資料表_新增()
+        ConnOpen()
+        ' The new row carries only the code PA and the date DTP. Text columns start empty and the
+        ' numeric and flag columns start at '0', so SQL_供應商資料表_修改 must set the rest.
+        SQL1 = "INSERT INTO 供應商資料表 (編號, 簡稱, 供應商, 公司地址, 電話1, 電話2, 電話3, 電話4, 店面地址, 店面電話, 工廠地址, 聯繫人1, 聯繫人2, 電話, 傳真, POS, 備註1, 
+                                          備註2, 登入日期, 結算日, KR1, KR2, KR3, PEC, 停用) 
+                VALUES (N'" & SQL字串(PA) & "', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'', N'" & DTP & "', N'0', N'0', N'0', N'0', N'0', N'0')"
+        CmdSet_For_dr()
+    End Sub
+
+    ''' <summary> 供應商資料表 - 修改 </summary>
+    Friend Sub SQL_供應商資料表_修改()
+        ConnOpen()
+        ' Every column is written from the form, so a blank box clears the stored value. 停用 goes
+        ' in as the text of the Boolean, and the date as the DateTime's default text.
+        SQL1 = "UPDATE 供應商資料表 SET 簡稱 = N'" & SQL字串(供應商資料表.簡稱_tb.Text) & "', 供應商 = N'" & SQL字串(供應商資料表.供應商_tb.Text) & "', 公司地址 = N'" & SQL字串(供應商資料表.公司地址_tb.Text) & "', 
+                                        電話1 = N'" & SQL字串(供應商資料表.電話1_tb.Text) & "', 電話2 = N'" & SQL字串(供應商資料表.電話2_tb.Text) & "', 電話3 = N'" & SQL字串(供應商資料表.電話3_tb.Text) & "', 
+                                        電話4 = N'" & SQL字串(供應商資料表.電話4_tb.Text) & "', 店面地址 = N'" & SQL字串(供應商資料表.店面地址_tb.Text) & "', 店面電話 = N'" & SQL字串(供應商資料表.店面電話_tb.Text) & "', 
+                                        工廠地址 = N'" & SQL字串(供應商資料表.工廠地址_tb.Text) & "', 聯繫人1 = N'" & SQL字串(供應商資料表.聯繫人1_tb.Text) & "', 聯繫人2 = N'" & SQL字串(供應商資料表.聯繫人2_tb.Text) & "', 
+                                        電話 = N'" & SQL字串(供應商資料表.手機_tb.Text) & "', 傳真 = N'" & SQL字串(供應商資料表.傳真_tb.Text) & "', POS = N'" & SQL字串(供應商資料表.POS_tb.Text) & "', 
+                                        備註1 = N'" & SQL字串(供應商資料表.備註1_tb.Text) & "', 備註2 = N'" & SQL字串(供應商資料表.備註2_tb.Text) & "', 登入日期 = N'" & 供應商資料表.登入日期_dtp.Value & "', 
+                                        結算日 = N'" & 供應商資料表.結算日_nud.Value & "', KR1 = N'" & 供應商資料表.KR1_nud.Value & "', KR2 = N'" & 供應商資料表.KR2_nud.Value & "', 
+                                        KR3 = N'" & 供應商資料表.KR3_nud.Value & "', PEC = N'" & SQL字串(供應商資料表.PEC_cb.Text) & "', 停用 = N'" & 供應商資料表.停用_ch.Checked & "' 
+                WHERE (編號 = N'" & SQL字串(供應商資料表.編號_tb.Text) & "')"
+        CmdSet_For_dr()
+    End Sub
+
+    ''' <summary> 供應商資料表 - 刪除 </summary>
+    Friend Sub SQL_供應商資料表_刪除()
+        ConnOpen()
+        ' Deletes only the row whose code equals this box exactly.
+        SQL1 = "DELETE 供應商資料表 WHERE (編號 = N'" & SQL字串(供應商資料表.編號_tb.Text) & "')"
+        CmdSet_For_dr()
+    End Sub
+
+#End Region
+
+#Region " 採購申請單 - 找資料 "
+
+    Friend Sub SQL_採購申請單_單據()
+        ConnOpen()
+        ' These are requests still waiting: status 採購入庫 with no reviewer. GROUP BY collapses the
+        ' detail lines to one row per order, applicant and date.
+        SQL1 = "SELECT 執行單號, 申請人, 申請日期 FROM 倉儲明細表 WHERE (狀態 LIKE N'採購入庫') AND (審核人 LIKE '') GROUP BY 執行單號, 申請人, 申請日期"
+        CmdSet_For_DGV()
+    End Sub
+
+#End Region
+
+#Region " 銷售控制表 - 轉採購單 "
+    ''' <summary> 銷售控制表 - 轉採購單 </summary>
+    Friend Sub SQL_銷售控制表_轉採購()
+        ConnOpen()
+        ' Only orders signed by a manager, and not marked 作廢, are listed. 轉採購 NULL or 0 means the
+        ' order is not yet converted. Newest order numbers come first.
+        SQL1 = "SELECT   流水號, 單號, 開單日期, 客戶編號, 交貨日期, 含稅, 單位主管, 審核日期, 業務人員, 送貨地點, 運費
+                FROM     銷售控制表
+                WHERE   (單號 LIKE '" & SQL字串(PA19) & "%' AND 單位主管 NOT LIKE '作廢%') AND (單位主管 NOT LIKE '') AND (轉採購 IS NULL OR 轉採購 = 0) 
+                ORDER BY 單號 DESC"
+        CmdSet_For_DGV()
+    End Sub
+
+#End Region
+
+#Region " 採購對帳單 "
+
+    Friend Sub SQL_採購對帳單_總表()
+        ConnOpen()
+        ' The supplier is taken as the first 4 characters of 料號 and matched against 編號. Items
+        ' whose prefix matches no supplier drop out of the INNER JOIN. Both BETWEEN ends are
+        ' inclusive and are compared as yyyy/MM/dd text.
+        SQL1 = "SELECT      LEFT(採購控制表.料號, 4) AS 編號, 供應商資料表.簡稱 AS 供應商, SUM(採購控制表.數量 * 採購控制表.成本) AS 當月貨款
+                FROM        採購控制表 INNER JOIN
+                            供應商資料表 ON LEFT(採購控制表.料號, 4) = 供應商資料表.編號
+                WHERE      (採購控制表.預計進廠日 NOT LIKE '') AND 
+                           (採購控制表.預計進廠日 BETWEEN '" & Format(採購對帳單.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(採購對帳單.結束日期_dtp.Value, "yyyy/MM/dd") & "')
+                GROUP BY    LEFT(採購控制表.料號, 4), 供應商資料表.簡稱
+                ORDER BY    編號"
+        CmdSet_For_DGV()
+    End Sub
+
+    Friend Sub SQL_採購對帳單_明細()
+        ConnOpen()
+        ' These are inner joins, so a purchase row with no match in any one of the five lookup
+        ' tables is left out. Only rows with 已審核 = 1 are counted, and the summary has no such
+        ' filter, so its totals can differ from the sum of these rows.
+        SQL1 = "SELECT      採購控制表.資料流水號, 採購控制表.銷售單號, 採購控制表.供商編號, 供應商資料表.簡稱 AS 供應商, 
+                            採購控制表.料號, 物料資料庫.品名, 採購控制表.倉儲狀態, 倉儲分區控制表.倉名, 採購控制表.訂製狀態, 
+                            物料訂製狀態.訂製, 採購控制表.物料狀態, 倉儲狀態.狀態, 採購控制表.備註, 採購控制表.訂製圖號, 採購控制表.數量, 
+                            採購控制表.成本, 採購控制表.採購總價 AS 金額, 採購控制表.申請人, 採購控制表.申請日期, 採購控制表.採購日期, 
+                            採購控制表.預計進廠日, 採購控制表.實際進廠日, 採購控制表.已入庫, 採購控制表.已審核
+                FROM        採購控制表 INNER JOIN
+                            供應商資料表 ON 採購控制表.供商編號 = 供應商資料表.編號 INNER JOIN
+                            物料資料庫 ON 採購控制表.料號 = 物料資料庫.料號 INNER JOIN
+                            倉儲狀態 ON 採購控制表.物料狀態 = 倉儲狀態.編碼 INNER JOIN
+                            物料訂製狀態 ON 採購控制表.訂製狀態 = 物料訂製狀態.編碼 INNER JOIN
+                            倉儲分區控制表 ON 採購控制表.倉儲狀態 = 倉儲分區控制表.倉名編號
+                WHERE      (採購控制表.預計進廠日 NOT LIKE '') AND 
+                           (採購控制表.預計進廠日 BETWEEN '" & Format(採購對帳單.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(採購對帳單.結束日期_dtp.Value, "yyyy/MM/dd") & "') AND 
+                           (採購控制表.已審核 = 1)
+                ORDER BY    採購控制表.供商編號, 採購控制表.料號"
+        CmdSet_For_DGV()
+    End Sub
+
+#End Region
+
+End Module

@@ -1,0 +1,121 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class 一般性申請採購單
+    Inherits System.Windows.Forms.Form
+
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents 區域庫存_dgv As System.Windows.Forms.DataGridView
+    Friend WithEvents 物料圖1_pb As System.Windows.Forms.PictureBox
+    Friend WithEvents 採購單價_nud As System.Windows.Forms.NumericUpDown
+    Friend WithEvents 盤損數_lb As System.Windows.Forms.Label
+    Friend WithEvents 可申請_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 最大庫存量_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 庫存量_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 採購數量_nud As System.Windows.Forms.NumericUpDown
+    Friend WithEvents 採購單價_lb As System.Windows.Forms.Label
+    Friend WithEvents 庫存量_lb As System.Windows.Forms.Label
+    Friend WithEvents 最大庫存量_lb As System.Windows.Forms.Label
+    Friend WithEvents 可盤損數_lb As System.Windows.Forms.Label
+    Friend WithEvents 儲態編號_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 倉儲狀態_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents 訂製編碼_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 訂製狀態_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents 資料筆數1_tb As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents 資料筆數_tb As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents 刪除單據上點選的資料_bt As System.Windows.Forms.Button
+    Friend WithEvents 存檔_bt As System.Windows.Forms.Button
+    Friend WithEvents 選定內容加入庫存調整申請單_bt As System.Windows.Forms.Button
+    Friend WithEvents 倉庫編號_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 倉庫級別_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 指定倉庫_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 項次_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 選擇_lb As System.Windows.Forms.Label
+    Friend WithEvents 指定倉庫_lb As System.Windows.Forms.Label
+    Friend WithEvents 採購清單_dgv As System.Windows.Forms.DataGridView
+    Friend WithEvents 供應商編碼_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 物料圖_pb As System.Windows.Forms.PictureBox
+    Friend WithEvents 品名_tb As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents 料號_tb As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents 查詢_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 供應商編碼_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents 供應商_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents 清空_bt As System.Windows.Forms.Button
+    Friend WithEvents 地區_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents 物料清單_dgv As System.Windows.Forms.DataGridView
+    Friend WithEvents 需要全部庫存區域清單_ch As System.Windows.Forms.CheckBox
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 重新整理_tsm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 開立庫存調整單_tsm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 選定內容加入庫存調整申請單_tsm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 存檔_tsm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 刪除庫存調整單據上點選的資料_tsm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 刪除庫存調整單據_tsm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents 供應商編碼1_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents 供應商1_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents 地區1_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents 查詢1_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 清空1_bt As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents 小間距_ch As System.Windows.Forms.CheckBox
+    Friend WithEvents 採購金額_tb As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents 業務1_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 日期2_dtp As System.Windows.Forms.DateTimePicker
+    Friend WithEvents 日期1_dtp As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents 申請人_tb As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents 供應商編碼1_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 中間距_ch As System.Windows.Forms.CheckBox
+    Friend WithEvents 大間距_ch As System.Windows.Forms.CheckBox
+    Friend WithEvents 單號1_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 版次_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 訂製圖檔_dgv As System.Windows.Forms.DataGridView
+    Friend WithEvents 物料圖2_pb As System.Windows.Forms.PictureBox
+    Friend WithEvents 大圖預覽_bt As System.Windows.Forms.Button
+    Friend WithEvents 下載圖檔_bt As System.Windows.Forms.Button
+    Friend WithEvents 圖檔入系統_bt As System.Windows.Forms.Button
+    Friend WithEvents 檔案名稱_tb As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents 讀取資料夾路徑_bt As System.Windows.Forms.Button
+    Friend WithEvents 本機資料夾_wb As System.Windows.Forms.WebBrowser
+    Friend WithEvents FTP資料夾_wb As System.Windows.Forms.WebBrowser
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents 下載檔名_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 檔名讀取_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 採購金額1_tb As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents 供應商_tb As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+
+    Private ReadOnly ds, ds1, ds2, ds3 As DataSet
+    Private 首次開啟 As Boolean
+    Private NUM1, EDR As Integer
+    Private ESTR As String
+    Private 關鍵字 As Boolean
+End Class

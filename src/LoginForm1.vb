@@ -105,13 +105,13 @@ Public Class LoginForm1
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 伺服器區域_ch.SelectedIndexChanged
         If 伺服器區域_ch.Text = "總部" Then
-            登入人IP = "203.0.113.10"
+            登入人IP = My.Settings.總部伺服器
             登入()
             確認_bt.Enabled = True
             取消_bt.Enabled = True
             刷卡登入_ch.Checked = True
         ElseIf 伺服器區域_ch.Text = "設計" Then
-            登入人IP = "203.0.113.20"
+            登入人IP = My.Settings.設計伺服器
             登入()
             確認_bt.Enabled = True
             取消_bt.Enabled = True

@@ -14,6 +14,7 @@ Module SQL_Module
     Public DTP1 As String
     Public DTP2 As String
     Public DTP3 As String
+    Public DTP4 As String
 
     Friend Sub ConnOpen() '連接資料庫函式
         conn.Close() '先確認連接是關閉

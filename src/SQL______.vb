@@ -905,4 +905,10 @@ Module SQL_跨介面共用
     End Sub
 #End Region
 
+    Friend Sub SQL_應負帳款_外埔報表() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購控制表_存檔1() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
 End Module

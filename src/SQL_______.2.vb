@@ -281,4 +281,16 @@ Module SQL_業務系統管理
                 ORDER BY    銷售控制表.單號 DESC"
         CmdSet_For_DGV()
     End Sub
+    Friend Sub SQL_銷售明細表_轉採購_一般用() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_業務編號_下拉清單() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_銷售控制表1() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_銷售單號修改() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
 End Module

@@ -463,7 +463,7 @@ Module SQL_財務系統管理
         ' left out. The NOT LIKE tests keep pending and voided vouchers out.
         SQL1 = "SELECT 支付單號 AS 收支單號, 申請人, 申請日期, 審核人, 審核日期, 核准圖檔,  簽名編碼 FROM 公帳控制表 
                 WHERE (審核人 NOT LIKE '') AND (審核人 NOT LIKE '作廢%') AND 
-                審核日期 BETWEEN '" & Format(營運成本收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(營運成本收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd") & "'
+                審核日期 BETWEEN '" & Format(財務_收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(財務_收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd") & "'
                 ORDER BY 審核日期 DESC"
         CmdSet_For_DGV()
     End Sub
@@ -479,7 +479,7 @@ Module SQL_財務系統管理
                 FROM        公帳控制表 RIGHT OUTER JOIN
                             公帳流水帳 ON 公帳控制表.支付單號 = 公帳流水帳.支付單號 RIGHT OUTER JOIN
                             會計科目 ON 公帳流水帳.類別 = 會計科目.編號
-                WHERE      (公帳控制表.審核日期 BETWEEN '" & Format(營運成本收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(營運成本收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd") & "')
+                WHERE      (公帳控制表.審核日期 BETWEEN '" & Format(財務_收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(財務_收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd") & "')
                 GROUP BY    會計科目.第一階, 會計科目.第二階, 會計科目.會計科目, LEFT(會計科目.編號, 7), 
                             LEFT(公帳控制表.審核日期, 7), 公帳流水帳.銀行, 公帳流水帳.匯率
                 ORDER BY    幣別, LEFT(公帳控制表.審核日期, 7), LEFT(會計科目.編號, 7)"
@@ -494,14 +494,14 @@ Module SQL_財務系統管理
                             Cast(公帳流水帳.支出 AS money) AS 支出, 公帳流水帳.備註 AS 票期, 公帳流水帳.匯率, 公帳流水帳.銀行 AS 幣別, 公帳流水帳.類別, 公帳流水帳.流水號
                 FROM        公帳流水帳 INNER JOIN
                             會計科目 ON 公帳流水帳.類別 = 會計科目.編號
-                WHERE      (公帳流水帳.支付單號 LIKE '" & SQL字串(營運成本收支單一覽表.收支單號_tb.Text) & "')
+                WHERE      (公帳流水帳.支付單號 LIKE '" & SQL字串(財務_收支單一覽表.收支單號_tb.Text) & "')
                 ORDER BY    公帳流水帳.項次"
         CmdSet_For_DGV()
     End Sub
     ''查詢簽名檔圖片
     Friend Sub SQL_營運成本收支單一覽表_查詢簽名檔圖片()
         ConnOpen()
-        SQL1 = "SELECT 簽名檔圖片 FROM YD主管簽名檔管理 WHERE 圖片流水號 LIKE '" & SQL字串(營運成本收支單一覽表.圖片編碼_tb.Text) & "'"
+        SQL1 = "SELECT 簽名檔圖片 FROM YD主管簽名檔管理 WHERE 圖片流水號 LIKE '" & SQL字串(財務_收支單一覽表.圖片編碼_tb.Text) & "'"
         CmdSet_For_dr()
     End Sub
 #End Region
@@ -1032,4 +1032,46 @@ Module SQL_財務系統管理
     End Sub
 #End Region
 
+    Friend Sub 薪資轉帳表_匯出EXCEL_月份清單(str01 As String) '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_薪資轉帳表_流水號_最後一筆資料() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_薪資轉帳表_匯入EXCEL_新增(NoColumns As Integer) '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料1() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL採購應負帳款_查詢審核狀態() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL採購轉財務_刪除控制表() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL採購轉財務_刪除流水帳() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_營運成本收支單審核_修改公帳控制表_應負帳款用() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳_應付帳款用() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳支出_應付帳款用() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL採購應負帳款_查詢明細() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_營運成本收支單一覽表_查詢清單3() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_營運成本收支單一覽表_查詢清單純日期() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
 End Module

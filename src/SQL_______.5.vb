@@ -349,7 +349,7 @@ Module SQL_業績計算系統
                             銷售收款事項 ON 銷售控制表.單號 = 銷售收款事項.單號
                 WHERE     (銷售控制表.已出貨 = 1) AND (銷售收款事項.內容 = N'未收餘額') AND (銷售收款事項.金額 = 0) AND 
                           (銷售控制表.轉業績日期 IS NULL OR 銷售控制表.轉業績日期 LIKE '') AND (銷售明細表.料號 NOT LIKE '1001%') AND 
-                          (銷售控制表.單號 LIKE N'" & SQL_字串(業績結單控制表.查詢單號_tb.Text) & "%')
+                          (銷售控制表.單號 LIKE N'" & SQL_字串(業績單據完單設定.查詢單號_tb.Text) & "%')
                 GROUP BY   銷售控制表.單號, 銷售控制表.運費, 銷售控制表.稅金, 銷售控制表.刷卡費用, 銷售控制表.轉業績日期, 
                            銷售控制表.獎金基礎, 客戶資料表.名稱, 客戶資料表.地址, 銷售控制表.開單日期, 銷售控制表.交貨日期
                 ORDER BY   銷售控制表.交貨日期 DESC, 銷售控制表.單號"
@@ -370,7 +370,7 @@ Module SQL_業績計算系統
                             銷售收款事項 ON 銷售控制表.單號 = 銷售收款事項.單號
                 WHERE      (銷售控制表.已出貨 = 1) AND (銷售收款事項.內容 = N'未收餘額') AND (銷售收款事項.金額 = 0) AND 
                             銷售控制表.轉業績日期 IS NOT NULL AND 銷售控制表.轉業績日期 NOT LIKE '' AND (銷售明細表.料號 NOT LIKE '1001%') AND 
-                           (銷售控制表.單號 LIKE N'" & SQL_字串(業績結單控制表.查詢單號_tb.Text) & "%')
+                           (銷售控制表.單號 LIKE N'" & SQL_字串(業績單據完單設定.查詢單號_tb.Text) & "%')
                 GROUP BY    銷售控制表.單號, 銷售控制表.運費, 銷售控制表.稅金, 銷售控制表.刷卡費用, 銷售控制表.轉業績日期, 
                             銷售控制表.獎金基礎, 客戶資料表.名稱, 客戶資料表.地址, 銷售控制表.開單日期, 銷售控制表.交貨日期
                 ORDER BY    銷售控制表.轉業績日期 DESC, 銷售控制表.單號"
@@ -390,10 +390,10 @@ Module SQL_業績計算系統
                             客戶資料表 ON 銷售控制表.客戶編號 = 客戶資料表.舊編 LEFT OUTER JOIN
                             銷售明細表 ON 銷售控制表.單號 = 銷售明細表.單號 LEFT OUTER JOIN
                             銷售收款事項 ON 銷售控制表.單號 = 銷售收款事項.單號
-                WHERE      (銷售控制表.單號 LIKE N'" & SQL_字串(業績結單控制表.查詢單號_tb.Text) & "%') AND (銷售收款事項.內容 = N'未收餘額') AND (銷售收款事項.金額 <> 0) AND 
+                WHERE      (銷售控制表.單號 LIKE N'" & SQL_字串(業績單據完單設定.查詢單號_tb.Text) & "%') AND (銷售收款事項.內容 = N'未收餘額') AND (銷售收款事項.金額 <> 0) AND 
                            (銷售控制表.轉業績日期 IS NULL OR
                             銷售控制表.轉業績日期 LIKE '') AND (銷售明細表.料號 NOT LIKE '1001%') OR
-                           (銷售控制表.單號 LIKE N'" & SQL_字串(業績結單控制表.查詢單號_tb.Text) & "%') AND (銷售收款事項.內容 = N'未收餘額') AND 
+                           (銷售控制表.單號 LIKE N'" & SQL_字串(業績單據完單設定.查詢單號_tb.Text) & "%') AND (銷售收款事項.內容 = N'未收餘額') AND 
                            (銷售控制表.轉業績日期 IS NULL OR
                             銷售控制表.轉業績日期 LIKE '') AND (銷售明細表.料號 NOT LIKE '1001%') AND (銷售控制表.已出貨 = 0 OR
                             銷售控制表.已出貨 IS NULL)
@@ -417,8 +417,8 @@ Module SQL_業績計算系統
         ' The range queries compare 轉業績日期 as text against yyyy/MM/dd, so that display format
         ' decides whether the order falls inside a range.
         SQL1 =
-"UPDATE 銷售控制表 SET 轉業績日期 = N'" & 業績結單控制表.開始日期_dtp.Text & "', 獎金基礎 = N'" & SQL_字串(業績結單控制表.獎金基礎_ch.Text) & "' 
-                WHERE 單號 LIKE N'" & SQL_字串(業績結單控制表.業務單號_tb.Text) & "'"
+"UPDATE 銷售控制表 SET 轉業績日期 = N'" & 業績單據完單設定.開始日期_dtp.Text & "', 獎金基礎 = N'" & SQL_字串(業績單據完單設定.獎金基礎_ch.Text) & "' 
+                WHERE 單號 LIKE N'" & SQL_字串(業績單據完單設定.業務單號_tb.Text) & "'"
         CmdSet_For_dr()
     End Sub
 
@@ -428,7 +428,7 @@ Module SQL_業績計算系統
         ' order shows there again.
         SQL1 =
 "UPDATE 銷售控制表 SET 轉業績日期 = N'', 獎金基礎 = N'' 
-                WHERE 單號 LIKE N'" & SQL_字串(業績結單控制表.業務單號_tb.Text) & "'"
+                WHERE 單號 LIKE N'" & SQL_字串(業績單據完單設定.業務單號_tb.Text) & "'"
         CmdSet_For_dr()
     End Sub
 

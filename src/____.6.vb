@@ -51,6 +51,7 @@ Module 全域變數
     Public NU3 As Double
     Public NU4 As Double
     Public NU5 As Double
+    Public NN1 As Integer
     Public BL1 As Boolean
     Public BL2 As Boolean
     Public BL3 As Boolean
@@ -92,6 +93,10 @@ Module 全域變數
     Public PA30 As String = ""
     Public PA31 As String = ""
     Public PA32 As String = ""
+    Public PA33 As String = ""
+    Public PA34 As String = ""
+    Public PA35 As String = ""
+    Public PA36 As String = ""
 
     Public 入庫選擇1 As Boolean
     Public 入庫選擇2 As Boolean

@@ -27,7 +27,6 @@ Partial Public Class 銷售單審核
     Friend WithEvents 已審核資料_ch As System.Windows.Forms.CheckBox
 
     Dim ESTR As String
-    Dim EDR1 As Integer
     Dim ESTR1 As String
     Dim NUM1 As Integer
     ''' <summary>

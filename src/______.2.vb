@@ -178,7 +178,7 @@ Module SQL_採購系統管理
                 FROM        採購控制表 INNER JOIN
                             供應商資料表 ON LEFT(採購控制表.料號, 4) = 供應商資料表.編號
                 WHERE      (採購控制表.預計進廠日 NOT LIKE '') AND 
-                           (採購控制表.預計進廠日 BETWEEN '" & Format(採購對帳單.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(採購對帳單.結束日期_dtp.Value, "yyyy/MM/dd") & "')
+                           (採購控制表.預計進廠日 BETWEEN '" & Format(採購應付帳款.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(採購應付帳款.結束日期_dtp.Value, "yyyy/MM/dd") & "')
                 GROUP BY    LEFT(採購控制表.料號, 4), 供應商資料表.簡稱
                 ORDER BY    編號"
         CmdSet_For_DGV()
@@ -201,7 +201,7 @@ Module SQL_採購系統管理
                             物料訂製狀態 ON 採購控制表.訂製狀態 = 物料訂製狀態.編碼 INNER JOIN
                             倉儲分區控制表 ON 採購控制表.倉儲狀態 = 倉儲分區控制表.倉名編號
                 WHERE      (採購控制表.預計進廠日 NOT LIKE '') AND 
-                           (採購控制表.預計進廠日 BETWEEN '" & Format(採購對帳單.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(採購對帳單.結束日期_dtp.Value, "yyyy/MM/dd") & "') AND 
+                           (採購控制表.預計進廠日 BETWEEN '" & Format(採購應付帳款.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(採購應付帳款.結束日期_dtp.Value, "yyyy/MM/dd") & "') AND 
                            (採購控制表.已審核 = 1)
                 ORDER BY    採購控制表.供商編號, 採購控制表.料號"
         CmdSet_For_DGV()
@@ -209,4 +209,43 @@ Module SQL_採購系統管理
 
 #End Region
 
+    Friend Sub SQL_採購對帳單_總表1() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購對帳單_總表供應商外埔() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購對帳單_合計() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購應付帳款_查詢公帳控制表會計科目() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購應付帳款_查詢最後一筆公帳控制表會計科目() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購應付帳款_查詢最左邊公帳控制表會計科目() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購控制表_過帳() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購外埔表_過帳() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購對帳單_判斷是否有資料() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購對帳單_刪除當天() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購對帳單_存檔() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購控制表_一般採購_未出庫() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub SQL_採購控制表_一般採購_已出庫() '待補: 畫面的工作補上
+        Throw New NotImplementedException()
+    End Sub
 End Module

@@ -39,6 +39,27 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1,1433")>  _
+        Public Property 總部伺服器() As String
+            Get
+                Return CType(Me("總部伺服器"),String)
+            End Get
+            Set
+                Me("總部伺服器") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1,1433")>  _
+        Public Property 設計伺服器() As String
+            Get
+                Return CType(Me("設計伺服器"),String)
+            End Get
+            Set
+                Me("設計伺服器") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,2 @@
+Public Class 客戶資料表
+End Class

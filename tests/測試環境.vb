@@ -1,0 +1,72 @@
+' 測試環境: every test runs its body on one UI thread (the program's default form instances are per thread),
+' against its own SQL Server stand-in (a new database) and with message boxes answered by the test.
+Imports System.Threading
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module 測試環境
+    Private 介面 As Control
+    Private 伺服器 As Process
+    Public ReadOnly 訊息 As New List(Of String) '已關閉的對話框文字
+    Public ReadOnly 回答 As New Queue(Of String) '下一個對話框要按的按鈕 (Yes/No/OK/Cancel) 或 InputBox 的輸入
+
+    Public ReadOnly Property 根目錄 As String
+        Get
+            Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+        End Get
+    End Property
+
+    ''' <summary>Runs 動作 on the UI thread, with the stand-in running and the program connected to it.</summary>
+    Public Sub 執行(動作 As Action)
+        SyncLock 訊息
+            If 介面 Is Nothing Then 啟動()
+        End SyncLock
+        訊息.Clear()
+        介面.Invoke(動作)
+    End Sub
+
+    Private Sub 啟動()
+        Dim 埠 = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        埠.Start()
+        Dim 號 = CType(埠.LocalEndpoint, Net.IPEndPoint).Port
+        埠.Stop()
+        Dim 資料庫 = IO.Path.Combine(IO.Path.GetTempPath(), "yderpsys-test-" & 號 & ".db")
+        IO.File.Delete(資料庫)
+        Dim 程式 = IO.Path.Combine(根目錄, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")
+        伺服器 = Process.Start(New ProcessStartInfo("dotnet", String.Format("""{0}"" {1} ""{2}"" ""{3}""", 程式, 號, 資料庫, IO.Path.Combine(根目錄, "src", "Database", "schema.sql"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        伺服器.StandardOutput.ReadLine()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() 伺服器.Kill()
+        YD_ERP_SYS.My.MySettings.Default.總部伺服器 = "127.0.0.1," & 號
+        YD_ERP_SYS.My.MySettings.Default.設計伺服器 = "127.0.0.1," & 號
+        登入人IP = "127.0.0.1," & 號
+        SQL_連線字串_正式()
+        Dim 就緒 As New ManualResetEvent(False)
+        Dim 執行緒 As New Thread(Sub()
+                                   介面 = New Control()
+                                   介面.CreateControl()
+                                   Dim 計時 As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+                                   AddHandler 計時.Tick, AddressOf 關閉對話框
+                                   就緒.Set()
+                                   Application.Run()
+                               End Sub)
+        執行緒.SetApartmentState(ApartmentState.STA)
+        執行緒.IsBackground = True
+        執行緒.Start()
+        就緒.WaitOne()
+    End Sub
+
+    ' Answers the message box or InputBox that the program shows: with the next queued answer, else its default button.
+    Private Sub 關閉對話框(sender As Object, e As EventArgs)
+        For Each 表 As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not 表.Modal Then Continue For
+            Dim 欄 = 表.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim 文字 = If(欄 Is Nothing, 表.Text, CStr(欄.GetValue(表)))
+            訊息.Add(文字)
+            Dim 答 = If(回答.Count > 0, 回答.Dequeue(), "")
+            Dim 輸入 = 表.Controls.OfType(Of TextBox).FirstOrDefault()
+            If 輸入 IsNot Nothing Then 輸入.Text = 答 : 答 = "OK"
+            Dim 鈕 = 表.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = 答 OrElse (答 = "" AndAlso b Is 表.AcceptButton))
+            If 鈕 Is Nothing Then 鈕 = 表.Controls.OfType(Of Button).First()
+            鈕.PerformClick()
+        Next
+    End Sub
+End Module

@@ -11,7 +11,7 @@ Public Module 測試環境
 
     Public ReadOnly Property 根目錄 As String
         Get
-            Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+            Return IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(測試環境).Assembly.Location), "..", "..", "..", ".."))
         End Get
     End Property
 
@@ -24,6 +24,22 @@ Public Module 測試環境
         介面.Invoke(動作)
     End Sub
 
+    ' Logs in through LoginForm1 behind its registration check (which its Load ends in here): Load's version label,
+    ' 網段's choice 總部, then the account, the password and 確認_bt.
+    Public Sub 登入(帳號 As String, 密碼 As String)
+        Dim 表 = YD_ERP_SYS.My.MyProject.Forms.LoginForm1
+        表.執行檔版本號_lb.Text = "執行檔版本號 : " & 版本
+        表.伺服器區域_ch.Text = "總部"
+        表.使用者帳號_cb.Text = 帳號
+        表.密碼_tb.Text = 密碼
+        '隱藏的表單上 PerformClick 不會觸發, 直接引發 Click
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表.確認_bt, {EventArgs.Empty})
+    End Sub
+
+    Public Sub 以管理員登入()
+        登入("x00001", "admin")
+    End Sub
+
     Private Sub 啟動()
         Dim 埠 = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         埠.Start()
@@ -32,7 +48,7 @@ Public Module 測試環境
         Dim 資料庫 = IO.Path.Combine(IO.Path.GetTempPath(), "yderpsys-test-" & 號 & ".db")
         IO.File.Delete(資料庫)
         Dim 程式 = IO.Path.Combine(根目錄, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")
-        伺服器 = Process.Start(New ProcessStartInfo("dotnet", String.Format("""{0}"" {1} ""{2}"" ""{3}""", 程式, 號, 資料庫, IO.Path.Combine(根目錄, "src", "Database", "schema.sql"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        伺服器 = Process.Start(New ProcessStartInfo("dotnet", String.Format("""{0}"" {1} ""{2}"" ""{3}""", 程式, 號, 資料庫, IO.Path.Combine(根目錄, "src", "Database", "schema.sql"))) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .RedirectStandardInput = True})
         伺服器.StandardOutput.ReadLine()
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() 伺服器.Kill()
         YD_ERP_SYS.My.MySettings.Default.總部伺服器 = "127.0.0.1," & 號

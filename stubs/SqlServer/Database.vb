@@ -117,11 +117,16 @@ End Module
 Public Class Database
     Private ReadOnly Conn As SqliteConnection
     Private ReadOnly Gate As New Object
+    Private ReadOnly Trace As Boolean = Environment.GetEnvironmentVariable("SQLSERVER_TRACE") = "1"
     Private Tables As New Dictionary(Of String, List(Of (Name As String, Type As String)))(StringComparer.OrdinalIgnoreCase)
 
     Public Sub New(file As String)
         Conn = New SqliteConnection("Data Source=" & file)
         Conn.Open()
+        Using c = Conn.CreateCommand()
+            c.CommandText = "PRAGMA journal_mode = WAL; PRAGMA synchronous = NORMAL"
+            c.ExecuteNonQuery()
+        End Using
         Conn.CreateFunction(Of Object, Object, Object)("tsql_left", Function(v, n) If(IsNull(v) OrElse IsNull(n), Nothing, Left(Convert(v, Kind.Text), CInt(n))), True)
         Conn.CreateFunction(Of Object, Object, Object)("tsql_right", Function(v, n) If(IsNull(v) OrElse IsNull(n), Nothing, Right(Convert(v, Kind.Text), CInt(n))), True)
         Conn.CreateFunction(Of Object, String, Object)("tsql_cast", Function(v, t) If(IsNull(v), Nothing, Convert(v, KindOf(t))), True)
@@ -226,6 +231,7 @@ Public Class Database
             text = Translate(stmt, Me)
         End If
         res.CurCmd = If(first.IsWord("SELECT"), &HC1, If(first.IsWord("INSERT"), &HC3, If(first.IsWord("DELETE"), &HC4, If(first.IsWord("UPDATE"), &HC5, 0))))
+        If Trace Then Console.Error.WriteLine("sqlite> " & text)
         Using c = Conn.CreateCommand()
             c.CommandText = text
             For Each p In params
@@ -349,7 +355,10 @@ Public Class Database
             c.CommandText = "BEGIN" : c.ExecuteNonQuery()
             For Each b In batches
                 For Each r In Execute(b, New List(Of KeyValuePair(Of String, Object)))
-                    If r.ErrorText IsNot Nothing Then Throw New Exception(path & ": " & r.ErrorText)
+                    If r.ErrorText IsNot Nothing Then
+                        c.CommandText = "ROLLBACK" : c.ExecuteNonQuery()
+                        Throw New Exception(path & ": " & r.ErrorText)
+                    End If
                 Next
             Next
             c.CommandText = "COMMIT" : c.ExecuteNonQuery()

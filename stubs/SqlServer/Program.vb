@@ -1,7 +1,7 @@
 ' SQL Server stand-in for YDERPSYS: a small TDS server that System.Data.SqlClient talks to as to SQL
 ' Server, handing every statement (translated from T-SQL) on to one SQLite database file.
 ' Usage: dotnet SqlServer.dll <port> <sqlite-db-file> <schema.sql>
-' A new (absent or empty) database file first gets the tables and start data of schema.sql.
+' A new database file (absent, empty or without tables) first gets the tables and start data of schema.sql.
 
 Module Program
     Function Main(args As String()) As Integer
@@ -10,10 +10,16 @@ Module Program
             Return 2
         End If
         Dim port = Integer.Parse(args(0))
-        Dim isNew = Not File.Exists(args(1)) OrElse New FileInfo(args(1)).Length = 0
         Dim db As New Database(args(1))
-        If isNew Then db.RunScript(args(2))
         db.LoadMap()
+        If db.IsEmpty Then
+            Try
+                db.RunScript(args(2))
+            Catch ex As Exception
+                Console.Error.WriteLine("schema: " & ex.Message)
+                Return 1
+            End Try
+        End If
         Dim listener As New TcpListener(IPAddress.Loopback, port)
         listener.Start()
         Console.WriteLine("listening on 127.0.0.1:" & port)

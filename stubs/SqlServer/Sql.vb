@@ -207,7 +207,9 @@ Public Module Sql
         For i = 0 To toks.Count - 1
             Dim t = toks(i)
             Dim nextIsParen = i + 1 < toks.Count AndAlso toks(i + 1).IsOp("(")
-            If t.Kind = TK.Param AndAlso t.Text.Equals("@@IDENTITY", StringComparison.OrdinalIgnoreCase) Then
+            If t.IsIdent AndAlso t.Name.Equals("dbo", StringComparison.OrdinalIgnoreCase) AndAlso NextIsDot(toks, i) Then
+                t.Removed = True : toks(i + 1).Removed = True
+            ElseIf t.Kind = TK.Param AndAlso t.Text.Equals("@@IDENTITY", StringComparison.OrdinalIgnoreCase) Then
                 t.Text = "last_insert_rowid()"
             ElseIf t.IsWord("TOP") AndAlso i > 0 AndAlso PrevWord(toks, i).IsWord("SELECT", "DISTINCT", "ALL") Then
                 RewriteTop(toks, d, i)
@@ -244,6 +246,10 @@ Public Module Sql
         If toks(0).IsWord("INSERT") Then WrapInsert(toks, d, db)
         If toks(0).IsWord("UPDATE") Then WrapUpdate(toks, d, db)
         Return Render(toks)
+    End Function
+
+    Private Function NextIsDot(toks As List(Of Token), i As Integer) As Boolean
+        Return i + 2 < toks.Count AndAlso toks(i + 1).IsOp(".") AndAlso toks(i + 2).IsIdent
     End Function
 
     Private Function PrevWord(toks As List(Of Token), i As Integer) As Token
@@ -389,6 +395,7 @@ Public Module Sql
 
     Public Class ItemHint
         Public Kind As Kind = Kind.Unknown
+        Public Name As String
         Public Unnamed As Boolean   ' an expression without alias: SQL Server gives it no name
     End Class
 
@@ -407,11 +414,12 @@ Public Module Sql
         For Each it In Items(toks, d, i, EndOfList(toks, d, i), 0)
             Dim item = toks.Skip(it.First).Take(it.Last - it.First + 1).ToList
             Dim h As New ItemHint
-            If item.Count = 0 OrElse item.Any(Function(x) x.IsOp("*") AndAlso item.Count <= 3) Then Return Nothing
+            If item.Count = 0 OrElse item(item.Count - 1).IsOp("*") Then Return Nothing   ' * or t.*
             Dim n = item.Count
             Dim aliased = n >= 2 AndAlso (item(n - 1).IsIdent OrElse item(n - 1).Kind = TK.Str) AndAlso
                 Not item(n - 1).IsWord("END") AndAlso Not item(n - 2).IsOp(".") AndAlso
                 (item(n - 2).IsWord("AS") OrElse Not (item(n - 2).Kind = TK.Op AndAlso item(n - 2).Text <> ")"))
+            h.Name = item(n - 1).Name
             If aliased Then
                 item.RemoveAt(n - 1)
                 If item(item.Count - 1).IsWord("AS") Then item.RemoveAt(item.Count - 1)
@@ -419,15 +427,39 @@ Public Module Sql
             Dim isColumn = item.Count = 1 AndAlso item(0).IsIdent OrElse
                 (item.Count = 3 AndAlso item(0).IsIdent AndAlso item(1).IsOp(".") AndAlso item(2).IsIdent)
             h.Unnamed = Not aliased AndAlso Not isColumn
-            h.Kind = ExprKind(item, db)
+            h.Kind = ExprKind(item, db, toks)
             hints.Add(h)
         Next
         Return hints
     End Function
 
+    Private ReadOnly TextFunctions As String() = {"LEFT", "RIGHT", "SUBSTRING", "UPPER", "LOWER", "LTRIM", "RTRIM", "REPLACE"}
     Private ReadOnly Precedence As Kind() = {Kind.Bit, Kind.Int, Kind.BigInt, Kind.Money, Kind.Float}
 
-    Private Function ExprKind(e As List(Of Token), db As Database) As Kind
+    ' Kind of a column of a derived table "(SELECT ...) AS name" of the statement.
+    Private Function DerivedKind(all As List(Of Token), name As String, column As String, db As Database) As Kind
+        Dim d = Depths(all)
+        For i = 1 To all.Count - 1
+            If Not (all(i).IsIdent AndAlso all(i).Name.Equals(name, StringComparison.OrdinalIgnoreCase)) Then Continue For
+            Dim j = If(all(i - 1).IsWord("AS"), i - 2, i - 1)
+            If j < 1 OrElse Not all(j).IsOp(")") Then Continue For
+            Dim open = j - 1
+            While open > 0 AndAlso Not (d(open) = d(j) AndAlso all(open).IsOp("(")) : open -= 1 : End While
+            If Not all(open + 1).IsWord("SELECT") Then Continue For
+            Dim hints = SelectHints(all.Skip(open + 1).Take(j - open - 1).ToList, db)
+            Dim h = hints?.FirstOrDefault(Function(x) String.Equals(x.Name, column, StringComparison.OrdinalIgnoreCase))
+            Return If(h Is Nothing, Kind.Unknown, h.Kind)
+        Next
+        Return Kind.Unknown
+    End Function
+
+    Private Function ColumnRefKind(all As List(Of Token), table As String, column As String, db As Database) As Kind
+        Dim k = db.ColumnKind(table, column)
+        If k = Kind.Unknown AndAlso table IsNot Nothing AndAlso db.Columns(table) Is Nothing Then k = DerivedKind(all, table, column, db)
+        Return k
+    End Function
+
+    Private Function ExprKind(e As List(Of Token), db As Database, all As List(Of Token)) As Kind
         While e.Count > 2 AndAlso e(0).IsOp("(") AndAlso MatchParen(e, 0) = e.Count - 1
             e = e.Skip(1).Take(e.Count - 2).ToList
         End While
@@ -440,44 +472,50 @@ Public Module Sql
             End Select
             Return Kind.Unknown
         End If
-        If e.Count = 3 AndAlso e(1).IsOp(".") AndAlso e(2).IsIdent Then Return db.ColumnKind(e(0).Name, e(2).Name)
+        If e.Count = 3 AndAlso e(1).IsOp(".") AndAlso e(2).IsIdent Then Return ColumnRefKind(all, e(0).Name, e(2).Name, db)
         Dim whole = e(0).Kind = TK.Word AndAlso e(1).IsOp("(") AndAlso MatchParen(e, 1) = e.Count - 1
         If whole Then
             If e(0).IsWord("COUNT") Then Return Kind.Int
-            If e(0).IsWord("LEFT", "RIGHT", "SUBSTRING", "UPPER", "LOWER", "LTRIM", "RTRIM", "REPLACE", "CONVERT") Then Return Kind.Text
+            If e(0).IsWord("LEN", "CHARINDEX") Then Return Kind.Int
+            If e(0).IsWord(TextFunctions) Then Return Kind.Text
             If e(0).IsWord("ISNULL", "COALESCE") Then
                 Dim arg = Items(e, Depths(e), 2, e.Count - 1, 1)(0)
-                Dim k = ExprKind(e.Skip(arg.First).Take(arg.Last - arg.First + 1).ToList, db)
+                Dim k = ExprKind(e.Skip(arg.First).Take(arg.Last - arg.First + 1).ToList, db, all)
                 If k <> Kind.Unknown Then Return k
             End If
         End If
+        ' Numbers and columns give the highest numeric type among them; text (a literal, a text column or a
+        ' text function at the top level, as in a + concatenation) makes the whole expression text.
+        Dim d = Depths(e)
         Dim best = Kind.Unknown
         Dim sawText = False
         Dim i = 0
         While i < e.Count
             Dim k = Kind.Unknown
-            If e(i).IsWord("CAST") AndAlso i + 1 < e.Count AndAlso e(i + 1).IsOp("(") Then
+            Dim isCall = e(i).Kind = TK.Word AndAlso i + 1 < e.Count AndAlso e(i + 1).IsOp("(")
+            If isCall AndAlso e(i).IsWord("CAST") Then
                 Dim q = MatchParen(e, i + 1)
-                k = KindOf(e(q - 1).Text)
-                If e(q - 1).IsOp(")") Then k = KindOf(e(e.FindLastIndex(q - 1, Function(x) x.IsWord("AS")) + 1).Text)
+                k = KindOf(e(e.FindLastIndex(q - 1, Function(x) x.IsWord("AS")) + 1).Text)
                 i = q
+            ElseIf isCall AndAlso e(i).IsWord(TextFunctions) Then
+                k = Kind.Text
+                i = MatchParen(e, i + 1)
             ElseIf e(i).IsIdent AndAlso i + 2 < e.Count AndAlso e(i + 1).IsOp(".") Then
-                k = db.ColumnKind(e(i).Name, e(i + 2).Name)
+                k = ColumnRefKind(all, e(i).Name, e(i + 2).Name, db)
                 i += 2
-            ElseIf e(i).IsIdent AndAlso Not (i + 1 < e.Count AndAlso e(i + 1).IsOp("(")) Then
+            ElseIf e(i).IsIdent AndAlso Not isCall Then
                 k = db.ColumnKind(Nothing, e(i).Name)
-            ElseIf e(i).Kind = TK.Num Then
+            ElseIf e(i).Kind = TK.Num AndAlso d(i) = 0 Then
                 k = If(e(i).Text.Contains("."), Kind.Money, Kind.Int)
-            ElseIf e(i).Kind = TK.Str Then
-                sawText = True
+            ElseIf e(i).Kind = TK.Str AndAlso d(i) = 0 Then
+                k = Kind.Text
             End If
-            If k = Kind.Text Then sawText = True
+            If k = Kind.Text AndAlso d(i) = 0 Then sawText = True
             If Array.IndexOf(Precedence, k) > Array.IndexOf(Precedence, best) Then best = k
             i += 1
         End While
-        If best = Kind.Bit Then best = Kind.Int
-        If best = Kind.Unknown AndAlso sawText Then Return Kind.Text
-        Return best
+        If sawText Then Return Kind.Text
+        Return If(best = Kind.Bit, Kind.Int, best)
     End Function
 
     ' ---- CREATE TABLE: SQL Server column types kept as declared types SQLite understands ----

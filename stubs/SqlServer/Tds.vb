@@ -24,8 +24,16 @@ Public Class TdsSession
                 Select Case type
                     Case &H12 : Send(Prelogin())
                     Case &H10 : Send(Login(body))
-                    Case &H1 : Send(Batch(body))
-                    Case &H3 : Send(Rpc(body))
+                    Case &H1, &H3
+                        Dim w As TdsWriter
+                        Try
+                            w = If(type = 1, Batch(body), Rpc(body))
+                        Catch ex As Exception
+                            w = New TdsWriter
+                            w.ErrorToken(50000, ex.Message)
+                            w.Done(&HFD, &H2, 0, 0)
+                        End Try
+                        Send(w)
                     Case &H6
                         Dim w As New TdsWriter
                         w.Done(&HFD, &H20, 0, 0)
@@ -38,8 +46,8 @@ Public Class TdsSession
                 End Select
             Loop
         Catch ex As IOException
-        Catch ex As SocketException
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
+            Console.Error.WriteLine("connection closed: " & ex.Message)
         Finally
             Client.Close()
         End Try

@@ -1,4 +1,4 @@
-Module SQL_業務系統管理
+﻿Module SQL_業務系統管理
     ''' <summary>
     ''' Doubles each single quote so a value cannot close the quoted SQL literal it is placed in;
     ''' O'Neil becomes O''Neil. LIKE wildcards % and _ in the value are left as they are.
@@ -287,10 +287,34 @@ Module SQL_業務系統管理
     Friend Sub SQL_業務編號_下拉清單() '待補: 畫面的工作補上
         Throw New NotImplementedException()
     End Sub
-    Friend Sub SQL_銷售控制表1() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_銷售控制表1()
+        ' 業務單號修改功能's list: like SQL_銷售控制表, read from that form's 已審核資料_ch.
+        If 業務單號修改功能.已審核資料_ch.Checked = True Then
+            SQL2 = " WHERE 單號 LIKE @業務 + '%' AND 單位主管 NOT LIKE '作廢%' "
+        Else
+            SQL2 = " WHERE 單號 LIKE @業務 + '%' AND 單位主管 LIKE '' "
+        End If
+        ConnOpen()
+        SQL1 = "SELECT 流水號, 單號, 開單日期, 客戶編號, 交貨日期, 含稅, 單位主管, 審核日期, 業務人員, 送貨地點, 運費, 已出貨
+                FROM   銷售控制表 " & SQL2 & " ORDER BY 單號 DESC"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@業務", If(PA19, ""))
+        CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_銷售單號修改() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_銷售單號修改()
+        ' Renames order 舊單號_tb to PA in 銷售控制表 and in every table that carries its number.
+        ConnOpen()
+        SQL1 = "UPDATE 銷售控制表 SET 單號 = @新 WHERE 單號 = @舊;
+                UPDATE 銷售明細表 SET 單號 = @新 WHERE 單號 = @舊;
+                UPDATE 銷售備註表 SET 單號 = @新 WHERE 單號 = @舊;
+                UPDATE 銷售收款事項 SET 單號 = @新 WHERE 單號 = @舊;
+                UPDATE 銷售衍生運費 SET 單號 = @新 WHERE 單號 = @舊;
+                UPDATE 採購控制表 SET 銷售單號 = @新 WHERE 銷售單號 = @舊;
+                UPDATE 倉儲明細表 SET 採購單號 = @新 WHERE 採購單號 = @舊"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@新", If(PA, ""))
+        cmd.Parameters.AddWithValue("@舊", 業務單號修改功能.舊單號_tb.Text)
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
 End Module

@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+﻿Imports System.Data.SqlClient
 Module SQL_財務系統管理
 
     ''字串值內的單引號加倍
@@ -1032,15 +1032,45 @@ Module SQL_財務系統管理
     End Sub
 #End Region
 
-    Friend Sub 薪資轉帳表_匯出EXCEL_月份清單(str01 As String) '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+#Region "薪資轉帳表"
+    ''一個月份的薪轉資料 (匯出EXCEL 依欄位位置讀取)
+    Friend Sub 薪資轉帳表_匯出EXCEL_月份清單(str01 As String)
+        ConnOpen()
+        SQL1 = "SELECT 流水號, 編號, 帳號, 身份證字號, 獎金, 薪資, 領現, 薪資合計, 姓名, 結算日期, 給付方式, 人事資料流水號
+                FROM 薪資轉帳表 WHERE (結算日期 = @結算日期) ORDER BY 流水號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@結算日期", str01)
+        CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_薪資轉帳表_流水號_最後一筆資料() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''最後一筆流水號
+    Friend Sub SQL_薪資轉帳表_流水號_最後一筆資料()
+        ConnOpen()
+        SQL1 = "SELECT TOP (1) 流水號 FROM 薪資轉帳表 ORDER BY 流水號 DESC"
+        CmdSet_For_dr()
     End Sub
-    Friend Sub SQL_薪資轉帳表_匯入EXCEL_新增(NoColumns As Integer) '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''匯入EXCEL 表格一列寫入, 帳號與身份證字號空白時用人事資料的
+    Friend Sub SQL_薪資轉帳表_匯入EXCEL_新增(NoColumns As Integer)
+        Dim 列 = 匯入EXCEL.薪資匯入EXCEL_dgv.Rows(NoColumns)
+        ConnOpen()
+        SQL1 = "INSERT INTO 薪資轉帳表 (流水號, 人事資料流水號, 結算日期, 編號, 帳號, 身份證字號, 獎金, 薪資, 領現, 薪資合計, 姓名, 給付方式)
+                VALUES (@流水號, @人事資料流水號, @結算日期, @編號, @帳號, @身份證字號, @獎金, @薪資, @領現, @薪資合計, @姓名, @給付方式)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@流水號", 匯入EXCEL.流水號_tb.Text)
+        cmd.Parameters.AddWithValue("@人事資料流水號", 匯入EXCEL.人事流水號_tb.Text)
+        cmd.Parameters.AddWithValue("@結算日期", 列.Cells("結算日期").Value)
+        cmd.Parameters.AddWithValue("@編號", 列.Cells("編號").Value)
+        cmd.Parameters.AddWithValue("@帳號", If(IsDBNull(列.Cells("帳號").Value), 匯入EXCEL.薪資帳號_tb.Text, 列.Cells("帳號").Value))
+        cmd.Parameters.AddWithValue("@身份證字號", If(IsDBNull(列.Cells("身份證字號").Value), 匯入EXCEL.身分證_tb.Text, 列.Cells("身份證字號").Value))
+        cmd.Parameters.AddWithValue("@獎金", 列.Cells("獎金").Value)
+        cmd.Parameters.AddWithValue("@薪資", 列.Cells("薪資").Value)
+        cmd.Parameters.AddWithValue("@領現", 列.Cells("領現").Value)
+        cmd.Parameters.AddWithValue("@薪資合計", 列.Cells("合計").Value)
+        cmd.Parameters.AddWithValue("@姓名", 列.Cells("姓名").Value)
+        cmd.Parameters.AddWithValue("@給付方式", 列.Cells("給付方式").Value)
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
+#End Region
     Friend Sub SQL_採購應負帳款_新增公帳流水帳資料() '待補: 畫面的工作補上
         Throw New NotImplementedException()
     End Sub

@@ -119,6 +119,7 @@ Public Class 匯出EXCEL
                                 計數 = 計數 + 1
                                 start_index = start_index + 1
                             ElseIf 計數 = 薪資匯出_dgv.Rows.Count - 1 Then
+                                start_index = start_index + 1
                                 Exit While
                             End If
                         Else

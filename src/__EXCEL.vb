@@ -91,7 +91,7 @@ Public Class 匯入EXCEL
     End Sub
     Private Sub 匯入_SQL_薪資轉帳表()
         ' One progress step per grid row.
-        Me.匯入Excel_PBar.Maximum = 薪資匯入EXCEL_dgv.Rows.Count() - 1
+        Me.匯入Excel_PBar.Maximum = Math.Max(薪資匯入EXCEL_dgv.Rows.Count() - 1, 0)
         Dim 資料重複判斷 As Boolean
         ' For each row, the personnel lookup must run before the duplicate check, because the
         ' check reads 人事流水號_tb.
@@ -125,11 +125,11 @@ Public Class 匯入EXCEL
                     ESTR = "M00000" & EDR
                 ElseIf EDR > 9999 And EDR < 100000 Then
                     ESTR = "M0000" & EDR
-                ElseIf EDR > 99999 And EDR < 100000 Then
+                ElseIf EDR > 99999 And EDR < 1000000 Then
                     ESTR = "M000" & EDR
-                ElseIf EDR > 999999 And EDR < 1000000 Then
+                ElseIf EDR > 999999 And EDR < 10000000 Then
                     ESTR = "M00" & EDR
-                ElseIf EDR > 9999999 And EDR < 10000000 Then
+                ElseIf EDR > 9999999 And EDR < 100000000 Then
                     ESTR = "M0" & EDR
                 ElseIf EDR > 99999999 Then
                     ESTR = "M" & EDR
@@ -266,7 +266,6 @@ Public Class 匯入EXCEL
 
 
         Dim fileName As String = OpenFileDialog1.FileName   '取得路徑以OpenFileDialog來變更
-        app = New Excel.Application
         '建立Application（亦即整個Excel檔案）
         app = CreateObject("Excel.Application")   '另一種作法
         app.DisplayAlerts = False             '開啟EXCEL檔是否出現對話盒 .True.為出現

@@ -65,6 +65,7 @@ Public Class 匯率管理
     Private Sub 匯率管理_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         DateTimePicker1.Value = Today
+        Set_日期()
         SQL_匯率管理_查詢人民幣匯率()
         If dr.Read Then
             目前匯率_tb.Text = dr.Item("匯率").ToString
@@ -90,7 +91,6 @@ Public Class 匯率管理
         Set_歷史匯率清單()
         ' The columns exist only after the grid is bound, and at least six are needed here.
         Set_grid()
-        Set_日期()
 
     End Sub
 

@@ -69,9 +69,9 @@ Public Class 業務單號修改功能
     End Sub
 
     Private Sub 存檔_bt_Click(sender As Object, e As EventArgs) Handles 存檔_bt.Click
-        PA = 舊單號_tb.Text
+        PA = 新單號_tb.Text
 
-        If 舊單號_tb.Text = "" Then
+        If 舊單號_tb.Text = "" Or 新單號_tb.Text = "" Then
             MsgBox("修改單號資料不可空白!!")
             Exit Sub
         End If

@@ -213,3 +213,6 @@ INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 職稱, 級別,
     VALUES (N'管理員', N'x00001', N'admin', N'系統管理員', N'00',
     1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1,
     1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, N'');
+
+-- 匯率管理 only updates the RMB rate (SQL_匯率管理_修改人民幣匯率), so its row must exist. An empty rate shows as 0.00.
+INSERT INTO 匯率表 (對應, 匯率) VALUES (N'人民幣兌台幣', NULL);

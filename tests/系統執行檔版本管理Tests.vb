@@ -1,0 +1,25 @@
+Imports YD_ERP_SYS.My
+
+Public Class 系統執行檔版本管理Tests
+    <Fact>
+    Public Sub 資料庫版本號_is_shown_and_changed_and_the_login_compares_against_it()
+        執行(Sub()
+               以管理員登入()
+               回答.Enqueue("Cancel")
+               Dim 表 = MyProject.Forms.系統執行檔版本管理
+               表.MdiParent = MyProject.Forms.YD_ERP_SYS
+               表.Show()
+               Assert.Equal("資料庫版本號 : " & 版本, 表.資料庫版本號_lb.Text)
+               Try
+                   表.版本號_tb.Text = "2099010101"
+                   表.修改_bt.PerformClick()
+                   Assert.Equal("修改完成", 訊息.Last())
+                   Assert.Equal("資料庫版本號 : 2099010101", 表.資料庫版本號_lb.Text)
+                   Assert.Equal("2099010101", 取值("SELECT 系統認證版本號 FROM 版本號管理"))
+               Finally
+                   下SQL("UPDATE 版本號管理 SET 系統認證版本號 = N'" & 版本 & "'")
+
+               End Try
+           End Sub)
+    End Sub
+End Class

@@ -4,7 +4,7 @@ Public Class FTP資料夾管理Tests
     <Fact>
     Public Sub 資料夾_is_listed_added_edited_and_deleted_after_the_confirmation()
         執行(Sub()
-               以管理員登入()
+               管理員登入()
                Dim 表 = MyProject.Forms.FTP資料夾管理
                表.MdiParent = MyProject.Forms.YD_ERP_SYS
                表.Show()

@@ -4,7 +4,7 @@ Public Class 系統執行檔版本管理Tests
     <Fact>
     Public Sub 資料庫版本號_is_shown_and_changed_and_the_login_compares_against_it()
         執行(Sub()
-               以管理員登入()
+               管理員登入()
                回答.Enqueue("Cancel")
                Dim 表 = MyProject.Forms.系統執行檔版本管理
                表.MdiParent = MyProject.Forms.YD_ERP_SYS

@@ -21,6 +21,12 @@ Public Module 系統畫面測試共用
         End Using
     End Sub
 
+    ''' <summary>Logs in as the administrator unless he is logged in (a second login with the same account leaves 帳號_tb empty).</summary>
+    Public Sub 管理員登入()
+        If gUserName = "管理員" AndAlso MyProject.Forms.YD_ERP_SYS.Visible Then Return
+        以管理員登入()
+    End Sub
+
     ''' <summary>Six digits unique in this run.</summary>
     Public Function 新號() As String
         Threading.Thread.Sleep(2)

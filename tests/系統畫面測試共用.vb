@@ -59,4 +59,15 @@ Public Module 系統畫面測試共用
     Public Sub 點列(表格 As DataGridView, 列 As Integer, Optional 欄 As Integer = 1)
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表格, {New DataGridViewCellEventArgs(欄, 列)})
     End Sub
+    ''' <summary>Types 路徑 into the file name box of the next open or save dialog; the harness then presses its default button.</summary>
+    Public Sub 檔名填入(路徑 As String)
+        Dim 計時 As New Windows.Forms.Timer With {.Interval = 10}
+        AddHandler 計時.Tick, Sub()
+                                For Each 表 As Form In Application.OpenForms
+                                    Dim 框 = If(表.Modal, 表.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown), Nothing)
+                                    If 框 IsNot Nothing Then 框.Text = 路徑 : 計時.Stop()
+                                Next
+                            End Sub
+        計時.Start()
+    End Sub
 End Module

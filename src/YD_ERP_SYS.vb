@@ -8,7 +8,9 @@ Public Class YD_ERP_SYS
     End Sub
 
     Private Sub 畫面_Click(sender As Object, e As EventArgs) '選單項目的文字即畫面名稱
-        CType(CallByName(My.Forms, sender.Text, CallType.Get), Form).Show()
+        Dim 畫面 As Form = CallByName(My.Forms, sender.Text, CallType.Get)
+        畫面.MdiParent = Me '畫面的 Load 也會設定; 先設定, Mono 才不會在已有子畫面時停住
+        畫面.Show()
     End Sub
 
     Private Sub YD_ERP_SYS_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed

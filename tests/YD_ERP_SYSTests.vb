@@ -1,0 +1,21 @@
+Imports YD_ERP_SYS.My
+
+Public Class YD_ERP_SYSTests
+    ' Every screen opens from the main window's menu on the start data, its Load's SQL running without a missing
+    ' table or column.
+    <Fact>
+    Public Sub 選單_opens_every_screen()
+        執行(Sub()
+               以管理員登入()
+               Dim 主畫面 = MyProject.Forms.YD_ERP_SYS
+               For Each 區 As ToolStripMenuItem In 主畫面.選單_ms.Items
+                   For Each 項 As ToolStripItem In 區.DropDownItems
+                       項.PerformClick()
+                       Dim 畫面 = Application.OpenForms(項.Text)
+                       Assert.True(畫面 IsNot Nothing AndAlso 畫面.Visible, 項.Text)
+                       畫面.Close()
+                   Next
+               Next
+           End Sub)
+    End Sub
+End Class

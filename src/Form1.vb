@@ -151,4 +151,28 @@ Partial Public Class 業績獎金彙總表
     Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
         Return xlBook.Worksheets.Add()
     End Function
+
+    ''' <summary>
+    ''' Bold titles and headings, amounts in C to L as #,##0 down to the freight lines (row N1 + 10),
+    ''' and a thin grid with medium outer edges from the headings (row 4) to the 合計 row N1 + 6.
+    ''' </summary>
+    Private Sub BB(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+        xlSheet.Range("A1:L4").Select()
+        myExcel.Selection.Font.Bold = True
+        xlSheet.Columns("B:B").Select()
+        myExcel.Selection.ColumnWidth = 16
+        xlSheet.Range("C5:L" & N1 + 10).Select()
+        myExcel.Selection.NumberFormatLocal = "#,##0"
+        xlSheet.Range("A4:L" & N1 + 6).Select()
+        myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalDown).LineStyle = Excel.Constants.xlNone
+        myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalUp).LineStyle = Excel.Constants.xlNone
+        For Each 邊 In {Excel.XlBordersIndex.xlEdgeLeft, Excel.XlBordersIndex.xlEdgeTop, Excel.XlBordersIndex.xlEdgeBottom, Excel.XlBordersIndex.xlEdgeRight, Excel.XlBordersIndex.xlInsideVertical, Excel.XlBordersIndex.xlInsideHorizontal}
+            With myExcel.Selection.Borders(邊)
+                .LineStyle = Excel.XlLineStyle.xlContinuous
+                .ColorIndex = 0
+                .TintAndShade = 0
+                .Weight = If(邊 = Excel.XlBordersIndex.xlInsideVertical Or 邊 = Excel.XlBordersIndex.xlInsideHorizontal, Excel.XlBorderWeight.xlThin, Excel.XlBorderWeight.xlMedium)
+            End With
+        Next
+    End Sub
 End Class

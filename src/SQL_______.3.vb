@@ -479,7 +479,7 @@ Module SQL_財務系統管理
                 FROM        公帳控制表 RIGHT OUTER JOIN
                             公帳流水帳 ON 公帳控制表.支付單號 = 公帳流水帳.支付單號 RIGHT OUTER JOIN
                             會計科目 ON 公帳流水帳.類別 = 會計科目.編號
-                WHERE      (公帳控制表.審核日期 BETWEEN '" & Format(財務_收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(財務_收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd") & "')
+                WHERE      (公帳控制表.審核日期 BETWEEN '" & Format(財務_收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(財務_收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd") & "')" & SQL2 & "
                 GROUP BY    會計科目.第一階, 會計科目.第二階, 會計科目.會計科目, LEFT(會計科目.編號, 7), 
                             LEFT(公帳控制表.審核日期, 7), 公帳流水帳.銀行, 公帳流水帳.匯率
                 ORDER BY    幣別, LEFT(公帳控制表.審核日期, 7), LEFT(會計科目.編號, 7)"
@@ -494,7 +494,7 @@ Module SQL_財務系統管理
                             Cast(公帳流水帳.支出 AS money) AS 支出, 公帳流水帳.備註 AS 票期, 公帳流水帳.匯率, 公帳流水帳.銀行 AS 幣別, 公帳流水帳.類別, 公帳流水帳.流水號
                 FROM        公帳流水帳 INNER JOIN
                             會計科目 ON 公帳流水帳.類別 = 會計科目.編號
-                WHERE      (公帳流水帳.支付單號 LIKE '" & SQL字串(財務_收支單一覽表.收支單號_tb.Text) & "')
+                WHERE      (公帳流水帳.支付單號 LIKE '" & SQL字串(財務_收支單一覽表.收支單號_tb.Text) & "')" & SQL2 & "
                 ORDER BY    公帳流水帳.項次"
         CmdSet_For_DGV()
     End Sub
@@ -1068,10 +1068,32 @@ Module SQL_財務系統管理
     Friend Sub SQL採購應負帳款_查詢明細() '待補: 畫面的工作補上
         Throw New NotImplementedException()
     End Sub
-    Friend Sub SQL_營運成本收支單一覽表_查詢清單3() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''查詢清單3 (查詢清單2 for the one day 申請日期_dtp, with the tax filter SQL2)
+    Friend Sub SQL_營運成本收支單一覽表_查詢清單3()
+        ConnOpen()
+        SQL1 = "SELECT      公帳控制表.審核日期 AS 日期, 會計科目.第一階 AS 主項, 會計科目.第二階 AS 子項, 
+                            會計科目.會計科目 AS 子細項, SUM(公帳流水帳.零用金) AS 零用金, SUM(公帳流水帳.支票數) 
+                            AS 支票, SUM(Cast(公帳流水帳.收入 AS money)) AS 現金, SUM(Cast(公帳流水帳.支出 AS money)) AS 支出, 公帳流水帳.銀行 AS 幣別, 公帳流水帳.匯率
+                FROM        公帳控制表 INNER JOIN
+                            公帳流水帳 ON 公帳控制表.支付單號 = 公帳流水帳.支付單號 INNER JOIN
+                            會計科目 ON 公帳流水帳.類別 = 會計科目.編號
+                WHERE      (公帳控制表.審核人 NOT LIKE '') AND (公帳控制表.審核人 NOT LIKE '作廢%') AND (公帳控制表.審核日期 = @day)" & SQL2 & "
+                GROUP BY    會計科目.第一階, 會計科目.第二階, 會計科目.會計科目, LEFT(會計科目.編號, 7), 
+                            公帳控制表.審核日期, 公帳流水帳.銀行, 公帳流水帳.匯率
+                ORDER BY    幣別, LEFT(會計科目.編號, 7)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@day", Format(財務_收支單一覽表.申請日期_dtp.Value, "yyyy/MM/dd"))
+        CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_營運成本收支單一覽表_查詢清單純日期() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''查詢清單純日期 (the days of the range that have approved vouchers)
+    Friend Sub SQL_營運成本收支單一覽表_查詢清單純日期()
+        ConnOpen()
+        SQL1 = "SELECT DISTINCT 審核日期 AS 日期 FROM 公帳控制表 
+                WHERE (審核人 NOT LIKE '') AND (審核人 NOT LIKE '作廢%') AND 審核日期 BETWEEN @start AND @end
+                ORDER BY 審核日期"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@start", Format(財務_收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd"))
+        cmd.Parameters.AddWithValue("@end", Format(財務_收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd"))
+        CmdSet_For_DGV()
     End Sub
 End Module

@@ -4,7 +4,7 @@ Imports YD_ERP_SYS.PUB_Module
 Partial Public Class 財務_收支單一覽表
     Inherits System.Windows.Forms.Form
 
-    Private Sub 明細_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 明細_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 明細_dgv.CellClick
         Dim rownum As Integer
 
         If e.RowIndex = -1 Then
@@ -40,7 +40,7 @@ Partial Public Class 財務_收支單一覽表
 
     End Sub
 
-    Private Sub 日期彙總_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 日期彙總_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 日期彙總_dgv.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
         End If
@@ -61,7 +61,7 @@ Partial Public Class 財務_收支單一覽表
 
     End Sub
 
-    Private Sub 單據彙總_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
+    Private Sub 單據彙總_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 單據彙總_dgv.RowPostPaint
         Dim blueBrush As New Pen(Color.Blue, 2)
         Dim redBrush As New Pen(Color.Red, 2)
         Dim greenBrush As New Pen(Color.Green, 2)
@@ -87,7 +87,7 @@ Partial Public Class 財務_收支單一覽表
         End If
     End Sub
 
-    Private Sub 財務彙總_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
+    Private Sub 財務彙總_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 財務彙總_dgv.RowPostPaint
         Dim blueBrush As New Pen(Color.Blue, 2)
         Dim redBrush As New Pen(Color.Red, 2)
         Dim greenBrush As New Pen(Color.Green, 2)
@@ -159,7 +159,7 @@ Partial Public Class 財務_收支單一覽表
     ''' The three tax boxes act as one choice: whichever is clicked is forced on and the other two
     ''' off.
     ''' </summary>
-    Private Sub 全部_ch_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 全部_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 全部_ch.Click
         全部_ch.Checked = True
         含稅_ch.Checked = False
         非稅_ch.Checked = False
@@ -170,7 +170,7 @@ Partial Public Class 財務_收支單一覽表
         彙總計算()
     End Sub
 
-    Private Sub 含稅_ch_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 含稅_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 含稅_ch.Click
         全部_ch.Checked = False
         含稅_ch.Checked = True
         非稅_ch.Checked = False
@@ -182,7 +182,7 @@ Partial Public Class 財務_收支單一覽表
         彙總計算()
     End Sub
 
-    Private Sub 非稅_ch_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 非稅_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 非稅_ch.Click
         全部_ch.Checked = False
         含稅_ch.Checked = False
         非稅_ch.Checked = True
@@ -194,7 +194,7 @@ Partial Public Class 財務_收支單一覽表
         彙總計算()
     End Sub
 
-    Private Sub 當日_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 當日_bt_Click(sender As Object, e As EventArgs) Handles 當日_bt.Click
         日期浮動_cb.Checked = False
         DTP = Format(Today, "yyyy/MM/dd")
         開始日期_dtp.Value = DTP
@@ -202,7 +202,7 @@ Partial Public Class 財務_收支單一覽表
 
     End Sub
 
-    Private Sub 當月_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 當月_bt_Click(sender As Object, e As EventArgs) Handles 當月_bt.Click
         日期浮動_cb.Checked = False
         ' "yyyy/MM/dd" is 10 characters, and the first 8 are "yyyy/MM/". Adding "01" gives day one
         ' of the current month.
@@ -231,7 +231,7 @@ Partial Public Class 財務_收支單一覽表
 
                 ' Rows whose 幣別 is neither 台幣現金 nor 人民幣現金 add nothing to any box.
                 If 財務彙總_dgv.Rows(i).Cells("幣別").Value = "台幣現金" Then
-                    台幣現金_tb.Text = Val(台幣現金_tb.Text) + 財務彙總_dgv.Rows(i).Cells("收入").Value
+                    台幣現金_tb.Text = Val(台幣現金_tb.Text) + 財務彙總_dgv.Rows(i).Cells("現金").Value
                     台幣支出_tb.Text = Val(台幣支出_tb.Text) + 財務彙總_dgv.Rows(i).Cells("支出").Value
                     台幣零用金_tb.Text = Val(台幣零用金_tb.Text) + 財務彙總_dgv.Rows(i).Cells("零用金").Value
 
@@ -241,7 +241,7 @@ Partial Public Class 財務_收支單一覽表
                     ' Renminbi rows whose 主項 is 上月結存 are left out of the renminbi totals.
                     ' Taiwan-dollar rows have no such check.
                     If 財務彙總_dgv.Rows(i).Cells("主項").Value <> "上月結存" Then
-                        人民幣現金_tb.Text = Val(人民幣現金_tb.Text) + 財務彙總_dgv.Rows(i).Cells("收入").Value
+                        人民幣現金_tb.Text = Val(人民幣現金_tb.Text) + 財務彙總_dgv.Rows(i).Cells("現金").Value
                         人民幣支出_tb.Text = Val(人民幣支出_tb.Text) + 財務彙總_dgv.Rows(i).Cells("支出").Value
 
                         人民幣零用金_tb.Text = Val(人民幣零用金_tb.Text) + 財務彙總_dgv.Rows(i).Cells("零用金").Value
@@ -268,7 +268,7 @@ Partial Public Class 財務_收支單一覽表
         End If
     End Sub
 
-    Private Sub 上個月_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 上個月_bt_Click(sender As Object, e As EventArgs) Handles 上個月_bt.Click
         日期浮動_cb.Checked = False
         ' Both branches do the same thing. Start and end are set to the shifted middle date, and
         ' 日期格式 runs afterwards.
@@ -287,7 +287,7 @@ Partial Public Class 財務_收支單一覽表
         日期格式()
     End Sub
 
-    Private Sub 下個月_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 下個月_bt_Click(sender As Object, e As EventArgs) Handles 下個月_bt.Click
         日期浮動_cb.Checked = False
         If 會計月_ch.Checked = True Then
             中間日期_dtp.Value = 中間日期_dtp.Value.AddMonths(1)
@@ -302,7 +302,7 @@ Partial Public Class 財務_收支單一覽表
         日期格式()
     End Sub
 
-    Private Sub 開始日期_dtp_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub 開始日期_dtp_ValueChanged(sender As Object, e As EventArgs) Handles 開始日期_dtp.ValueChanged
         ' In floating-date mode, a date change skips Set_清單 and refreshes only Set_清單1 and
         ' Set_清單2.
         If 日期浮動_cb.Checked = True Then
@@ -318,7 +318,7 @@ Partial Public Class 財務_收支單一覽表
 
     End Sub
 
-    Private Sub 結束日期_dtp_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub 結束日期_dtp_ValueChanged(sender As Object, e As EventArgs) Handles 結束日期_dtp.ValueChanged
         If 日期浮動_cb.Checked = True Then
             Set_清單1()
 
@@ -332,14 +332,14 @@ Partial Public Class 財務_收支單一覽表
         End If
     End Sub
 
-    Private Sub 會計月_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 會計月_CheckedChanged(sender As Object, e As EventArgs) Handles 會計月_ch.Click
         會計月_ch.Checked = True
         一般月_ch.Checked = False
 
         日期格式()
     End Sub
 
-    Private Sub 一般月_ch_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 一般月_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 一般月_ch.Click
         會計月_ch.Checked = False
         一般月_ch.Checked = True
 
@@ -349,7 +349,7 @@ Partial Public Class 財務_收支單一覽表
     ''' <summary>
     ''' Only the Taiwan-dollar boxes are zeroed here; the renminbi boxes keep their last values.
     ''' </summary>
-    Private Sub 明細_rb_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 明細_rb_CheckedChanged(sender As Object, e As EventArgs) Handles 明細_rb.Click
         明細_dgv.Visible = True
         財務彙總_天_dgv.Visible = False
         明細_rb.Checked = True
@@ -362,7 +362,7 @@ Partial Public Class 財務_收支單一覽表
         台幣支票_tb.Text = "0"
     End Sub
 
-    Private Sub 彙總_rb_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 彙總_rb_CheckedChanged(sender As Object, e As EventArgs) Handles 彙總_rb.Click
         明細_dgv.Visible = False
         財務彙總_天_dgv.Visible = True
         明細_rb.Checked = False
@@ -379,7 +379,7 @@ Partial Public Class 財務_收支單一覽表
         彙總計算()
     End Sub
 
-    Private Sub 圖片編碼_tb_TextChanged(sender As Object, e As EventArgs)
+    Private Sub 圖片編碼_tb_TextChanged(sender As Object, e As EventArgs) Handles 圖片編碼_tb.TextChanged
         SQL_財務系統管理.SQL_營運成本收支單一覽表_查詢簽名檔圖片()
 
         ' If several rows come back, the last image read is the one shown. If no row comes back,
@@ -402,7 +402,7 @@ Partial Public Class 財務_收支單一覽表
     ''' <summary>
     ''' The totals boxes are not recalculated here.
     ''' </summary>
-    Private Sub 彙總匯率_ch_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 彙總匯率_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 彙總匯率_ch.CheckedChanged
         Set_清單()
         Set_清單2()
     End Sub

@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class 財務_收支單一覽表
     Inherits System.Windows.Forms.Form
 
-    Private Sub 支付單列印成EXCEL_Click(sender As Object, e As EventArgs)
+    Private Sub 支付單列印成EXCEL_Click(sender As Object, e As EventArgs) Handles 支付單列印成EXCEL.Click
 
         xlApp = CreateObject("Excel.Application")
         xlBook = xlApp.Workbooks.Add()
@@ -37,7 +37,7 @@ Partial Public Class 財務_收支單一覽表
                 xlSheet.Cells(A + 3, 3) = 明細_dgv.Rows(A).Cells("用途").Value
                 xlSheet.Cells(A + 3, 4) = 明細_dgv.Rows(A).Cells("零用金").Value
                 xlSheet.Cells(A + 3, 5) = 明細_dgv.Rows(A).Cells("支票").Value
-                xlSheet.Cells(A + 3, 6) = 明細_dgv.Rows(A).Cells("收入").Value
+                xlSheet.Cells(A + 3, 6) = 明細_dgv.Rows(A).Cells("現金").Value
                 xlSheet.Cells(A + 3, 7) = 明細_dgv.Rows(A).Cells("支出").Value
                 xlSheet.Cells(A + 3, 9) = 明細_dgv.Rows(A).Cells("票期").Value
                 If A = 0 Then
@@ -94,7 +94,7 @@ Partial Public Class 財務_收支單一覽表
                 xlSheet.Cells(A + 3, 4) = 財務彙總_dgv.Rows(A).Cells("子細項").Value
                 xlSheet.Cells(A + 3, 5) = 財務彙總_dgv.Rows(A).Cells("零用金").Value
                 xlSheet.Cells(A + 3, 6) = 財務彙總_dgv.Rows(A).Cells("支票").Value
-                xlSheet.Cells(A + 3, 7) = 財務彙總_dgv.Rows(A).Cells("收入").Value
+                xlSheet.Cells(A + 3, 7) = 財務彙總_dgv.Rows(A).Cells("現金").Value
                 xlSheet.Cells(A + 3, 8) = 財務彙總_dgv.Rows(A).Cells("支出").Value
                 If A = 0 Then
                     xlSheet.Cells(A + 3, 9) = "=E3+G3-H3"
@@ -134,4 +134,55 @@ Partial Public Class 財務_收支單一覽表
     Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
         Return xlBook.Worksheets.Add()
     End Function
+
+    ''' <summary>
+    ''' Detail sheet: bold title and headings, wider 會計科目/用途 columns, amounts in D to H as #,##0
+    ''' down to the 合計 row N1 + 2.
+    ''' </summary>
+    Private Sub AA(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+        xlSheet.Range("A1:I2").Select()
+        myExcel.Selection.Font.Bold = True
+        xlSheet.Columns("B:B").Select()
+        myExcel.Selection.ColumnWidth = 18
+        xlSheet.Columns("C:C").Select()
+        myExcel.Selection.ColumnWidth = 30
+        xlSheet.Range("D3:H" & N1 + 2).Select()
+        myExcel.Selection.NumberFormatLocal = "#,##0"
+    End Sub
+
+    ''' <summary>
+    ''' Draws a thin grid on columns A to I from the headings (row 2) to the 合計 row N1 + 2, with
+    ''' medium outer edges. Both sheets use these columns.
+    ''' </summary>
+    Private Sub BB(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+        xlSheet.Range("A2:I" & N1 + 2).Select()
+        myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalDown).LineStyle = Excel.Constants.xlNone
+        myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalUp).LineStyle = Excel.Constants.xlNone
+        For Each 邊 In {Excel.XlBordersIndex.xlEdgeLeft, Excel.XlBordersIndex.xlEdgeTop, Excel.XlBordersIndex.xlEdgeBottom, Excel.XlBordersIndex.xlEdgeRight, Excel.XlBordersIndex.xlInsideVertical, Excel.XlBordersIndex.xlInsideHorizontal}
+            With myExcel.Selection.Borders(邊)
+                .LineStyle = Excel.XlLineStyle.xlContinuous
+                .ColorIndex = 0
+                .TintAndShade = 0
+                .Weight = If(邊 = Excel.XlBordersIndex.xlInsideVertical Or 邊 = Excel.XlBordersIndex.xlInsideHorizontal, Excel.XlBorderWeight.xlThin, Excel.XlBorderWeight.xlMedium)
+            End With
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Summary sheet: bold title and headings, wider 主項/子項/子細項 columns, amounts in E to I as
+    ''' #,##0, then the same grid as the detail sheet.
+    ''' </summary>
+    Private Sub CC(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+        xlSheet.Range("A1:I2").Select()
+        myExcel.Selection.Font.Bold = True
+        xlSheet.Columns("B:B").Select()
+        myExcel.Selection.ColumnWidth = 16
+        xlSheet.Columns("C:C").Select()
+        myExcel.Selection.ColumnWidth = 16
+        xlSheet.Columns("D:D").Select()
+        myExcel.Selection.ColumnWidth = 20
+        xlSheet.Range("E3:I" & N1 + 2).Select()
+        myExcel.Selection.NumberFormatLocal = "#,##0"
+        BB(myExcel, xlSheet)
+    End Sub
 End Class

@@ -26,7 +26,7 @@ Partial Public Class 財務_收支單一覽表
         conn.Close()
 
 
-        單據彙總_dgv.Columns(0).FillWeight = 100
+        日期彙總_dgv.Columns(0).FillWeight = 100
 
     End Sub
     Private Sub Set_清單1()
@@ -311,14 +311,14 @@ Partial Public Class 財務_收支單一覽表
         For i = 0 To 明細_dgv.Rows.Count - 1
             If 明細_dgv.Rows(i).Cells("幣別").Value = "台幣現金" Then
 
-                台幣現金_tb.Text = Val(台幣現金_tb.Text) + 明細_dgv.Rows(i).Cells("收入").Value
+                台幣現金_tb.Text = Val(台幣現金_tb.Text) + 明細_dgv.Rows(i).Cells("現金").Value
                 台幣支出_tb.Text = Val(台幣支出_tb.Text) + 明細_dgv.Rows(i).Cells("支出").Value
                 台幣零用金_tb.Text = Val(台幣零用金_tb.Text) + 明細_dgv.Rows(i).Cells("零用金").Value
                 台幣支票_tb.Text = Val(台幣支票_tb.Text) + 明細_dgv.Rows(i).Cells("支票").Value
             End If
             If 明細_dgv.Rows(i).Cells("幣別").Value = "人民幣現金" Then
 
-                人民幣現金_tb.Text = Val(人民幣現金_tb.Text) + 明細_dgv.Rows(i).Cells("收入").Value
+                人民幣現金_tb.Text = Val(人民幣現金_tb.Text) + 明細_dgv.Rows(i).Cells("現金").Value
                 人民幣支出_tb.Text = Val(人民幣支出_tb.Text) + 明細_dgv.Rows(i).Cells("支出").Value
                 人民幣零用金_tb.Text = Val(人民幣零用金_tb.Text) + 明細_dgv.Rows(i).Cells("零用金").Value
                 人民幣支票_tb.Text = Val(人民幣支票_tb.Text) + 明細_dgv.Rows(i).Cells("支票").Value
@@ -372,7 +372,7 @@ Partial Public Class 財務_收支單一覽表
             結束日期_dtp.Value = 結束日期_dtp.Value.AddDays(-1)
         End If
     End Sub
-    Private Sub 營運成本收支單一覽表_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 財務_收支單一覽表_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The form opens inside the main MDI window, whose status label shows the selection
         ' totals.
         Me.MdiParent = YD_ERP_SYS
@@ -389,7 +389,7 @@ Partial Public Class 財務_收支單一覽表
         財務彙總_天_dgv.Visible = False
     End Sub
 
-    Private Sub 財務彙總_dgv_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub 財務彙總_dgv_MouseUp(sender As Object, e As MouseEventArgs) Handles 財務彙總_dgv.MouseUp
         Dim Total As Double
         ' 已超出 is cleared when exactly one cell is selected and set when none are. While it is set,
         ' the total shows 0 until a single-cell selection clears it again.
@@ -421,7 +421,7 @@ Partial Public Class 財務_收支單一覽表
 
     End Sub
 
-    Private Sub 明細_dgv_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub 明細_dgv_MouseUp(sender As Object, e As MouseEventArgs) Handles 明細_dgv.MouseUp
         Dim Total As Double
         If 明細_dgv.SelectedCells.Count = 1 Then
             已超出 = False
@@ -450,7 +450,7 @@ Partial Public Class 財務_收支單一覽表
     End Sub
 
 
-    Private Sub 單據彙總_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 單據彙總_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 單據彙總_dgv.CellClick
         ' A click on the header row gives RowIndex −1 and has no data row to read.
         If e.RowIndex = -1 Then
             Exit Sub

@@ -163,4 +163,38 @@ Public Class 財務_收支單一覽表Tests
                Assert.Equal("合計 : 1,500", MyProject.Forms.YD_ERP_SYS.合計_TSSL.Text)
            End Sub)
     End Sub
+    <Fact>
+    Public Sub 列印成EXCEL_writes_the_detail_and_the_summary_sheets()
+        執行(Sub()
+               科目("6101006", "交通")
+               開立收支單("OE-20311105-001", "2031/11/05", {"6101006", "台幣現金", "900", "250", "100"}, {"6101006", "台幣現金", "0", "150", "0"})
+               Dim 表 = CType(開啟("財務_收支單一覽表"), 財務_收支單一覽表)
+               表.明細_rb.PerformClick()
+               點(表.一般月_ch, "OnClick", EventArgs.Empty)
+               點(表.全部_ch, "OnClick", EventArgs.Empty)
+               表.中間日期_dtp.Value = #2031/12/15#
+               表.上個月_bt.PerformClick()
+               點(表.單據彙總_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+               表.支付單列印成EXCEL.PerformClick()
+               Dim 頁 = 工作表(表)
+               Assert.Equal("晨光商行-營運費用收支明細表", 頁.Range("C1").Value)
+               Assert.Equal({"交通", "用途0", 100.0, 0.0, 900.0, 250.0, 750.0}, {"B3", "C3", "D3", "E3", "F3", "G3", "H3"}.Select(Function(格) 頁.Range(格).Value))
+               Assert.Equal(600.0, 頁.Range("H4").Value) '750 - 150
+               Assert.Equal("合計", 頁.Range("A6").Value)
+               Assert.Equal(400.0, 頁.Range("G6").Value)
+               Assert.Contains("列印完成。", 訊息)
+               表.彙總_rb.PerformClick()
+               表.支付單列印成EXCEL.PerformClick()
+               頁 = 工作表(表)
+               Assert.Equal("晨光商行-營運費用收支彙總簡表 - 2031/11/01 到 2031/11/30", 頁.Range("C1").Value)
+               Assert.Equal({"營業費用", "管理費用", "交通", 100.0, 900.0, 400.0}, {"B3", "C3", "D3", "E3", "G3", "H3"}.Select(Function(格) 頁.Range(格).Value))
+               Assert.Equal("合計", 頁.Range("A5").Value)
+               表.明細_rb.PerformClick()
+           End Sub)
+    End Sub
+
+    ' The sheet the export wrote, read back through the Excel stand-in.
+    Friend Shared Function 工作表(表 As Form) As Object
+        Return 表.GetType().GetField("xlSheet", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(表)
+    End Function
 End Class

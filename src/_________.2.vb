@@ -53,6 +53,7 @@ Partial Public Class 財務_收支單一覽表
         Set_費用清單()
         Set_清單3()
         Set_清單2()
+        彙總計算()
         ' After the refresh, the first voucher's image code is loaded. An empty grid leaves the
         ' previous code in place.
         If 單據彙總_dgv.Rows.Count > 0 Then

@@ -279,7 +279,7 @@ Partial Class 業績獎金彙總表
         Me.獎金彙總_dgv.RowHeadersWidth = 20
         Me.獎金彙總_dgv.Location = New System.Drawing.Point(8, 72)
         Me.獎金彙總_dgv.Name = "獎金彙總_dgv"
-        Me.獎金彙總_dgv.Size = New System.Drawing.Size(1248, 681)
+        Me.獎金彙總_dgv.Size = New System.Drawing.Size(1084, 620)
         '
         '獎金明細表_dgv
         '
@@ -294,7 +294,7 @@ Partial Class 業績獎金彙總表
         Me.獎金明細表_dgv.Visible = False
         Me.獎金明細表_dgv.Location = New System.Drawing.Point(8, 72)
         Me.獎金明細表_dgv.Name = "獎金明細表_dgv"
-        Me.獎金明細表_dgv.Size = New System.Drawing.Size(1248, 681)
+        Me.獎金明細表_dgv.Size = New System.Drawing.Size(1084, 620)
         '
         '過度表_dgv
         '
@@ -399,7 +399,7 @@ Partial Class 業績獎金彙總表
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(1264, 761)
+        Me.ClientSize = New System.Drawing.Size(1100, 700)
         Me.Controls.Add(Me.備註運費_dgv)
         Me.Controls.Add(Me.料號一_dgv)
         Me.Controls.Add(Me.外車車資_dgv)

@@ -114,25 +114,25 @@ Partial Class 財務_收支單一覽表
         '
         '當日_bt
         '
-        Me.當日_bt.Location = New System.Drawing.Point(256, 7)
+        Me.當日_bt.Location = New System.Drawing.Point(254, 7)
         Me.當日_bt.Name = "當日_bt"
-        Me.當日_bt.Size = New System.Drawing.Size(56, 26)
+        Me.當日_bt.Size = New System.Drawing.Size(50, 26)
         Me.當日_bt.Text = "當日"
         Me.當日_bt.UseVisualStyleBackColor = True
         '
         '當月_bt
         '
-        Me.當月_bt.Location = New System.Drawing.Point(316, 7)
+        Me.當月_bt.Location = New System.Drawing.Point(306, 7)
         Me.當月_bt.Name = "當月_bt"
-        Me.當月_bt.Size = New System.Drawing.Size(56, 26)
+        Me.當月_bt.Size = New System.Drawing.Size(50, 26)
         Me.當月_bt.Text = "當月"
         Me.當月_bt.UseVisualStyleBackColor = True
         '
         '上個月_bt
         '
-        Me.上個月_bt.Location = New System.Drawing.Point(376, 7)
+        Me.上個月_bt.Location = New System.Drawing.Point(358, 7)
         Me.上個月_bt.Name = "上個月_bt"
-        Me.上個月_bt.Size = New System.Drawing.Size(64, 26)
+        Me.上個月_bt.Size = New System.Drawing.Size(60, 26)
         Me.上個月_bt.Text = "上個月"
         Me.上個月_bt.UseVisualStyleBackColor = True
         '
@@ -140,23 +140,23 @@ Partial Class 財務_收支單一覽表
         '
         Me.中間日期_dtp.CustomFormat = "yyyy/MM/dd"
         Me.中間日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.中間日期_dtp.Location = New System.Drawing.Point(444, 8)
+        Me.中間日期_dtp.Location = New System.Drawing.Point(420, 8)
         Me.中間日期_dtp.Name = "中間日期_dtp"
-        Me.中間日期_dtp.Size = New System.Drawing.Size(110, 24)
+        Me.中間日期_dtp.Size = New System.Drawing.Size(104, 24)
         '
         '下個月_bt
         '
-        Me.下個月_bt.Location = New System.Drawing.Point(558, 7)
+        Me.下個月_bt.Location = New System.Drawing.Point(526, 7)
         Me.下個月_bt.Name = "下個月_bt"
-        Me.下個月_bt.Size = New System.Drawing.Size(64, 26)
+        Me.下個月_bt.Size = New System.Drawing.Size(60, 26)
         Me.下個月_bt.Text = "下個月"
         Me.下個月_bt.UseVisualStyleBackColor = True
         '
         '會計月_ch
         '
-        Me.會計月_ch.Location = New System.Drawing.Point(632, 8)
+        Me.會計月_ch.Location = New System.Drawing.Point(592, 8)
         Me.會計月_ch.Name = "會計月_ch"
-        Me.會計月_ch.Size = New System.Drawing.Size(70, 24)
+        Me.會計月_ch.Size = New System.Drawing.Size(66, 24)
         Me.會計月_ch.Text = "會計月"
         Me.會計月_ch.UseVisualStyleBackColor = True
         '
@@ -164,34 +164,34 @@ Partial Class 財務_收支單一覽表
         '
         Me.一般月_ch.Checked = True
         Me.一般月_ch.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.一般月_ch.Location = New System.Drawing.Point(704, 8)
+        Me.一般月_ch.Location = New System.Drawing.Point(660, 8)
         Me.一般月_ch.Name = "一般月_ch"
-        Me.一般月_ch.Size = New System.Drawing.Size(70, 24)
+        Me.一般月_ch.Size = New System.Drawing.Size(66, 24)
         Me.一般月_ch.Text = "一般月"
         Me.一般月_ch.UseVisualStyleBackColor = True
         '
         '日期浮動_cb
         '
-        Me.日期浮動_cb.Location = New System.Drawing.Point(778, 8)
+        Me.日期浮動_cb.Location = New System.Drawing.Point(728, 8)
         Me.日期浮動_cb.Name = "日期浮動_cb"
-        Me.日期浮動_cb.Size = New System.Drawing.Size(84, 24)
+        Me.日期浮動_cb.Size = New System.Drawing.Size(80, 24)
         Me.日期浮動_cb.Text = "日期浮動"
         Me.日期浮動_cb.UseVisualStyleBackColor = True
         '
         '明細_rb
         '
         Me.明細_rb.Checked = True
-        Me.明細_rb.Location = New System.Drawing.Point(870, 8)
+        Me.明細_rb.Location = New System.Drawing.Point(812, 8)
         Me.明細_rb.Name = "明細_rb"
-        Me.明細_rb.Size = New System.Drawing.Size(60, 24)
+        Me.明細_rb.Size = New System.Drawing.Size(54, 24)
         Me.明細_rb.Text = "明細"
         Me.明細_rb.UseVisualStyleBackColor = True
         '
         '彙總_rb
         '
-        Me.彙總_rb.Location = New System.Drawing.Point(932, 8)
+        Me.彙總_rb.Location = New System.Drawing.Point(868, 8)
         Me.彙總_rb.Name = "彙總_rb"
-        Me.彙總_rb.Size = New System.Drawing.Size(60, 24)
+        Me.彙總_rb.Size = New System.Drawing.Size(54, 24)
         Me.彙總_rb.Text = "彙總"
         Me.彙總_rb.UseVisualStyleBackColor = True
         '
@@ -199,25 +199,25 @@ Partial Class 財務_收支單一覽表
         '
         Me.全部_ch.Checked = True
         Me.全部_ch.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.全部_ch.Location = New System.Drawing.Point(1002, 8)
+        Me.全部_ch.Location = New System.Drawing.Point(928, 8)
         Me.全部_ch.Name = "全部_ch"
-        Me.全部_ch.Size = New System.Drawing.Size(58, 24)
+        Me.全部_ch.Size = New System.Drawing.Size(54, 24)
         Me.全部_ch.Text = "全部"
         Me.全部_ch.UseVisualStyleBackColor = True
         '
         '含稅_ch
         '
-        Me.含稅_ch.Location = New System.Drawing.Point(1062, 8)
+        Me.含稅_ch.Location = New System.Drawing.Point(984, 8)
         Me.含稅_ch.Name = "含稅_ch"
-        Me.含稅_ch.Size = New System.Drawing.Size(58, 24)
+        Me.含稅_ch.Size = New System.Drawing.Size(54, 24)
         Me.含稅_ch.Text = "含稅"
         Me.含稅_ch.UseVisualStyleBackColor = True
         '
         '非稅_ch
         '
-        Me.非稅_ch.Location = New System.Drawing.Point(1122, 8)
+        Me.非稅_ch.Location = New System.Drawing.Point(1040, 8)
         Me.非稅_ch.Name = "非稅_ch"
-        Me.非稅_ch.Size = New System.Drawing.Size(58, 24)
+        Me.非稅_ch.Size = New System.Drawing.Size(54, 24)
         Me.非稅_ch.Text = "非稅"
         Me.非稅_ch.UseVisualStyleBackColor = True
         '
@@ -225,16 +225,16 @@ Partial Class 財務_收支單一覽表
         '
         Me.彙總匯率_ch.Location = New System.Drawing.Point(8, 40)
         Me.彙總匯率_ch.Name = "彙總匯率_ch"
-        Me.彙總匯率_ch.Size = New System.Drawing.Size(110, 24)
+        Me.彙總匯率_ch.Size = New System.Drawing.Size(104, 24)
         Me.彙總匯率_ch.Text = "顯示幣別匯率"
         Me.彙總匯率_ch.UseVisualStyleBackColor = True
         '
         '字體大小調整_lb
         '
         Me.字體大小調整_lb.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.字體大小調整_lb.Location = New System.Drawing.Point(120, 40)
+        Me.字體大小調整_lb.Location = New System.Drawing.Point(114, 40)
         Me.字體大小調整_lb.Name = "字體大小調整_lb"
-        Me.字體大小調整_lb.Size = New System.Drawing.Size(64, 24)
+        Me.字體大小調整_lb.Size = New System.Drawing.Size(60, 24)
         Me.字體大小調整_lb.Text = "字體大小"
         '
         '字體_NUD
@@ -243,23 +243,23 @@ Partial Class 財務_收支單一覽表
         Me.字體_NUD.Increment = New Decimal(New Integer() {5, 0, 0, 65536})
         Me.字體_NUD.Maximum = New Decimal(New Integer() {20, 0, 0, 0})
         Me.字體_NUD.Minimum = New Decimal(New Integer() {6, 0, 0, 0})
-        Me.字體_NUD.Location = New System.Drawing.Point(186, 40)
+        Me.字體_NUD.Location = New System.Drawing.Point(176, 40)
         Me.字體_NUD.Name = "字體_NUD"
-        Me.字體_NUD.Size = New System.Drawing.Size(56, 24)
+        Me.字體_NUD.Size = New System.Drawing.Size(50, 24)
         Me.字體_NUD.Value = New Decimal(New Integer() {9, 0, 0, 0})
         '
         '支付單列印成EXCEL
         '
-        Me.支付單列印成EXCEL.Location = New System.Drawing.Point(250, 39)
+        Me.支付單列印成EXCEL.Location = New System.Drawing.Point(232, 39)
         Me.支付單列印成EXCEL.Name = "支付單列印成EXCEL"
-        Me.支付單列印成EXCEL.Size = New System.Drawing.Size(110, 26)
+        Me.支付單列印成EXCEL.Size = New System.Drawing.Size(104, 26)
         Me.支付單列印成EXCEL.Text = "列印成EXCEL"
         Me.支付單列印成EXCEL.UseVisualStyleBackColor = True
         '
         'Label1
         '
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label1.Location = New System.Drawing.Point(370, 40)
+        Me.Label1.Location = New System.Drawing.Point(340, 40)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(64, 24)
         Me.Label1.Text = "收支單號"
@@ -267,45 +267,45 @@ Partial Class 財務_收支單一覽表
         '收支單號_tb
         '
         Me.收支單號_tb.ReadOnly = True
-        Me.收支單號_tb.Location = New System.Drawing.Point(436, 40)
+        Me.收支單號_tb.Location = New System.Drawing.Point(406, 40)
         Me.收支單號_tb.Name = "收支單號_tb"
-        Me.收支單號_tb.Size = New System.Drawing.Size(150, 24)
+        Me.收支單號_tb.Size = New System.Drawing.Size(140, 24)
         '
         'Label3
         '
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label3.Location = New System.Drawing.Point(590, 40)
+        Me.Label3.Location = New System.Drawing.Point(548, 40)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(56, 24)
+        Me.Label3.Size = New System.Drawing.Size(52, 24)
         Me.Label3.Text = "申請人"
         '
         '申請人_tb
         '
         Me.申請人_tb.ReadOnly = True
-        Me.申請人_tb.Location = New System.Drawing.Point(648, 40)
+        Me.申請人_tb.Location = New System.Drawing.Point(602, 40)
         Me.申請人_tb.Name = "申請人_tb"
-        Me.申請人_tb.Size = New System.Drawing.Size(96, 24)
+        Me.申請人_tb.Size = New System.Drawing.Size(90, 24)
         '
         'Label5
         '
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label5.Location = New System.Drawing.Point(748, 40)
+        Me.Label5.Location = New System.Drawing.Point(694, 40)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(64, 24)
+        Me.Label5.Size = New System.Drawing.Size(62, 24)
         Me.Label5.Text = "申請日期"
         '
         '申請日期_dtp
         '
         Me.申請日期_dtp.CustomFormat = "yyyy/MM/dd"
         Me.申請日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.申請日期_dtp.Location = New System.Drawing.Point(814, 40)
+        Me.申請日期_dtp.Location = New System.Drawing.Point(758, 40)
         Me.申請日期_dtp.Name = "申請日期_dtp"
-        Me.申請日期_dtp.Size = New System.Drawing.Size(110, 24)
+        Me.申請日期_dtp.Size = New System.Drawing.Size(106, 24)
         '
         'Label19
         '
         Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label19.Location = New System.Drawing.Point(370, 70)
+        Me.Label19.Location = New System.Drawing.Point(340, 70)
         Me.Label19.Name = "Label19"
         Me.Label19.Size = New System.Drawing.Size(64, 24)
         Me.Label19.Text = "驗證碼"
@@ -313,64 +313,64 @@ Partial Class 財務_收支單一覽表
         '驗證碼_tb
         '
         Me.驗證碼_tb.ReadOnly = True
-        Me.驗證碼_tb.Location = New System.Drawing.Point(436, 70)
+        Me.驗證碼_tb.Location = New System.Drawing.Point(406, 70)
         Me.驗證碼_tb.Name = "驗證碼_tb"
-        Me.驗證碼_tb.Size = New System.Drawing.Size(150, 24)
+        Me.驗證碼_tb.Size = New System.Drawing.Size(140, 24)
         '
         'Label7
         '
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label7.Location = New System.Drawing.Point(590, 70)
+        Me.Label7.Location = New System.Drawing.Point(548, 70)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(56, 24)
+        Me.Label7.Size = New System.Drawing.Size(52, 24)
         Me.Label7.Text = "審核人"
         '
         '審核人_tb
         '
         Me.審核人_tb.ReadOnly = True
-        Me.審核人_tb.Location = New System.Drawing.Point(648, 70)
+        Me.審核人_tb.Location = New System.Drawing.Point(602, 70)
         Me.審核人_tb.Name = "審核人_tb"
-        Me.審核人_tb.Size = New System.Drawing.Size(96, 24)
+        Me.審核人_tb.Size = New System.Drawing.Size(90, 24)
         '
         'Label8
         '
         Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label8.Location = New System.Drawing.Point(748, 70)
+        Me.Label8.Location = New System.Drawing.Point(694, 70)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(64, 24)
+        Me.Label8.Size = New System.Drawing.Size(62, 24)
         Me.Label8.Text = "審核日期"
         '
         '審核日期_dtp
         '
         Me.審核日期_dtp.CustomFormat = "yyyy/MM/dd"
         Me.審核日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.審核日期_dtp.Location = New System.Drawing.Point(814, 70)
+        Me.審核日期_dtp.Location = New System.Drawing.Point(758, 70)
         Me.審核日期_dtp.Name = "審核日期_dtp"
-        Me.審核日期_dtp.Size = New System.Drawing.Size(110, 24)
+        Me.審核日期_dtp.Size = New System.Drawing.Size(106, 24)
         '
         'Label20
         '
         Me.Label20.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label20.Location = New System.Drawing.Point(930, 70)
+        Me.Label20.Location = New System.Drawing.Point(8, 70)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(64, 24)
+        Me.Label20.Size = New System.Drawing.Size(66, 24)
         Me.Label20.Text = "圖片編碼"
         '
         '圖片編碼_tb
         '
         Me.圖片編碼_tb.ReadOnly = True
-        Me.圖片編碼_tb.Location = New System.Drawing.Point(996, 70)
+        Me.圖片編碼_tb.Location = New System.Drawing.Point(76, 70)
         Me.圖片編碼_tb.Name = "圖片編碼_tb"
-        Me.圖片編碼_tb.Size = New System.Drawing.Size(80, 24)
+        Me.圖片編碼_tb.Size = New System.Drawing.Size(100, 24)
         '
         '簽名圖_pb
         '
         Me.簽名圖_pb.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.簽名圖_pb.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.簽名圖_pb.TabStop = False
-        Me.簽名圖_pb.Location = New System.Drawing.Point(1090, 38)
+        Me.簽名圖_pb.Location = New System.Drawing.Point(872, 38)
         Me.簽名圖_pb.Name = "簽名圖_pb"
-        Me.簽名圖_pb.Size = New System.Drawing.Size(166, 86)
+        Me.簽名圖_pb.Size = New System.Drawing.Size(220, 86)
         '
         'Label14
         '
@@ -554,7 +554,7 @@ Partial Class 財務_收支單一覽表
         Me.日期彙總_dgv.RowHeadersWidth = 20
         Me.日期彙總_dgv.Location = New System.Drawing.Point(8, 164)
         Me.日期彙總_dgv.Name = "日期彙總_dgv"
-        Me.日期彙總_dgv.Size = New System.Drawing.Size(120, 589)
+        Me.日期彙總_dgv.Size = New System.Drawing.Size(100, 528)
         '
         '單據彙總_dgv
         '
@@ -566,9 +566,9 @@ Partial Class 財務_收支單一覽表
         Me.單據彙總_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.單據彙總_dgv.ReadOnly = True
         Me.單據彙總_dgv.RowHeadersWidth = 20
-        Me.單據彙總_dgv.Location = New System.Drawing.Point(132, 164)
+        Me.單據彙總_dgv.Location = New System.Drawing.Point(112, 164)
         Me.單據彙總_dgv.Name = "單據彙總_dgv"
-        Me.單據彙總_dgv.Size = New System.Drawing.Size(400, 589)
+        Me.單據彙總_dgv.Size = New System.Drawing.Size(340, 528)
         '
         '明細_dgv
         '
@@ -580,9 +580,9 @@ Partial Class 財務_收支單一覽表
         Me.明細_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.明細_dgv.ReadOnly = True
         Me.明細_dgv.RowHeadersWidth = 20
-        Me.明細_dgv.Location = New System.Drawing.Point(536, 164)
+        Me.明細_dgv.Location = New System.Drawing.Point(456, 164)
         Me.明細_dgv.Name = "明細_dgv"
-        Me.明細_dgv.Size = New System.Drawing.Size(720, 300)
+        Me.明細_dgv.Size = New System.Drawing.Size(636, 270)
         '
         '財務彙總_天_dgv
         '
@@ -594,9 +594,10 @@ Partial Class 財務_收支單一覽表
         Me.財務彙總_天_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.財務彙總_天_dgv.ReadOnly = True
         Me.財務彙總_天_dgv.RowHeadersWidth = 20
-        Me.財務彙總_天_dgv.Location = New System.Drawing.Point(536, 164)
+        Me.財務彙總_天_dgv.Visible = False
+        Me.財務彙總_天_dgv.Location = New System.Drawing.Point(456, 164)
         Me.財務彙總_天_dgv.Name = "財務彙總_天_dgv"
-        Me.財務彙總_天_dgv.Size = New System.Drawing.Size(720, 300)
+        Me.財務彙總_天_dgv.Size = New System.Drawing.Size(636, 270)
         '
         '財務彙總_dgv
         '
@@ -608,16 +609,16 @@ Partial Class 財務_收支單一覽表
         Me.財務彙總_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.財務彙總_dgv.ReadOnly = True
         Me.財務彙總_dgv.RowHeadersWidth = 20
-        Me.財務彙總_dgv.Location = New System.Drawing.Point(536, 468)
+        Me.財務彙總_dgv.Location = New System.Drawing.Point(456, 438)
         Me.財務彙總_dgv.Name = "財務彙總_dgv"
-        Me.財務彙總_dgv.Size = New System.Drawing.Size(720, 285)
+        Me.財務彙總_dgv.Size = New System.Drawing.Size(636, 254)
         '
         '財務_收支單一覽表
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(1264, 761)
+        Me.ClientSize = New System.Drawing.Size(1100, 700)
         Me.Controls.Add(Me.財務彙總_dgv)
         Me.Controls.Add(Me.財務彙總_天_dgv)
         Me.Controls.Add(Me.明細_dgv)

@@ -45,6 +45,8 @@ Public Class 財務_收支單一覽表Tests
 
     Friend Shared Function 開啟(名稱 As String) As Form
         MyProject.Forms.YD_ERP_SYS.Show()
+        '在 Mono 上, Load 中設定 MdiParent 時若已有其他 MDI 子表單開著會卡住 (重建視窗等不到 MapNotify): 先設好同一個父表單
+        CType(CallByName(MyProject.Forms, 名稱, CallType.Get), Form).MdiParent = MyProject.Forms.YD_ERP_SYS
         MyProject.Forms.YD_ERP_SYS.選單_ms.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(區) 區.DropDownItems.Cast(Of ToolStripItem)).First(Function(項) 項.Text = 名稱).PerformClick()
         Return CType(CallByName(MyProject.Forms, 名稱, CallType.Get), Form)
     End Function
@@ -130,6 +132,7 @@ Public Class 財務_收支單一覽表Tests
                點(表.日期彙總_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, 1)) '2031/07/09
                Assert.Equal(50D, 支出(表.財務彙總_天_dgv)("水電"))
                Assert.Equal(1, 表.財務彙總_天_dgv.Rows.Count)
+               Assert.Equal("1,150", 表.台幣支出_tb.Text) 'the range's totals stay after a day is chosen
                Assert.False(表.財務彙總_dgv.Columns("幣別").Visible)
                表.彙總匯率_ch.Checked = True
                Assert.True(表.財務彙總_dgv.Columns("幣別").Visible)

@@ -75,6 +75,10 @@ Public Class 財務_收支單一覽表Tests
                點(表.會計月_ch, "OnClick", EventArgs.Empty) '26th of February to 25th of March
                Assert.Equal(#2031/02/26#, 表.開始日期_dtp.Value.Date)
                Assert.Equal(3, 表.單據彙總_dgv.Rows.Count)
+               表.當日_bt.PerformClick()
+               Assert.Equal({Today, Today}, {表.開始日期_dtp.Value.Date, 表.結束日期_dtp.Value.Date})
+               表.當月_bt.PerformClick()
+               Assert.Equal({New Date(Today.Year, Today.Month, 1), Today}, {表.開始日期_dtp.Value.Date, 表.結束日期_dtp.Value.Date})
                點(表.一般月_ch, "OnClick", EventArgs.Empty)
                表.下個月_bt.PerformClick() 'April 2031: nothing approved
                Assert.Equal(0, 表.單據彙總_dgv.Rows.Count)

@@ -11,21 +11,20 @@ Public Class 匯出EXCELTests
         執行(Sub()
                Dim 號 = 新號()
                下SQL("DELETE FROM 薪資轉帳表 WHERE 結算日期 LIKE N'2029/1%'")
-               For Each 列 In {"N'X1', N'2029/11/25', 1, N'0001', N'A1', 1000, 30000, NULL, 31000, N'甲', N'帳號匯款'",
-                               "N'X0', N'2029/11/25', NULL, NULL, NULL, NULL, NULL, 5000, NULL, N'丙', N'領現'",
-                               "N'X3', N'2029/12/25', 1, N'0001', N'A1', 2000, 30000, NULL, 32000, N'甲', N'帳號匯款'",
-                               "N'X4', N'2029/12/25', 2, N'0002', N'B2', 0, 28000, NULL, 28000, N'乙', N'帳號匯款'"}
+               For Each 列 In {"N'M000000901', N'2029/11/25', 1, N'0001', N'A1', 1000, 30000, NULL, 31000, N'甲', N'帳號匯款'",
+                               "N'M000000900', N'2029/11/25', NULL, NULL, NULL, NULL, NULL, 5000, NULL, N'丙', N'領現'",
+                               "N'M000000903', N'2029/12/25', 1, N'0001', N'A1', 2000, 30000, NULL, 32000, N'甲', N'帳號匯款'",
+                               "N'M000000904', N'2029/12/25', 2, N'0002', N'B2', 0, 28000, NULL, 28000, N'乙', N'帳號匯款'"}
                    下SQL("INSERT INTO 薪資轉帳表 (流水號, 結算日期, 編號, 帳號, 身份證字號, 獎金, 薪資, 領現, 薪資合計, 姓名, 給付方式) VALUES (" & 列 & ")")
                Next
-               Dim 畫面 = MyProject.Forms.匯出EXCEL
-               畫面.Show()
+               管理員登入()
+               Dim 畫面 = CType(從選單開啟("匯出EXCEL"), 匯出EXCEL)
                選月份(畫面, "2030", "1", "2029", "12")
                畫面.匯出EXCEL_bt.PerformClick()
                Assert.Equal("選擇範圍年分順序顛倒，請從新選擇", 訊息.Last())
                畫面.Close()
 
-               畫面 = MyProject.Forms.匯出EXCEL
-               畫面.Show()
+               畫面 = CType(從選單開啟("匯出EXCEL"), 匯出EXCEL)
                選月份(畫面, "2029", "11", "2029", "12")
                畫面.薪轉Ex存檔名_tb.Text = 號
                畫面.匯出EXCEL_bt.PerformClick()

@@ -3,9 +3,8 @@ Imports YD_ERP_SYS.My
 Public Class 系統編碼規則Tests
     Private Function 表() As 系統編碼規則
         管理員登入()
-        Dim 畫面 = MyProject.Forms.系統編碼規則
-        If Not 畫面.Visible Then 畫面.MdiParent = MyProject.Forms.YD_ERP_SYS : 畫面.Show()
-        Return 畫面
+        If MyProject.Forms.系統編碼規則.Visible Then Return MyProject.Forms.系統編碼規則
+        Return CType(從選單開啟("系統編碼規則"), 系統編碼規則)
     End Function
 
     <Fact>

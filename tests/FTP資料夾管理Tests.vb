@@ -22,6 +22,7 @@ Public Class FTP資料夾管理Tests
                表.刪除_bt.PerformClick()
                Assert.Equal(0, CInt(取值("SELECT COUNT(*) FROM FTP資料夾管理 WHERE 資料夾名稱 = N'" & 名 & "'")))
                Assert.Equal({"確定要刪除該筆資料?", "確定要刪除該筆資料?"}, 訊息.ToArray())
+               表.Close()
            End Sub)
     End Sub
 End Class

@@ -46,6 +46,7 @@ Public Class 匯出EXCELTests
                    Assert.Equal("共計:", 十一月.Cell(7, 3).GetString())
                End Using
                IO.File.Delete(檔)
+               畫面.Close()
            End Sub)
     End Sub
 End Class

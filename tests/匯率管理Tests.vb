@@ -34,6 +34,7 @@ Public Class 匯率管理Tests
                Assert.Equal(4.9, CDbl(取值("SELECT 中心匯率 FROM 歷史匯率表 WHERE 年 = N'2089' AND 月 = N'02'")))
                Assert.Equal(4.5, CDbl(取值("SELECT 匯率 FROM 匯率表 WHERE 對應 = N'人民幣兌台幣'")))
                Assert.Equal(1, CInt(取值("SELECT COUNT(*) FROM 歷史匯率表 WHERE 年 = N'2089' AND 月 = N'01' AND 美金匯率 = 11")))
+               表.Close()
            End Sub)
     End Sub
 End Class

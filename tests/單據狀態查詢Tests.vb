@@ -21,6 +21,7 @@ Public Class 單據狀態查詢Tests
                Assert.Equal(1, 畫面.銷售明細_dgv.Rows.Count)
                Assert.Equal("供" & 號, 找列(畫面.採購清單_dgv, "資料流水號", "B" & 號).Cells("供應商").Value)
                Assert.Equal("盤盈", 找列(畫面.明細表_dgv, "執行號", "E" & 號).Cells("倉儲狀態").Value)
+               畫面.Close()
            End Sub)
     End Sub
 End Class

@@ -23,6 +23,7 @@ Public Class 業務單號修改功能Tests
                    Assert.Equal({0, 1}, {CInt(取值("SELECT COUNT(*) FROM " & 表 & " = N'" & 單號 & "'")), CInt(取值("SELECT COUNT(*) FROM " & 表 & " = N'" & 新單號 & "'"))})
                Next
                找列(畫面.銷售單據_dgv, "單號", 新單號)
+               畫面.Close()
            End Sub)
     End Sub
 End Class

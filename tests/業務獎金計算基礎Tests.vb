@@ -33,6 +33,7 @@ Public Class 業務獎金計算基礎Tests
                Assert.Equal("刪除完成!!!", 訊息.Last())
                Assert.Null(取值("SELECT 獎金計算 FROM 業績機算基礎 WHERE 獎金計算 = N'" & 基礎 & "'"))
                Assert.DoesNotContain(基礎, 畫面.彙總1_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString))
+               畫面.Close()
            End Sub)
     End Sub
 End Class

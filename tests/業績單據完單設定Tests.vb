@@ -24,6 +24,7 @@ Public Class 業績單據完單設定Tests
                畫面.已完單_bt.PerformClick()
                Assert.Equal(畫面.開始日期_dtp.Text, 畫面.彙總1_dgv.Rows(0).Cells("轉業績日期").Value)
                Assert.Equal(1, 畫面.彙總1_dgv.Rows.Count)
+               畫面.Close()
            End Sub)
     End Sub
 End Class

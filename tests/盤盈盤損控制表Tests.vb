@@ -25,6 +25,7 @@ Public Class 盤盈盤損控制表Tests
                Assert.Equal({"工廠品", "2"}, {畫面.調庫明細_dgv.Rows(0).Cells("倉名").Value.ToString, 畫面.調庫明細_dgv.Rows(0).Cells("盤盈").Value.ToString})
                點列(畫面.調庫明細_dgv, 0)
                Assert.Equal(New Drawing.Size(12, 8), 畫面.物料圖1_pb.Image.Size)
+               畫面.Close()
            End Sub)
     End Sub
 End Class

@@ -16,7 +16,7 @@ Public Class 系統執行檔版本管理Tests
                    Assert.Equal("2099010101", 取值("SELECT 系統認證版本號 FROM 版本號管理"))
                Finally
                    下SQL("UPDATE 版本號管理 SET 系統認證版本號 = N'" & 版本 & "'")
-
+                   表.Close()
                End Try
            End Sub)
     End Sub

@@ -21,10 +21,24 @@ Public Module 系統畫面測試共用
         End Using
     End Sub
 
-    ''' <summary>Logs in as the administrator unless he is logged in (a second login with the same account leaves 帳號_tb empty).</summary>
+    ''' <summary>
+    ''' Logs in through LoginForm1 as 測試環境.登入 does, but types the account into 帳號_tb as well: 使用者帳號_cb
+    ''' copies its text there only on a change, and its DropDownList refuses an account added after it was loaded.
+    ''' </summary>
+    Public Sub 登入為(帳號 As String, 密碼 As String)
+        Dim 表 = MyProject.Forms.LoginForm1
+        表.執行檔版本號_lb.Text = "執行檔版本號 : " & 版本
+        表.伺服器區域_ch.Text = "總部"
+        表.使用者帳號_cb.Text = 帳號
+        表.帳號_tb.Text = 帳號
+        表.密碼_tb.Text = 密碼
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表.確認_bt, {EventArgs.Empty})
+        Assert.True(MyProject.Forms.YD_ERP_SYS.Visible AndAlso gUserName = CStr(取值("SELECT 姓名 FROM 使用者權限管理表 WHERE 帳號 = N'" & 帳號 & "'")), String.Join("|", 訊息))
+    End Sub
+
     Public Sub 管理員登入()
-        If gUserName = "管理員" AndAlso MyProject.Forms.YD_ERP_SYS.Visible Then Return
-        以管理員登入()
+        If gUserName = "管理員" Then MyProject.Forms.YD_ERP_SYS.Show() : Return
+        登入為("x00001", "admin")
     End Sub
 
     ''' <summary>Six digits unique in this run.</summary>

@@ -36,6 +36,7 @@ Public Class 系統編碼規則Tests
                畫面.職稱刪除_bt.PerformClick()
                Assert.Equal("刪除完成", 訊息.Last())
                Assert.Null(取值("SELECT 職稱 FROM 職稱清單 WHERE 職稱 = N'" & 新職 & "'"))
+               畫面.Close()
            End Sub)
     End Sub
 
@@ -111,6 +112,7 @@ Public Class 系統編碼規則Tests
                畫面.年份_刪除_bt.PerformClick()
                Assert.Null(取值("SELECT 年份 FROM 年份清單 WHERE 年份 = N'Z" & 號 & "'"))
                Assert.Equal(4, 訊息.Where(Function(m) m = "修改完成").Count())
+               畫面.Close()
            End Sub)
     End Sub
 End Class

@@ -16,6 +16,7 @@ Public Class LoginForm1Tests
     <Fact>
     Public Sub 密碼登入_opens_YD_ERP_SYS_with_the_users_flags_and_refuses_a_wrong_password()
         執行(Sub()
+               MyProject.Forms.YD_ERP_SYS.Hide()
                登入("x00001", "wrong")
                Assert.Equal("帳號或密碼錯誤，請重新輸入!", 訊息.Last())
                Assert.False(MyProject.Forms.YD_ERP_SYS.Visible)

@@ -8,7 +8,7 @@ Public Class YD_ERP_SYSTests
         執行(Sub()
                以管理員登入()
                Dim 主畫面 = MyProject.Forms.YD_ERP_SYS
-               For Each 區 As ToolStripMenuItem In 主畫面.選單_ms.Items
+               For Each 區 In {主畫面.銷售_tsmi, 主畫面.倉儲_tsmi, 主畫面.採購_tsmi, 主畫面.財務_tsmi, 主畫面.人事_tsmi, 主畫面.系統_tsmi}
                    For Each 項 As ToolStripItem In 區.DropDownItems
                        項.PerformClick()
                        Dim 畫面 = Application.OpenForms(項.Text)

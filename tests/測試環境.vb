@@ -21,6 +21,11 @@ Public Module 測試環境
             If 介面 Is Nothing Then 啟動()
         End SyncLock
         訊息.Clear()
+        介面.Invoke(Sub() '前一個測試留下的畫面先關掉 (Mono 在已有子畫面時設定 MdiParent 會停住)
+                      For Each 表 In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f IsNot YD_ERP_SYS.YD_ERP_SYS AndAlso TypeOf f IsNot LoginForm1).ToList()
+                          表.Close()
+                      Next
+                  End Sub)
         介面.Invoke(動作)
     End Sub
 
@@ -30,6 +35,7 @@ Public Module 測試環境
         Dim 表 = YD_ERP_SYS.My.MyProject.Forms.LoginForm1
         表.執行檔版本號_lb.Text = "執行檔版本號 : " & 版本
         表.伺服器區域_ch.Text = "總部"
+        表.使用者帳號_cb.Text = "" '登入成功後 帳號_tb 已清空, 帳號要有變動才會再帶入
         表.使用者帳號_cb.Text = 帳號
         表.密碼_tb.Text = 密碼
         '隱藏的表單上 PerformClick 不會觸發, 直接引發 Click

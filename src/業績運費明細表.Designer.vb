@@ -144,7 +144,6 @@ Partial Class 業績運費明細表
         Me.業績運費1_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.業績運費1_dgv.Location = New System.Drawing.Point(3, 3)
         Me.業績運費1_dgv.Name = "業績運費1_dgv"
-        Me.業績運費1_dgv.ReadOnly = True
         Me.業績運費1_dgv.RowHeadersWidth = 5
         Me.業績運費1_dgv.RowTemplate.Height = 24
         Me.業績運費1_dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
@@ -173,7 +172,6 @@ Partial Class 業績運費明細表
         Me.業績運費2_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.業績運費2_dgv.Location = New System.Drawing.Point(3, 3)
         Me.業績運費2_dgv.Name = "業績運費2_dgv"
-        Me.業績運費2_dgv.ReadOnly = True
         Me.業績運費2_dgv.RowHeadersWidth = 5
         Me.業績運費2_dgv.RowTemplate.Height = 24
         Me.業績運費2_dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
@@ -202,7 +200,6 @@ Partial Class 業績運費明細表
         Me.業績運費3_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.業績運費3_dgv.Location = New System.Drawing.Point(3, 3)
         Me.業績運費3_dgv.Name = "業績運費3_dgv"
-        Me.業績運費3_dgv.ReadOnly = True
         Me.業績運費3_dgv.RowHeadersWidth = 5
         Me.業績運費3_dgv.RowTemplate.Height = 24
         Me.業績運費3_dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
@@ -231,7 +228,6 @@ Partial Class 業績運費明細表
         Me.業績運費4_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.業績運費4_dgv.Location = New System.Drawing.Point(3, 3)
         Me.業績運費4_dgv.Name = "業績運費4_dgv"
-        Me.業績運費4_dgv.ReadOnly = True
         Me.業績運費4_dgv.RowHeadersWidth = 5
         Me.業績運費4_dgv.RowTemplate.Height = 24
         Me.業績運費4_dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect

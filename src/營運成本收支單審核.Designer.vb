@@ -38,9 +38,11 @@ Partial Class 營運成本收支單審核
         Me.收支單審核_dgv = New System.Windows.Forms.DataGridView()
         Me.圖片流水號_dgv = New System.Windows.Forms.DataGridView()
         Me.費用清單_dgv = New System.Windows.Forms.DataGridView()
+        Me.簽名圖_pb = New System.Windows.Forms.PictureBox()
         CType(Me.收支單審核_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.圖片流水號_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.費用清單_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.簽名圖_pb, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Label1
@@ -177,6 +179,16 @@ Partial Class 營運成本收支單審核
         Me.費用清單_dgv.Size = New System.Drawing.Size(624, 521)
         Me.費用清單_dgv.TabIndex = 12
         '
+        '簽名圖_pb
+        '
+        Me.簽名圖_pb.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.簽名圖_pb.Location = New System.Drawing.Point(744, 8)
+        Me.簽名圖_pb.Name = "簽名圖_pb"
+        Me.簽名圖_pb.Size = New System.Drawing.Size(228, 64)
+        Me.簽名圖_pb.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.簽名圖_pb.TabIndex = 13
+        Me.簽名圖_pb.TabStop = False
+        '
         '營運成本收支單審核
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
@@ -195,6 +207,7 @@ Partial Class 營運成本收支單審核
         Me.Controls.Add(Me.收支單審核_dgv)
         Me.Controls.Add(Me.圖片流水號_dgv)
         Me.Controls.Add(Me.費用清單_dgv)
+        Me.Controls.Add(Me.簽名圖_pb)
         Me.Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
         Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.Name = "營運成本收支單審核"
@@ -202,6 +215,7 @@ Partial Class 營運成本收支單審核
         CType(Me.收支單審核_dgv, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.圖片流水號_dgv, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.費用清單_dgv, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.簽名圖_pb, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -219,4 +233,5 @@ Partial Class 營運成本收支單審核
     Friend WithEvents 收支單審核_dgv As DataGridView
     Friend WithEvents 圖片流水號_dgv As DataGridView
     Friend WithEvents 費用清單_dgv As DataGridView
+    Friend WithEvents 簽名圖_pb As PictureBox
 End Class

@@ -101,6 +101,7 @@ Partial Class 營運成本收支單申請
         '幣別_cb
         '
         Me.幣別_cb.FormattingEnabled = True
+        Me.幣別_cb.Items.AddRange(New Object() {"台幣現金", "人民幣現金"})
         Me.幣別_cb.Location = New System.Drawing.Point(644, 12)
         Me.幣別_cb.Name = "幣別_cb"
         Me.幣別_cb.Size = New System.Drawing.Size(120, 24)
@@ -302,7 +303,6 @@ Partial Class 營運成本收支單申請
         Me.費用清單_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.費用清單_dgv.Location = New System.Drawing.Point(348, 136)
         Me.費用清單_dgv.Name = "費用清單_dgv"
-        Me.費用清單_dgv.ReadOnly = True
         Me.費用清單_dgv.RowHeadersWidth = 5
         Me.費用清單_dgv.RowTemplate.Height = 24
         Me.費用清單_dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect

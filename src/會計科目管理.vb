@@ -30,6 +30,7 @@ Public Class 會計科目管理
 
     '第一階名稱與編號 (ComboBox1 與 ComboBox2 的項目一一對應)
     Private Sub Set_第一階清單()
+        Dim 原編號 As String = ComboBox2.Text
         ComboBox1.Items.Clear()
         ComboBox2.Items.Clear()
         SQL_財務系統管理.SQL_會計科目管理_查詢第一階編號()
@@ -38,6 +39,7 @@ Public Class 會計科目管理
             ComboBox2.Items.Add(dr("編號").ToString)
         End While
         conn.Close()
+        ComboBox2.Text = 原編號
     End Sub
 
     '第二階名稱與編號 (ComboBox3 與 ComboBox4)

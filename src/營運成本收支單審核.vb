@@ -53,6 +53,7 @@ Public Class 營運成本收支單審核
     End Sub
 
     Private Sub Set_圖片清單()
+        首次開啟 = False
         圖片流水號_dgv.DataSource = Nothing
         ds3.Clear()
         圖片流水號_dgv.AllowUserToAddRows = False
@@ -60,6 +61,7 @@ Public Class 營運成本收支單審核
         da.Fill(ds3)
         圖片流水號_dgv.DataSource = ds3.Tables(0)
         conn.Close()
+        首次開啟 = True
     End Sub
 
     Private Sub 未審核_bt_Click(sender As Object, e As EventArgs) Handles 未審核_bt.Click

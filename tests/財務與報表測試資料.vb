@@ -37,10 +37,7 @@ Public Module 財務與報表測試資料
         SQL_跨介面共用.SQL_銷售單申請_銷售明細表_新增() : conn.Close()
         PA = 單號
         SQL_倉儲系統管理.SQL_倉儲入庫_銷售控制表修改() : conn.Close()
-        If 轉業績 <> "" Then
-            MyProject.Forms.業績單據完單設定.開始日期_dtp.Value = CDate(轉業績)
-            MyProject.Forms.業績單據完單設定.業務單號_tb.Text = 單號
-            SQL_業績計算系統.SQL_業績完單_修正() : conn.Close()
-        End If
+        '業績單據完單設定 writes its picker's text (yyyy/MM/dd), which Mono leaves empty on a form not shown
+        If 轉業績 <> "" Then 讀取("UPDATE 銷售控制表 SET 轉業績日期 = @p0, 獎金基礎 = N'' WHERE 單號 = @p1", 轉業績, 單號)
     End Sub
 End Module

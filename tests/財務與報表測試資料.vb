@@ -1,9 +1,10 @@
-' Shared setup of the finance and report screen tests: the logged-in user, plain SQL on the test database, opening a
+' Shared setup of the finance and report screen tests: plain SQL on the test database, opening a
 ' screen inside the main window, finding a grid row, and an order entered, shipped and credited through the
 ' program's SQL Subs.
 Imports YD_ERP_SYS.My
 
 Public Module 財務與報表測試資料
+    ' The logged-in administrator as LoginForm1 sets it (以管理員登入 of the harness logs in once per run only).
     Public Sub 以管理員身分()
         gUserName = "管理員" : 登入人職稱 = "系統管理員" : 登入人級別 = "00" : 業務號碼 = ""
     End Sub
@@ -18,8 +19,12 @@ Public Module 財務與報表測試資料
         End Using
     End Function
 
+    ' Hides the screens left open first: under Mono a second maximized MDI child can hang the layout.
     Public Sub 開啟(表 As Form)
         MyProject.Forms.YD_ERP_SYS.Show()
+        For Each 子 In MyProject.Forms.YD_ERP_SYS.MdiChildren
+            If 子 IsNot 表 Then 子.WindowState = FormWindowState.Normal : 子.Hide()
+        Next
         表.Show()
     End Sub
 

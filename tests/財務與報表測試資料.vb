@@ -19,12 +19,11 @@ Public Module 財務與報表測試資料
         End Using
     End Function
 
-    ' Hides the screens left open first: under Mono a second maximized MDI child can hang the layout.
+    ' As the main window's menu opens a screen: its MDI parent set before Show (Mono stops when a second child sets it
+    ' in its Load).
     Public Sub 開啟(表 As Form)
+        表.MdiParent = MyProject.Forms.YD_ERP_SYS
         MyProject.Forms.YD_ERP_SYS.Show()
-        For Each 子 In MyProject.Forms.YD_ERP_SYS.MdiChildren
-            If 子 IsNot 表 Then 子.WindowState = FormWindowState.Normal : 子.Hide()
-        Next
         表.Show()
     End Sub
 

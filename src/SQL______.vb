@@ -905,10 +905,30 @@ Module SQL_跨介面共用
     End Sub
 #End Region
 
-    Friend Sub SQL_應負帳款_外埔報表() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_應負帳款_外埔報表()
+        ConnOpen()
+        ' Posted 外埔 remarks dated in the range of 採購應付帳款. 供應商 is the supplier's 簡稱, matched by text in Set_清單1;
+        ' 流水號, 過帳日期 and the supplier code are hidden columns (0, 5, 6).
+        SQL1 = "SELECT      採購外埔表.流水號, 採購外埔表.日期, 採購外埔表.備註, 採購外埔表.供應商, 採購外埔表.金額, 採購外埔表.過帳日期, 供應商資料表.編號
+                FROM        採購外埔表 LEFT OUTER JOIN
+                            供應商資料表 ON 採購外埔表.供應商 = 供應商資料表.簡稱
+                WHERE      (採購外埔表.過帳日期 <> N'') AND (採購外埔表.日期 BETWEEN @start AND @end)
+                ORDER BY    採購外埔表.供應商, 採購外埔表.日期"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@start", Format(採購應付帳款.開始日期_dtp.Value, "yyyy/MM/dd"))
+        cmd.Parameters.AddWithValue("@end", Format(採購應付帳款.結束日期_dtp.Value, "yyyy/MM/dd"))
+        CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_採購控制表_存檔1() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購控制表_存檔1()
+        ConnOpen()
+        SQL1 = "UPDATE 採購控制表 SET 數量 = @nu1, 成本 = @nu2, 採購總價 = @nu3, 過帳日期 = @pa1 WHERE (資料流水號 = @pa)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@nu1", NU1)
+        cmd.Parameters.AddWithValue("@nu2", NU2)
+        cmd.Parameters.AddWithValue("@nu3", NU3)
+        cmd.Parameters.AddWithValue("@pa1", If(PA1, ""))
+        cmd.Parameters.AddWithValue("@pa", If(PA, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
 End Module

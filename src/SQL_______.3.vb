@@ -1041,32 +1041,113 @@ Module SQL_財務系統管理
     Friend Sub SQL_薪資轉帳表_匯入EXCEL_新增(NoColumns As Integer) '待補: 畫面的工作補上
         Throw New NotImplementedException()
     End Sub
-    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料()
+        ConnOpen()
+        ' One expense line (支出) of the payables voucher for the company share of supplier PA1: amount PA2, 票期 PA3 in 備註.
+        SQL1 = "INSERT INTO 公帳流水帳 (流水號, 銀行, 日期, 類別, 收入, 支出, 明細, 人員, 支付單號, 項次, 會計, 出納, 現金, 備用金, 公帳, 支票, 
+                            出納日期, 零用金, 支票數, 匯率, 備註) VALUES (@pa19, @bank, @date, @kind, 0, @pa2, @pa1, @user, @no, @pa15, 0, 0, 0, 0, 0, 0, @dtp, 0, 0, @pa16, @pa3)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa19", If(PA19, ""))
+        cmd.Parameters.AddWithValue("@bank", If(採購應付帳款.幣別_cb.Text, ""))
+        cmd.Parameters.AddWithValue("@date", If(DTP4, ""))
+        cmd.Parameters.AddWithValue("@kind", If(採購應付帳款.子會科編號_cb.Text, ""))
+        cmd.Parameters.AddWithValue("@pa2", Val(PA2))
+        cmd.Parameters.AddWithValue("@pa1", If(PA1, ""))
+        cmd.Parameters.AddWithValue("@user", If(gUserName, ""))
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        cmd.Parameters.AddWithValue("@pa15", If(PA15, ""))
+        cmd.Parameters.AddWithValue("@dtp", If(DTP, ""))
+        cmd.Parameters.AddWithValue("@pa16", Val(PA16))
+        cmd.Parameters.AddWithValue("@pa3", If(PA3, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料1() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料1()
+        ConnOpen()
+        ' The same for the personal share; 明細 marks it 個人 so the two lines of one supplier can be told apart.
+        SQL1 = "INSERT INTO 公帳流水帳 (流水號, 銀行, 日期, 類別, 收入, 支出, 明細, 人員, 支付單號, 項次, 會計, 出納, 現金, 備用金, 公帳, 支票, 
+                            出納日期, 零用金, 支票數, 匯率, 備註) VALUES (@pa19, @bank, @date, @kind, 0, @pa2, @pa1, @user, @no, @pa15, 0, 0, 0, 0, 0, 0, @dtp, 0, 0, @pa16, @pa3)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa19", If(PA19, ""))
+        cmd.Parameters.AddWithValue("@bank", If(採購應付帳款.幣別_cb.Text, ""))
+        cmd.Parameters.AddWithValue("@date", If(DTP4, ""))
+        cmd.Parameters.AddWithValue("@kind", If(採購應付帳款.子會科編號_cb.Text, ""))
+        cmd.Parameters.AddWithValue("@pa2", Val(PA2))
+        cmd.Parameters.AddWithValue("@pa1", If(PA1, "") & " 個人")
+        cmd.Parameters.AddWithValue("@user", If(gUserName, ""))
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        cmd.Parameters.AddWithValue("@pa15", If(PA15, ""))
+        cmd.Parameters.AddWithValue("@dtp", If(DTP, ""))
+        cmd.Parameters.AddWithValue("@pa16", Val(PA16))
+        cmd.Parameters.AddWithValue("@pa3", If(PA3, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL採購應負帳款_查詢審核狀態() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL採購應負帳款_查詢審核狀態()
+        ConnOpen()
+        SQL1 = "SELECT 審核人, 審核日期, 核准圖檔, 簽名編碼, 出納, 出納日期 FROM 公帳控制表 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL採購轉財務_刪除控制表() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL採購轉財務_刪除控制表()
+        ConnOpen()
+        SQL1 = "DELETE FROM 公帳控制表 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL採購轉財務_刪除流水帳() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL採購轉財務_刪除流水帳()
+        ConnOpen()
+        SQL1 = "DELETE FROM 公帳流水帳 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_營運成本收支單審核_修改公帳控制表_應負帳款用() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_營運成本收支單審核_修改公帳控制表_應負帳款用()
+        ConnOpen()
+        ' Writes back the approval saved in PA31 to PA36 before the voucher was rebuilt.
+        SQL1 = "UPDATE 公帳控制表 SET 審核人 = @pa31, 審核日期 = @pa32, 核准圖檔 = @pa33, 簽名編碼 = @pa34, 出納 = @pa35, 出納日期 = @pa36 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa31", If(PA31, ""))
+        cmd.Parameters.AddWithValue("@pa32", If(PA32, ""))
+        cmd.Parameters.AddWithValue("@pa33", If(PA33, ""))
+        cmd.Parameters.AddWithValue("@pa34", If(PA34, ""))
+        cmd.Parameters.AddWithValue("@pa35", If(PA35, ""))
+        cmd.Parameters.AddWithValue("@pa36", If(PA36, ""))
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳_應付帳款用() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳_應付帳款用()
+        ConnOpen()
+        SQL1 = "UPDATE 公帳流水帳 SET 出納 = 1, 出納日期 = @pa36 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa36", If(PA36, ""))
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳支出_應付帳款用() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳支出_應付帳款用()
+        ConnOpen()
+        ' Every line of the voucher (支出 lines are paid from the company account).
+        SQL1 = "UPDATE 公帳流水帳 SET 公帳 = 1 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL採購應負帳款_查詢明細() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL採購應負帳款_查詢明細()
+        ConnOpen()
+        ' A payables voucher already made for this date: its number is OE-yyyyMMdd-nnn of 日期_dtp.
+        SQL1 = "SELECT TOP (1) 支付單號 FROM 公帳控制表 WHERE (支付單號 LIKE @pattern) ORDER BY 支付單號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pattern", "OE-" & Format(採購應付帳款.日期_dtp.Value, "yyyyMMdd") & "-%")
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
     Friend Sub SQL_營運成本收支單一覽表_查詢清單3() '待補: 畫面的工作補上
         Throw New NotImplementedException()

@@ -9,11 +9,11 @@ Partial Public Class 採購應付帳款
         ' The shared connection is closed before the query, and the loop reads the dr that the
         ' query call leaves behind.
         conn.Close()
-        SQL_採購應付帳款_查詢最左邊公帳控制表會計科目()
         副會科_cb.Items.Clear()
         副會科編號_cb.Items.Clear()
         副會科_cb.Text = ""
         副會科編號_cb.Text = ""
+        SQL_採購應付帳款_查詢最左邊公帳控制表會計科目()
         ' Names and codes are added in step, so the same index in 副會科_cb and 副會科編號_cb refers to
         ' the same account.
         Do While (dr.Read())
@@ -176,6 +176,7 @@ Partial Public Class 採購應付帳款
     End Sub
 
     Private Sub 供應商1_dgv_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles 供應商1_dgv.CellEndEdit
+        稅金_tb.Text = "0" : 廣告費_tb.Text = "0" : 其他扣款_tb.Text = "0" : 實付金額_tb.Text = "0" : 公司實付_tb.Text = "0" : 個人實付_tb.Text = "0"
         For i = 0 To 供應商1_dgv.Rows.Count - 1 Step 1
             If 供應商1_dgv.Item("稅金%", i).Value.ToString = "" Then
                 供應商1_dgv.Item("稅金%", i).Value = 供應商1_dgv.Item("稅金1", i).Value.ToString
@@ -287,17 +288,17 @@ Partial Public Class 採購應付帳款
     Private Sub 採購清單_dgv_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles 採購清單_dgv.CellEndEdit
         Set_合記計算()
         '-------------------------------------------------
-        PA20 = 採購清單_dgv(8, e.RowIndex).Value
+        PA20 = 採購清單_dgv(7, e.RowIndex).Value
         SQL_銷售明細_改倉名()
         If dr.Read() Then
             採購清單_dgv.Item("倉儲狀態", e.RowIndex).Value = dr.Item("倉名編號")
         End If
-        PA19 = 採購清單_dgv(11, e.RowIndex).Value
+        PA19 = 採購清單_dgv(9, e.RowIndex).Value
         SQL_銷售明細_改物料訂製狀態()
         If dr.Read() Then
             採購清單_dgv.Item("訂製狀態", e.RowIndex).Value = dr.Item("編碼")
         End If
-        PA18 = 採購清單_dgv(14, e.RowIndex).Value
+        PA18 = 採購清單_dgv(11, e.RowIndex).Value
         SQL_銷售明細_倉儲狀態()
         If dr.Read() Then
             採購清單_dgv.Item("物料狀態", e.RowIndex).Value = dr.Item("編碼")

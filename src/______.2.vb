@@ -174,13 +174,29 @@ Module SQL_採購系統管理
         ' The supplier is taken as the first 4 characters of 料號 and matched against 編號. Items
         ' whose prefix matches no supplier drop out of the INNER JOIN. Both BETWEEN ends are
         ' inclusive and are compared as yyyy/MM/dd text.
-        SQL1 = "SELECT      LEFT(採購控制表.料號, 4) AS 編號, 供應商資料表.簡稱 AS 供應商, SUM(採購控制表.數量 * 採購控制表.成本) AS 當月貨款
-                FROM        採購控制表 INNER JOIN
-                            供應商資料表 ON LEFT(採購控制表.料號, 4) = 供應商資料表.編號
-                WHERE      (採購控制表.預計進廠日 NOT LIKE '') AND 
-                           (採購控制表.預計進廠日 BETWEEN '" & Format(採購應付帳款.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(採購應付帳款.結束日期_dtp.Value, "yyyy/MM/dd") & "')
-                GROUP BY    LEFT(採購控制表.料號, 4), 供應商資料表.簡稱
-                ORDER BY    編號"
+        ' The goods of the month (the query above, kept as the inner table P) joined to the supplier list and to the month's
+        ' saved statement: one row per supplier with goods or with posted 外埔 remarks in the range, in the 20 columns that
+        ' Set_清單1 reads. A supplier with 外埔 remarks only has an empty 編號 and 供應商. Rates, deductions, 票期 and
+        ' shares left empty (no saved statement) are filled in by Set_清單1.
+        SQL1 = "SELECT      ISNULL(P.編號, N'') AS 編號, ISNULL(P.供應商, N'') AS 供應商, CAST(ISNULL(P.當月貨款, 0) AS float) AS 當月貨款,
+                            CAST(0 AS float) AS 稅金1, 採購對帳單.稅金比例 AS [稅金%], CAST(0 AS float) AS 稅金, CAST(0 AS float) AS 廣告1,
+                            採購對帳單.廣告比例 AS [廣告%], CAST(0 AS float) AS 廣告, 採購對帳單.其他扣款, CAST(0 AS float) AS 實付金額,
+                            ISNULL(供應商資料表.結算日, 0) AS 票期1, 採購對帳單.票期, 採購對帳單.公司比例 AS [公司%], 採購對帳單.個人比例 AS [個人%],
+                            CAST(0 AS float) AS 公司, CAST(0 AS float) AS 個人, N'' AS 支票_公司, N'' AS 支票_私人, 供應商資料表.編號 AS 廠商編碼
+                FROM        供應商資料表 LEFT OUTER JOIN
+                           (SELECT      LEFT(採購控制表.料號, 4) AS 編號, 供應商資料表.簡稱 AS 供應商, SUM(採購控制表.數量 * 採購控制表.成本) AS 當月貨款
+                            FROM        採購控制表 INNER JOIN
+                                        供應商資料表 ON LEFT(採購控制表.料號, 4) = 供應商資料表.編號
+                            WHERE      (採購控制表.預計進廠日 NOT LIKE '') AND 
+                                       (採購控制表.預計進廠日 BETWEEN '" & Format(採購應付帳款.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(採購應付帳款.結束日期_dtp.Value, "yyyy/MM/dd") & "')
+                            GROUP BY    LEFT(採購控制表.料號, 4), 供應商資料表.簡稱) AS P ON P.編號 = 供應商資料表.編號 LEFT OUTER JOIN
+                            採購對帳單 ON 採購對帳單.編號 = 供應商資料表.編號 AND 採購對帳單.月份 = @month
+                WHERE      (P.編號 IS NOT NULL) OR (供應商資料表.簡稱 IN (SELECT 供應商 FROM 採購外埔表 WHERE (過帳日期 <> N'') AND (日期 BETWEEN @start AND @end)))
+                ORDER BY    供應商資料表.編號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@month", Strings.Left(Format(採購應付帳款.結束日期_dtp.Value, "yyyy/MM/dd"), 7))
+        cmd.Parameters.AddWithValue("@start", Format(採購應付帳款.開始日期_dtp.Value, "yyyy/MM/dd"))
+        cmd.Parameters.AddWithValue("@end", Format(採購應付帳款.結束日期_dtp.Value, "yyyy/MM/dd"))
         CmdSet_For_DGV()
     End Sub
 
@@ -193,7 +209,7 @@ Module SQL_採購系統管理
                             採購控制表.料號, 物料資料庫.品名, 採購控制表.倉儲狀態, 倉儲分區控制表.倉名, 採購控制表.訂製狀態, 
                             物料訂製狀態.訂製, 採購控制表.物料狀態, 倉儲狀態.狀態, 採購控制表.備註, 採購控制表.訂製圖號, 採購控制表.數量, 
                             採購控制表.成本, 採購控制表.採購總價 AS 金額, 採購控制表.申請人, 採購控制表.申請日期, 採購控制表.採購日期, 
-                            採購控制表.預計進廠日, 採購控制表.實際進廠日, 採購控制表.已入庫, 採購控制表.已審核
+                            採購控制表.預計進廠日, 採購控制表.實際進廠日, ISNULL(採購控制表.過帳日期, N'') AS 過帳日期, 採購控制表.已入庫, 採購控制表.已審核
                 FROM        採購控制表 INNER JOIN
                             供應商資料表 ON 採購控制表.供商編號 = 供應商資料表.編號 INNER JOIN
                             物料資料庫 ON 採購控制表.料號 = 物料資料庫.料號 INNER JOIN
@@ -209,38 +225,101 @@ Module SQL_採購系統管理
 
 #End Region
 
-    Friend Sub SQL_採購對帳單_總表1() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購對帳單_總表1()
+        ' The same rows as 總表, in the same order: Set_清單1 overwrites them by position with the suppliers that have goods.
+        SQL_採購對帳單_總表()
     End Sub
-    Friend Sub SQL_採購對帳單_總表供應商外埔() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購對帳單_總表供應商外埔()
+        ConnOpen()
+        SQL1 = "SELECT 簡稱 FROM 供應商資料表 WHERE (編號 = @code)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@code", If(PA36, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購對帳單_合計() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購對帳單_合計()
+        ConnOpen()
+        ' One row per 票期 of the month's saved statement; Set_清單3 fills 公司 and 個人 from 供應商1_dgv.
+        SQL1 = "SELECT 票期, CAST(0 AS float) AS 公司, CAST(0 AS float) AS 個人 FROM 採購對帳單 WHERE (月份 = @month) AND (票期 <> N'') GROUP BY 票期 ORDER BY 票期"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@month", Strings.Left(Format(採購應付帳款.結束日期_dtp.Value, "yyyy/MM/dd"), 7))
+        CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_採購應付帳款_查詢公帳控制表會計科目() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購應付帳款_查詢公帳控制表會計科目()
+        ConnOpen()
+        ' Active, non-control accounts under the chosen level-2 code (as SQL_營運成本收支單申請_查詢公帳控制表會計科目).
+        SQL1 = "SELECT 會計科目, 編號 FROM 會計科目 WHERE (LEFT(編號, 7) LIKE @code) AND (停用 = 0) AND (統制科目 = 0) ORDER BY 編號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@code", If(採購應付帳款.副會科編號_cb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購應付帳款_查詢最後一筆公帳控制表會計科目() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購應付帳款_查詢最後一筆公帳控制表會計科目()
+        ConnOpen()
+        SQL1 = "SELECT 第一階, LEFT(編號, 4) AS 編號 FROM 會計科目 WHERE (停用 = 0) GROUP BY 第一階, LEFT(編號, 4) ORDER BY 編號"
+        cmd.Parameters.Clear()
+        CmdSet_For_dr()
     End Sub
-    Friend Sub SQL_採購應付帳款_查詢最左邊公帳控制表會計科目() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購應付帳款_查詢最左邊公帳控制表會計科目()
+        ConnOpen()
+        ' Level-1 and level-2 entries under the chosen level-1 code; the level-1 entry itself comes first.
+        SQL1 = "SELECT LEFT(編號, 7) AS 編號, 第二階, 層級 FROM 會計科目 WHERE (LEFT(編號, 4) LIKE @code) AND (層級 NOT LIKE '3') AND (停用 = 0)
+                GROUP BY LEFT(編號, 7), 第二階, 層級 ORDER BY 編號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@code", If(採購應付帳款.主會科編號_cb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購控制表_過帳() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購控制表_過帳()
+        ConnOpen()
+        ' PA2 is the approval flag (0 returns the line to the purchase screen) and PA1 the posting date.
+        SQL1 = "UPDATE 採購控制表 SET 已審核 = @pa2, 過帳日期 = @pa1 WHERE (資料流水號 = @pa)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa2", If(PA2, "0"))
+        cmd.Parameters.AddWithValue("@pa1", If(PA1, ""))
+        cmd.Parameters.AddWithValue("@pa", If(PA, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購外埔表_過帳() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購外埔表_過帳()
+        ConnOpen()
+        SQL1 = "UPDATE 採購外埔表 SET 過帳日期 = @pa32 WHERE (流水號 = @pa35)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa32", If(PA32, ""))
+        cmd.Parameters.AddWithValue("@pa35", If(PA35, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購對帳單_判斷是否有資料() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購對帳單_判斷是否有資料()
+        ConnOpen()
+        SQL1 = "SELECT TOP (1) 月份 FROM 採購對帳單 WHERE (月份 = @pa)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa", If(PA, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購對帳單_刪除當天() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購對帳單_刪除當天()
+        ConnOpen()
+        SQL1 = "DELETE FROM 採購對帳單 WHERE (月份 = @pa)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa", If(PA, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購對帳單_存檔() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購對帳單_存檔()
+        ConnOpen()
+        SQL1 = "INSERT INTO 採購對帳單 (月份, 編號, 稅金比例, 廣告比例, 其他扣款, 票期, 公司比例, 個人比例) VALUES (@pa, @pa1, @pa2, @pa3, @pa4, @pa5, @pa6, @pa7)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa", If(PA, ""))
+        cmd.Parameters.AddWithValue("@pa1", If(PA1, ""))
+        cmd.Parameters.AddWithValue("@pa2", Val(PA2))
+        cmd.Parameters.AddWithValue("@pa3", Val(PA3))
+        cmd.Parameters.AddWithValue("@pa4", Val(PA4))
+        cmd.Parameters.AddWithValue("@pa5", If(PA5, ""))
+        cmd.Parameters.AddWithValue("@pa6", Val(PA6))
+        cmd.Parameters.AddWithValue("@pa7", Val(PA7))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
     Friend Sub SQL_採購控制表_一般採購_未出庫() '待補: 畫面的工作補上
         Throw New NotImplementedException()

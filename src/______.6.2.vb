@@ -88,6 +88,90 @@ Partial Public Class 採購應付帳款
     End Sub
 
     ''' <summary>
+    ''' The same borders as CC on the statement itself, columns A to L from the header row 2 to the
+    ''' totals row N2 + 1.
+    ''' </summary>
+    Private Sub BB(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+        xlSheet.Range("A2:L" & N2 + 1).Select()
+        myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalDown).LineStyle = Excel.Constants.xlNone
+        myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalUp).LineStyle = Excel.Constants.xlNone
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlEdgeLeft)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlThin
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlEdgeTop)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlThin
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlEdgeBottom)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlThin
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlEdgeRight)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlThin
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlInsideVertical)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlThin
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlInsideHorizontal)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlThin
+        End With
+        myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalDown).LineStyle = Excel.Constants.xlNone
+        myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalUp).LineStyle = Excel.Constants.xlNone
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlEdgeLeft)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlMedium
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlEdgeTop)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlMedium
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlEdgeBottom)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlMedium
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlEdgeRight)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlMedium
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlInsideVertical)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlThin
+        End With
+        With myExcel.Selection.Borders(Excel.XlBordersIndex.xlInsideHorizontal)
+            .LineStyle = Excel.XlLineStyle.xlContinuous
+            .ColorIndex = 0
+            .TintAndShade = 0
+            .Weight = Excel.XlBorderWeight.xlThin
+        End With
+    End Sub
+
+    ''' <summary>
     ''' All three grids share one font size. A value of zero would make the Font constructor throw.
     ''' </summary>
     Private Sub 字體_NUD_ValueChanged(sender As Object, e As EventArgs) Handles 字體_NUD.ValueChanged

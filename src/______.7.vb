@@ -54,6 +54,7 @@ Partial Public Class 採購應付帳款
                 日期3_dtp.Value = 供應商1_dgv.Rows(i).Cells("票期").Value
                 Set_流水號()
                 PA = 營運成本收支單號_tb.Text
+                營運成本收支單申請.營運成本收支單號_tb.Text = PA
                 SQL_財務系統管理.SQL_營運成本收支單申請_查詢最後一筆公帳支付單號()
                 If dr.Read Then
                     新項次 = dr("項次")
@@ -92,6 +93,7 @@ Partial Public Class 採購應付帳款
                 日期3_dtp.Value = 供應商1_dgv.Rows(i).Cells("票期").Value
                 Set_流水號()
                 PA = 營運成本收支單號_tb.Text
+                營運成本收支單申請.營運成本收支單號_tb.Text = PA
                 SQL_財務系統管理.SQL_營運成本收支單申請_查詢最後一筆公帳支付單號()
                 If dr.Read Then
                     新項次 = dr("項次")
@@ -234,6 +236,7 @@ Partial Public Class 採購應付帳款
             End If
             conn.Close()
             PA = 營運成本收支單號_tb.Text
+            營運成本收支單申請.營運成本收支單號_tb.Text = PA
             SQL_財務系統管理.SQL_營運成本收支單申請_查詢第一筆公帳支付單號()
             If dr.Read Then
             Else
@@ -257,10 +260,10 @@ Partial Public Class 採購應付帳款
             Else
                 月 = Month(日期3_dtp.Value)
             End If
-            If Val(Strings.Right(日期3_dtp.Value, 2)) < 10 Then
-                日 = "0" & Val(Strings.Right(日期3_dtp.Value, 2))
+            If 日期3_dtp.Value.Day < 10 Then
+                日 = "0" & 日期3_dtp.Value.Day
             Else
-                日 = Val(Strings.Right(日期3_dtp.Value, 2))
+                日 = 日期3_dtp.Value.Day
             End If
             If I < 10 Then
                 新流水1 = "B" & Strings.Right(Year(日期3_dtp.Value), 2) & 月 & 日 & "0" & I

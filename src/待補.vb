@@ -4,11 +4,6 @@ Partial Public Class 業績獎金彙總表
         Throw New NotImplementedException()
     End Sub
 End Class
-Partial Public Class 採購應付帳款
-    Private Sub BB(ByVal xlApp As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet) '待補
-        Throw New NotImplementedException()
-    End Sub
-End Class
 Partial Public Class 財務_收支單一覽表
     Private Sub AA(ByVal xlApp As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet) '待補
         Throw New NotImplementedException()

@@ -1,761 +1,946 @@
 Partial Class 採購應付帳款
-    <System.Diagnostics.DebuggerStepThrough()> _
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: 以下為 Windows Form 設計工具所需的程序
+    '可以使用 Windows Form 設計工具進行修改。
+    '請不要使用程式碼編輯器進行修改。
+    <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Me.components = New System.ComponentModel.Container()
-        Me.中間日期_dtp = New System.Windows.Forms.DateTimePicker()
-        Me.一般月_ch = New System.Windows.Forms.CheckBox()
-        Me.會計月_ch = New System.Windows.Forms.CheckBox()
-        Me.下個月_bt = New System.Windows.Forms.Button()
-        Me.上個月_bt = New System.Windows.Forms.Button()
-        Me.Label4 = New System.Windows.Forms.Label()
-        Me.結束日期_dtp = New System.Windows.Forms.DateTimePicker()
-        Me.開始日期_dtp = New System.Windows.Forms.DateTimePicker()
-        Me.供應商_dgv = New System.Windows.Forms.DataGridView()
-        Me.Label9 = New System.Windows.Forms.Label()
-        Me.資料筆數1_tb = New System.Windows.Forms.TextBox()
-        Me.Label10 = New System.Windows.Forms.Label()
-        Me.採購清單_dgv = New System.Windows.Forms.DataGridView()
-        Me.Label1 = New System.Windows.Forms.Label()
-        Me.資料筆數_tb = New System.Windows.Forms.TextBox()
-        Me.Label2 = New System.Windows.Forms.Label()
-        Me.大間距_ch = New System.Windows.Forms.CheckBox()
-        Me.中間距_ch = New System.Windows.Forms.CheckBox()
-        Me.小間距_ch = New System.Windows.Forms.CheckBox()
-        Me.採購金額1_tb = New System.Windows.Forms.TextBox()
-        Me.Label6 = New System.Windows.Forms.Label()
-        Me.供應商_tb = New System.Windows.Forms.TextBox()
-        Me.Label3 = New System.Windows.Forms.Label()
-        Me.當月貨款_tb = New System.Windows.Forms.TextBox()
-        Me.Label16 = New System.Windows.Forms.Label()
-        Me.日期2_dtp = New System.Windows.Forms.DateTimePicker()
-        Me.日期1_dtp = New System.Windows.Forms.DateTimePicker()
-        Me.物料圖1_pb = New System.Windows.Forms.PictureBox()
-        Me.採購明細_bt = New System.Windows.Forms.Button()
-        Me.應負帳款_bt = New System.Windows.Forms.Button()
-        Me.DTP1 = New System.Windows.Forms.DateTimePicker()
-        Me.DTP2 = New System.Windows.Forms.DateTimePicker()
-        Me.開啟供應商資料表_bt = New System.Windows.Forms.Button()
-        Me.重新讀取_bt = New System.Windows.Forms.Button()
-        Me.存檔_bt = New System.Windows.Forms.Button()
-        Me.個人實付_tb = New System.Windows.Forms.TextBox()
-        Me.Label5 = New System.Windows.Forms.Label()
-        Me.公司實付_tb = New System.Windows.Forms.TextBox()
-        Me.Label7 = New System.Windows.Forms.Label()
-        Me.實付金額_tb = New System.Windows.Forms.TextBox()
-        Me.Label8 = New System.Windows.Forms.Label()
-        Me.其他扣款_tb = New System.Windows.Forms.TextBox()
-        Me.Label11 = New System.Windows.Forms.Label()
-        Me.廣告費_tb = New System.Windows.Forms.TextBox()
-        Me.Label12 = New System.Windows.Forms.Label()
-        Me.稅金_tb = New System.Windows.Forms.TextBox()
-        Me.Label13 = New System.Windows.Forms.Label()
-        Me.合計_dgv = New System.Windows.Forms.DataGridView()
-        Me.匯出Excel_bt = New System.Windows.Forms.Button()
-        Me.字體_NUD = New System.Windows.Forms.NumericUpDown()
-        Me.字體大小調整_lb = New System.Windows.Forms.Label()
-        Me.應負帳款退回_bt = New System.Windows.Forms.Button()
-        Me.資料流水號_tb = New System.Windows.Forms.TextBox()
-        Me.提示_lb = New System.Windows.Forms.Label()
-        Me.開單_bt = New System.Windows.Forms.Button()
-        Me.轉財務系統_bt = New System.Windows.Forms.Button()
-        Me.Label14 = New System.Windows.Forms.Label()
-        Me.主會科_cb = New System.Windows.Forms.ComboBox()
-        Me.主會科編號_cb = New System.Windows.Forms.ComboBox()
-        Me.副會科_cb = New System.Windows.Forms.ComboBox()
-        Me.副會科編號_cb = New System.Windows.Forms.ComboBox()
-        Me.幣別_cb = New System.Windows.Forms.ComboBox()
-        Me.子會科編號_cb = New System.Windows.Forms.ComboBox()
-        Me.營運成本收支單號_tb = New System.Windows.Forms.TextBox()
-        Me.申請人_tb = New System.Windows.Forms.TextBox()
-        Me.日期_dtp = New System.Windows.Forms.DateTimePicker()
-        Me.日期3_dtp = New System.Windows.Forms.DateTimePicker()
-        Me.日期5_dtp = New System.Windows.Forms.DateTimePicker()
-        Me.供應商1_dgv = New System.Windows.Forms.DataGridView()
-        Me.子會科_cb = New System.Windows.Forms.ComboBox()
-        Me.備註_ch = New System.Windows.Forms.CheckBox()
-        Me.申請與採購日期_ch = New System.Windows.Forms.CheckBox()
-        Me.Label18 = New System.Windows.Forms.Label()
-        Me.明細表存檔_bt = New System.Windows.Forms.Button()
-        Me.Label19 = New System.Windows.Forms.Label()
-        Me.指定_bt = New System.Windows.Forms.Button()
-        Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.外埔報表_dgv = New System.Windows.Forms.DataGridView()
-        Me.補充備註_bt = New System.Windows.Forms.Button()
-        Me.流水號_tb = New System.Windows.Forms.TextBox()
-        Me.明細表存檔_bt = New System.Windows.Forms.Button()
-        Me.指定_bt = New System.Windows.Forms.Button()
-        Me.備註_ch = New System.Windows.Forms.CheckBox()
-        Me.申請與採購日期_ch = New System.Windows.Forms.CheckBox()
-        Me.SuspendLayout()
-        '
-        '中間日期_dtp
-        '
-        Me.中間日期_dtp.Location = New System.Drawing.Point(8, 8)
-        Me.中間日期_dtp.Name = "中間日期_dtp"
-        Me.中間日期_dtp.Size = New System.Drawing.Size(150, 22)
-        Me.中間日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.中間日期_dtp.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.中間日期_dtp)
-        '
-        '一般月_ch
-        '
-        Me.一般月_ch.Location = New System.Drawing.Point(164, 8)
-        Me.一般月_ch.Name = "一般月_ch"
-        Me.一般月_ch.Size = New System.Drawing.Size(150, 22)
-        Me.一般月_ch.Text = "一般月"
-        Me.Controls.Add(Me.一般月_ch)
-        '
-        '會計月_ch
-        '
-        Me.會計月_ch.Location = New System.Drawing.Point(320, 8)
-        Me.會計月_ch.Name = "會計月_ch"
-        Me.會計月_ch.Size = New System.Drawing.Size(150, 22)
-        Me.會計月_ch.Text = "會計月"
-        Me.Controls.Add(Me.會計月_ch)
-        '
-        '下個月_bt
-        '
-        Me.下個月_bt.Location = New System.Drawing.Point(476, 8)
-        Me.下個月_bt.Name = "下個月_bt"
-        Me.下個月_bt.Size = New System.Drawing.Size(150, 22)
-        Me.下個月_bt.Text = "下個月"
-        Me.Controls.Add(Me.下個月_bt)
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        上個月_bt = New System.Windows.Forms.Button()
+        中間日期_dtp = New System.Windows.Forms.DateTimePicker()
+        下個月_bt = New System.Windows.Forms.Button()
+        會計月_ch = New System.Windows.Forms.CheckBox()
+        一般月_ch = New System.Windows.Forms.CheckBox()
+        Label4 = New System.Windows.Forms.Label()
+        開始日期_dtp = New System.Windows.Forms.DateTimePicker()
+        Label16 = New System.Windows.Forms.Label()
+        結束日期_dtp = New System.Windows.Forms.DateTimePicker()
+        重新讀取_bt = New System.Windows.Forms.Button()
+        存檔_bt = New System.Windows.Forms.Button()
+        匯出Excel_bt = New System.Windows.Forms.Button()
+        開啟供應商資料表_bt = New System.Windows.Forms.Button()
+        字體大小調整_lb = New System.Windows.Forms.Label()
+        字體_NUD = New System.Windows.Forms.NumericUpDown()
+        採購明細_bt = New System.Windows.Forms.Button()
+        應負帳款_bt = New System.Windows.Forms.Button()
+        補充備註_bt = New System.Windows.Forms.Button()
+        應負帳款退回_bt = New System.Windows.Forms.Button()
+        資料流水號_tb = New System.Windows.Forms.TextBox()
+        流水號_tb = New System.Windows.Forms.TextBox()
+        小間距_ch = New System.Windows.Forms.CheckBox()
+        中間距_ch = New System.Windows.Forms.CheckBox()
+        大間距_ch = New System.Windows.Forms.CheckBox()
+        備註_ch = New System.Windows.Forms.CheckBox()
+        申請與採購日期_ch = New System.Windows.Forms.CheckBox()
+        Label14 = New System.Windows.Forms.Label()
+        主會科_cb = New System.Windows.Forms.ComboBox()
+        主會科編號_cb = New System.Windows.Forms.ComboBox()
+        副會科_cb = New System.Windows.Forms.ComboBox()
+        副會科編號_cb = New System.Windows.Forms.ComboBox()
+        子會科_cb = New System.Windows.Forms.ComboBox()
+        子會科編號_cb = New System.Windows.Forms.ComboBox()
+        Label18 = New System.Windows.Forms.Label()
+        幣別_cb = New System.Windows.Forms.ComboBox()
+        日期_dtp = New System.Windows.Forms.DateTimePicker()
+        轉財務系統_bt = New System.Windows.Forms.Button()
+        開單_bt = New System.Windows.Forms.Button()
+        營運成本收支單號_tb = New System.Windows.Forms.TextBox()
+        申請人_tb = New System.Windows.Forms.TextBox()
+        Label19 = New System.Windows.Forms.Label()
+        日期5_dtp = New System.Windows.Forms.DateTimePicker()
+        指定_bt = New System.Windows.Forms.Button()
+        明細表存檔_bt = New System.Windows.Forms.Button()
+        提示_lb = New System.Windows.Forms.Label()
+        Label3 = New System.Windows.Forms.Label()
+        當月貨款_tb = New System.Windows.Forms.TextBox()
+        Label13 = New System.Windows.Forms.Label()
+        稅金_tb = New System.Windows.Forms.TextBox()
+        Label12 = New System.Windows.Forms.Label()
+        廣告費_tb = New System.Windows.Forms.TextBox()
+        Label11 = New System.Windows.Forms.Label()
+        其他扣款_tb = New System.Windows.Forms.TextBox()
+        Label8 = New System.Windows.Forms.Label()
+        實付金額_tb = New System.Windows.Forms.TextBox()
+        Label7 = New System.Windows.Forms.Label()
+        公司實付_tb = New System.Windows.Forms.TextBox()
+        Label5 = New System.Windows.Forms.Label()
+        個人實付_tb = New System.Windows.Forms.TextBox()
+        Label6 = New System.Windows.Forms.Label()
+        採購金額1_tb = New System.Windows.Forms.TextBox()
+        Label10 = New System.Windows.Forms.Label()
+        供應商_tb = New System.Windows.Forms.TextBox()
+        Label1 = New System.Windows.Forms.Label()
+        資料筆數_tb = New System.Windows.Forms.TextBox()
+        Label9 = New System.Windows.Forms.Label()
+        資料筆數1_tb = New System.Windows.Forms.TextBox()
+        採購清單_dgv = New System.Windows.Forms.DataGridView()
+        供應商1_dgv = New System.Windows.Forms.DataGridView()
+        外埔報表_dgv = New System.Windows.Forms.DataGridView()
+        供應商_dgv = New System.Windows.Forms.DataGridView()
+        合計_dgv = New System.Windows.Forms.DataGridView()
+        Label2 = New System.Windows.Forms.Label()
+        物料圖1_pb = New System.Windows.Forms.PictureBox()
+        DTP1 = New System.Windows.Forms.DateTimePicker()
+        DTP2 = New System.Windows.Forms.DateTimePicker()
+        日期1_dtp = New System.Windows.Forms.DateTimePicker()
+        日期2_dtp = New System.Windows.Forms.DateTimePicker()
+        日期3_dtp = New System.Windows.Forms.DateTimePicker()
+        Panel1 = New System.Windows.Forms.Panel()
+        CType(字體_NUD, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(採購清單_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(供應商1_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(外埔報表_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(供應商_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(合計_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(物料圖1_pb, System.ComponentModel.ISupportInitialize).BeginInit()
+        SuspendLayout()
         '
         '上個月_bt
         '
-        Me.上個月_bt.Location = New System.Drawing.Point(632, 8)
-        Me.上個月_bt.Name = "上個月_bt"
-        Me.上個月_bt.Size = New System.Drawing.Size(150, 22)
-        Me.上個月_bt.Text = "上個月"
-        Me.Controls.Add(Me.上個月_bt)
+        上個月_bt.Location = New System.Drawing.Point(8, 6)
+        上個月_bt.Name = "上個月_bt"
+        上個月_bt.Size = New System.Drawing.Size(70, 27)
+        上個月_bt.TabIndex = 0
+        上個月_bt.Text = "上個月"
+        上個月_bt.UseVisualStyleBackColor = True
+        '
+        '中間日期_dtp
+        '
+        中間日期_dtp.CustomFormat = "yyyy/MM/dd"
+        中間日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        中間日期_dtp.Location = New System.Drawing.Point(82, 8)
+        中間日期_dtp.Name = "中間日期_dtp"
+        中間日期_dtp.Size = New System.Drawing.Size(110, 23)
+        中間日期_dtp.TabIndex = 1
+        '
+        '下個月_bt
+        '
+        下個月_bt.Location = New System.Drawing.Point(196, 6)
+        下個月_bt.Name = "下個月_bt"
+        下個月_bt.Size = New System.Drawing.Size(70, 27)
+        下個月_bt.TabIndex = 2
+        下個月_bt.Text = "下個月"
+        下個月_bt.UseVisualStyleBackColor = True
+        '
+        '會計月_ch
+        '
+        會計月_ch.AutoSize = True
+        會計月_ch.Checked = True
+        會計月_ch.CheckState = System.Windows.Forms.CheckState.Checked
+        會計月_ch.Location = New System.Drawing.Point(276, 9)
+        會計月_ch.Name = "會計月_ch"
+        會計月_ch.TabIndex = 3
+        會計月_ch.Text = "會計月"
+        會計月_ch.UseVisualStyleBackColor = True
+        '
+        '一般月_ch
+        '
+        一般月_ch.AutoSize = True
+        一般月_ch.Location = New System.Drawing.Point(348, 9)
+        一般月_ch.Name = "一般月_ch"
+        一般月_ch.TabIndex = 4
+        一般月_ch.Text = "一般月"
+        一般月_ch.UseVisualStyleBackColor = True
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(788, 8)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(150, 22)
-        Me.Label4.Text = "Label4"
-        Me.Controls.Add(Me.Label4)
-        '
-        '結束日期_dtp
-        '
-        Me.結束日期_dtp.Location = New System.Drawing.Point(944, 8)
-        Me.結束日期_dtp.Name = "結束日期_dtp"
-        Me.結束日期_dtp.Size = New System.Drawing.Size(150, 22)
-        Me.結束日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.結束日期_dtp.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.結束日期_dtp)
+        Label4.AutoSize = True
+        Label4.Location = New System.Drawing.Point(424, 11)
+        Label4.Name = "Label4"
+        Label4.TabIndex = 5
+        Label4.Text = "期間"
         '
         '開始日期_dtp
         '
-        Me.開始日期_dtp.Location = New System.Drawing.Point(1100, 8)
-        Me.開始日期_dtp.Name = "開始日期_dtp"
-        Me.開始日期_dtp.Size = New System.Drawing.Size(150, 22)
-        Me.開始日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.開始日期_dtp.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.開始日期_dtp)
-        '
-        '供應商_dgv
-        '
-        Me.供應商_dgv.Location = New System.Drawing.Point(8, 36)
-        Me.供應商_dgv.Name = "供應商_dgv"
-        Me.供應商_dgv.Size = New System.Drawing.Size(400, 200)
-        Me.供應商_dgv.AllowUserToAddRows = False
-        Me.Controls.Add(Me.供應商_dgv)
-        '
-        'Label9
-        '
-        Me.Label9.Location = New System.Drawing.Point(414, 36)
-        Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(150, 22)
-        Me.Label9.Text = "Label9"
-        Me.Controls.Add(Me.Label9)
-        '
-        '資料筆數1_tb
-        '
-        Me.資料筆數1_tb.Location = New System.Drawing.Point(570, 36)
-        Me.資料筆數1_tb.Name = "資料筆數1_tb"
-        Me.資料筆數1_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.資料筆數1_tb)
-        '
-        'Label10
-        '
-        Me.Label10.Location = New System.Drawing.Point(726, 36)
-        Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(150, 22)
-        Me.Label10.Text = "Label10"
-        Me.Controls.Add(Me.Label10)
-        '
-        '採購清單_dgv
-        '
-        Me.採購清單_dgv.Location = New System.Drawing.Point(8, 242)
-        Me.採購清單_dgv.Name = "採購清單_dgv"
-        Me.採購清單_dgv.Size = New System.Drawing.Size(400, 200)
-        Me.採購清單_dgv.AllowUserToAddRows = False
-        Me.Controls.Add(Me.採購清單_dgv)
-        '
-        'Label1
-        '
-        Me.Label1.Location = New System.Drawing.Point(414, 242)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(150, 22)
-        Me.Label1.Text = "Label1"
-        Me.Controls.Add(Me.Label1)
-        '
-        '資料筆數_tb
-        '
-        Me.資料筆數_tb.Location = New System.Drawing.Point(570, 242)
-        Me.資料筆數_tb.Name = "資料筆數_tb"
-        Me.資料筆數_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.資料筆數_tb)
-        '
-        'Label2
-        '
-        Me.Label2.Location = New System.Drawing.Point(726, 242)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(150, 22)
-        Me.Label2.Text = "Label2"
-        Me.Controls.Add(Me.Label2)
-        '
-        '大間距_ch
-        '
-        Me.大間距_ch.Location = New System.Drawing.Point(882, 242)
-        Me.大間距_ch.Name = "大間距_ch"
-        Me.大間距_ch.Size = New System.Drawing.Size(150, 22)
-        Me.大間距_ch.Text = "大間距"
-        Me.Controls.Add(Me.大間距_ch)
-        '
-        '中間距_ch
-        '
-        Me.中間距_ch.Location = New System.Drawing.Point(1038, 242)
-        Me.中間距_ch.Name = "中間距_ch"
-        Me.中間距_ch.Size = New System.Drawing.Size(150, 22)
-        Me.中間距_ch.Text = "中間距"
-        Me.Controls.Add(Me.中間距_ch)
-        '
-        '小間距_ch
-        '
-        Me.小間距_ch.Location = New System.Drawing.Point(8, 448)
-        Me.小間距_ch.Name = "小間距_ch"
-        Me.小間距_ch.Size = New System.Drawing.Size(150, 22)
-        Me.小間距_ch.Text = "小間距"
-        Me.Controls.Add(Me.小間距_ch)
-        '
-        '採購金額1_tb
-        '
-        Me.採購金額1_tb.Location = New System.Drawing.Point(164, 448)
-        Me.採購金額1_tb.Name = "採購金額1_tb"
-        Me.採購金額1_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.採購金額1_tb)
-        '
-        'Label6
-        '
-        Me.Label6.Location = New System.Drawing.Point(320, 448)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(150, 22)
-        Me.Label6.Text = "Label6"
-        Me.Controls.Add(Me.Label6)
-        '
-        '供應商_tb
-        '
-        Me.供應商_tb.Location = New System.Drawing.Point(476, 448)
-        Me.供應商_tb.Name = "供應商_tb"
-        Me.供應商_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.供應商_tb)
-        '
-        'Label3
-        '
-        Me.Label3.Location = New System.Drawing.Point(632, 448)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(150, 22)
-        Me.Label3.Text = "Label3"
-        Me.Controls.Add(Me.Label3)
-        '
-        '當月貨款_tb
-        '
-        Me.當月貨款_tb.Location = New System.Drawing.Point(788, 448)
-        Me.當月貨款_tb.Name = "當月貨款_tb"
-        Me.當月貨款_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.當月貨款_tb)
+        開始日期_dtp.CustomFormat = "yyyy/MM/dd"
+        開始日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        開始日期_dtp.Location = New System.Drawing.Point(462, 8)
+        開始日期_dtp.Name = "開始日期_dtp"
+        開始日期_dtp.Size = New System.Drawing.Size(105, 23)
+        開始日期_dtp.TabIndex = 6
         '
         'Label16
         '
-        Me.Label16.Location = New System.Drawing.Point(944, 448)
-        Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(150, 22)
-        Me.Label16.Text = "Label16"
-        Me.Controls.Add(Me.Label16)
+        Label16.AutoSize = True
+        Label16.Location = New System.Drawing.Point(569, 11)
+        Label16.Name = "Label16"
+        Label16.TabIndex = 7
+        Label16.Text = "~"
         '
-        '日期2_dtp
+        '結束日期_dtp
         '
-        Me.日期2_dtp.Location = New System.Drawing.Point(1100, 448)
-        Me.日期2_dtp.Name = "日期2_dtp"
-        Me.日期2_dtp.Size = New System.Drawing.Size(150, 22)
-        Me.日期2_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.日期2_dtp.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.日期2_dtp)
-        '
-        '日期1_dtp
-        '
-        Me.日期1_dtp.Location = New System.Drawing.Point(8, 476)
-        Me.日期1_dtp.Name = "日期1_dtp"
-        Me.日期1_dtp.Size = New System.Drawing.Size(150, 22)
-        Me.日期1_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.日期1_dtp.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.日期1_dtp)
-        '
-        '物料圖1_pb
-        '
-        Me.物料圖1_pb.Location = New System.Drawing.Point(164, 476)
-        Me.物料圖1_pb.Name = "物料圖1_pb"
-        Me.物料圖1_pb.Size = New System.Drawing.Size(120, 120)
-        Me.Controls.Add(Me.物料圖1_pb)
-        '
-        '採購明細_bt
-        '
-        Me.採購明細_bt.Location = New System.Drawing.Point(290, 476)
-        Me.採購明細_bt.Name = "採購明細_bt"
-        Me.採購明細_bt.Size = New System.Drawing.Size(150, 22)
-        Me.採購明細_bt.Text = "採購明細"
-        Me.Controls.Add(Me.採購明細_bt)
-        '
-        '應負帳款_bt
-        '
-        Me.應負帳款_bt.Location = New System.Drawing.Point(446, 476)
-        Me.應負帳款_bt.Name = "應負帳款_bt"
-        Me.應負帳款_bt.Size = New System.Drawing.Size(150, 22)
-        Me.應負帳款_bt.Text = "應負帳款"
-        Me.Controls.Add(Me.應負帳款_bt)
-        '
-        'DTP1
-        '
-        Me.DTP1.Location = New System.Drawing.Point(602, 476)
-        Me.DTP1.Name = "DTP1"
-        Me.DTP1.Size = New System.Drawing.Size(150, 22)
-        Me.DTP1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DTP1.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.DTP1)
-        '
-        'DTP2
-        '
-        Me.DTP2.Location = New System.Drawing.Point(758, 476)
-        Me.DTP2.Name = "DTP2"
-        Me.DTP2.Size = New System.Drawing.Size(150, 22)
-        Me.DTP2.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DTP2.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.DTP2)
-        '
-        '開啟供應商資料表_bt
-        '
-        Me.開啟供應商資料表_bt.Location = New System.Drawing.Point(914, 476)
-        Me.開啟供應商資料表_bt.Name = "開啟供應商資料表_bt"
-        Me.開啟供應商資料表_bt.Size = New System.Drawing.Size(150, 22)
-        Me.開啟供應商資料表_bt.Text = "開啟供應商資料表"
-        Me.Controls.Add(Me.開啟供應商資料表_bt)
+        結束日期_dtp.CustomFormat = "yyyy/MM/dd"
+        結束日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        結束日期_dtp.Location = New System.Drawing.Point(587, 8)
+        結束日期_dtp.Name = "結束日期_dtp"
+        結束日期_dtp.Size = New System.Drawing.Size(105, 23)
+        結束日期_dtp.TabIndex = 8
         '
         '重新讀取_bt
         '
-        Me.重新讀取_bt.Location = New System.Drawing.Point(1070, 476)
-        Me.重新讀取_bt.Name = "重新讀取_bt"
-        Me.重新讀取_bt.Size = New System.Drawing.Size(150, 22)
-        Me.重新讀取_bt.Text = "重新讀取"
-        Me.Controls.Add(Me.重新讀取_bt)
+        重新讀取_bt.Location = New System.Drawing.Point(704, 6)
+        重新讀取_bt.Name = "重新讀取_bt"
+        重新讀取_bt.Size = New System.Drawing.Size(80, 27)
+        重新讀取_bt.TabIndex = 9
+        重新讀取_bt.Text = "重新讀取"
+        重新讀取_bt.UseVisualStyleBackColor = True
         '
         '存檔_bt
         '
-        Me.存檔_bt.Location = New System.Drawing.Point(8, 602)
-        Me.存檔_bt.Name = "存檔_bt"
-        Me.存檔_bt.Size = New System.Drawing.Size(150, 22)
-        Me.存檔_bt.Text = "存檔"
-        Me.Controls.Add(Me.存檔_bt)
-        '
-        '個人實付_tb
-        '
-        Me.個人實付_tb.Location = New System.Drawing.Point(164, 602)
-        Me.個人實付_tb.Name = "個人實付_tb"
-        Me.個人實付_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.個人實付_tb)
-        '
-        'Label5
-        '
-        Me.Label5.Location = New System.Drawing.Point(320, 602)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(150, 22)
-        Me.Label5.Text = "Label5"
-        Me.Controls.Add(Me.Label5)
-        '
-        '公司實付_tb
-        '
-        Me.公司實付_tb.Location = New System.Drawing.Point(476, 602)
-        Me.公司實付_tb.Name = "公司實付_tb"
-        Me.公司實付_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.公司實付_tb)
-        '
-        'Label7
-        '
-        Me.Label7.Location = New System.Drawing.Point(632, 602)
-        Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(150, 22)
-        Me.Label7.Text = "Label7"
-        Me.Controls.Add(Me.Label7)
-        '
-        '實付金額_tb
-        '
-        Me.實付金額_tb.Location = New System.Drawing.Point(788, 602)
-        Me.實付金額_tb.Name = "實付金額_tb"
-        Me.實付金額_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.實付金額_tb)
-        '
-        'Label8
-        '
-        Me.Label8.Location = New System.Drawing.Point(944, 602)
-        Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(150, 22)
-        Me.Label8.Text = "Label8"
-        Me.Controls.Add(Me.Label8)
-        '
-        '其他扣款_tb
-        '
-        Me.其他扣款_tb.Location = New System.Drawing.Point(1100, 602)
-        Me.其他扣款_tb.Name = "其他扣款_tb"
-        Me.其他扣款_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.其他扣款_tb)
-        '
-        'Label11
-        '
-        Me.Label11.Location = New System.Drawing.Point(8, 630)
-        Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(150, 22)
-        Me.Label11.Text = "Label11"
-        Me.Controls.Add(Me.Label11)
-        '
-        '廣告費_tb
-        '
-        Me.廣告費_tb.Location = New System.Drawing.Point(164, 630)
-        Me.廣告費_tb.Name = "廣告費_tb"
-        Me.廣告費_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.廣告費_tb)
-        '
-        'Label12
-        '
-        Me.Label12.Location = New System.Drawing.Point(320, 630)
-        Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(150, 22)
-        Me.Label12.Text = "Label12"
-        Me.Controls.Add(Me.Label12)
-        '
-        '稅金_tb
-        '
-        Me.稅金_tb.Location = New System.Drawing.Point(476, 630)
-        Me.稅金_tb.Name = "稅金_tb"
-        Me.稅金_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.稅金_tb)
-        '
-        'Label13
-        '
-        Me.Label13.Location = New System.Drawing.Point(632, 630)
-        Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(150, 22)
-        Me.Label13.Text = "Label13"
-        Me.Controls.Add(Me.Label13)
-        '
-        '合計_dgv
-        '
-        Me.合計_dgv.Location = New System.Drawing.Point(788, 630)
-        Me.合計_dgv.Name = "合計_dgv"
-        Me.合計_dgv.Size = New System.Drawing.Size(400, 200)
-        Me.合計_dgv.AllowUserToAddRows = False
-        Me.Controls.Add(Me.合計_dgv)
+        存檔_bt.Location = New System.Drawing.Point(788, 6)
+        存檔_bt.Name = "存檔_bt"
+        存檔_bt.Size = New System.Drawing.Size(80, 27)
+        存檔_bt.TabIndex = 10
+        存檔_bt.Text = "存檔"
+        存檔_bt.UseVisualStyleBackColor = True
         '
         '匯出Excel_bt
         '
-        Me.匯出Excel_bt.Location = New System.Drawing.Point(8, 836)
-        Me.匯出Excel_bt.Name = "匯出Excel_bt"
-        Me.匯出Excel_bt.Size = New System.Drawing.Size(150, 22)
-        Me.匯出Excel_bt.Text = "匯出Excel"
-        Me.Controls.Add(Me.匯出Excel_bt)
+        匯出Excel_bt.Location = New System.Drawing.Point(872, 6)
+        匯出Excel_bt.Name = "匯出Excel_bt"
+        匯出Excel_bt.Size = New System.Drawing.Size(90, 27)
+        匯出Excel_bt.TabIndex = 11
+        匯出Excel_bt.Text = "匯出Excel"
+        匯出Excel_bt.UseVisualStyleBackColor = True
         '
-        '字體_NUD
+        '開啟供應商資料表_bt
         '
-        Me.字體_NUD.Location = New System.Drawing.Point(164, 836)
-        Me.字體_NUD.Name = "字體_NUD"
-        Me.字體_NUD.Size = New System.Drawing.Size(150, 22)
-        Me.字體_NUD.Maximum = New Decimal(New Integer() {100000000, 0, 0, 0})
-        Me.Controls.Add(Me.字體_NUD)
+        開啟供應商資料表_bt.Location = New System.Drawing.Point(966, 6)
+        開啟供應商資料表_bt.Name = "開啟供應商資料表_bt"
+        開啟供應商資料表_bt.Size = New System.Drawing.Size(120, 27)
+        開啟供應商資料表_bt.TabIndex = 12
+        開啟供應商資料表_bt.Text = "供應商資料表"
+        開啟供應商資料表_bt.UseVisualStyleBackColor = True
         '
         '字體大小調整_lb
         '
-        Me.字體大小調整_lb.Location = New System.Drawing.Point(320, 836)
-        Me.字體大小調整_lb.Name = "字體大小調整_lb"
-        Me.字體大小調整_lb.Size = New System.Drawing.Size(150, 22)
-        Me.字體大小調整_lb.Text = "字體大小調整"
-        Me.Controls.Add(Me.字體大小調整_lb)
+        字體大小調整_lb.AutoSize = True
+        字體大小調整_lb.Location = New System.Drawing.Point(1096, 11)
+        字體大小調整_lb.Name = "字體大小調整_lb"
+        字體大小調整_lb.TabIndex = 13
+        字體大小調整_lb.Text = "字體大小"
         '
-        '應負帳款退回_bt
+        '字體_NUD
         '
-        Me.應負帳款退回_bt.Location = New System.Drawing.Point(476, 836)
-        Me.應負帳款退回_bt.Name = "應負帳款退回_bt"
-        Me.應負帳款退回_bt.Size = New System.Drawing.Size(150, 22)
-        Me.應負帳款退回_bt.Text = "應負帳款退回"
-        Me.Controls.Add(Me.應負帳款退回_bt)
+        字體_NUD.Location = New System.Drawing.Point(1156, 8)
+        字體_NUD.DecimalPlaces = 1
+        字體_NUD.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        字體_NUD.Maximum = New Decimal(New Integer() {20, 0, 0, 0})
+        字體_NUD.Minimum = New Decimal(New Integer() {6, 0, 0, 0})
+        字體_NUD.Name = "字體_NUD"
+        字體_NUD.Size = New System.Drawing.Size(56, 23)
+        字體_NUD.TabIndex = 14
+        字體_NUD.Value = New Decimal(New Integer() {9, 0, 0, 0})
         '
-        '資料流水號_tb
+        '採購明細_bt
         '
-        Me.資料流水號_tb.Location = New System.Drawing.Point(632, 836)
-        Me.資料流水號_tb.Name = "資料流水號_tb"
-        Me.資料流水號_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.資料流水號_tb)
+        採購明細_bt.Location = New System.Drawing.Point(8, 38)
+        採購明細_bt.Name = "採購明細_bt"
+        採購明細_bt.Size = New System.Drawing.Size(90, 27)
+        採購明細_bt.TabIndex = 15
+        採購明細_bt.Text = "採購明細"
+        採購明細_bt.UseVisualStyleBackColor = True
         '
-        '提示_lb
+        '應負帳款_bt
         '
-        Me.提示_lb.Location = New System.Drawing.Point(788, 836)
-        Me.提示_lb.Name = "提示_lb"
-        Me.提示_lb.Size = New System.Drawing.Size(150, 22)
-        Me.提示_lb.Text = "提示"
-        Me.Controls.Add(Me.提示_lb)
-        '
-        '開單_bt
-        '
-        Me.開單_bt.Location = New System.Drawing.Point(944, 836)
-        Me.開單_bt.Name = "開單_bt"
-        Me.開單_bt.Size = New System.Drawing.Size(150, 22)
-        Me.開單_bt.Text = "開單"
-        Me.Controls.Add(Me.開單_bt)
-        '
-        '轉財務系統_bt
-        '
-        Me.轉財務系統_bt.Location = New System.Drawing.Point(1100, 836)
-        Me.轉財務系統_bt.Name = "轉財務系統_bt"
-        Me.轉財務系統_bt.Size = New System.Drawing.Size(150, 22)
-        Me.轉財務系統_bt.Text = "轉財務系統"
-        Me.Controls.Add(Me.轉財務系統_bt)
-        '
-        'Label14
-        '
-        Me.Label14.Location = New System.Drawing.Point(8, 864)
-        Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(150, 22)
-        Me.Label14.Text = "Label14"
-        Me.Controls.Add(Me.Label14)
-        '
-        '主會科_cb
-        '
-        Me.主會科_cb.Location = New System.Drawing.Point(164, 864)
-        Me.主會科_cb.Name = "主會科_cb"
-        Me.主會科_cb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.主會科_cb)
-        '
-        '主會科編號_cb
-        '
-        Me.主會科編號_cb.Location = New System.Drawing.Point(320, 864)
-        Me.主會科編號_cb.Name = "主會科編號_cb"
-        Me.主會科編號_cb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.主會科編號_cb)
-        '
-        '副會科_cb
-        '
-        Me.副會科_cb.Location = New System.Drawing.Point(476, 864)
-        Me.副會科_cb.Name = "副會科_cb"
-        Me.副會科_cb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.副會科_cb)
-        '
-        '副會科編號_cb
-        '
-        Me.副會科編號_cb.Location = New System.Drawing.Point(632, 864)
-        Me.副會科編號_cb.Name = "副會科編號_cb"
-        Me.副會科編號_cb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.副會科編號_cb)
-        '
-        '幣別_cb
-        '
-        Me.幣別_cb.Location = New System.Drawing.Point(788, 864)
-        Me.幣別_cb.Name = "幣別_cb"
-        Me.幣別_cb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.幣別_cb)
-        '
-        '子會科編號_cb
-        '
-        Me.子會科編號_cb.Location = New System.Drawing.Point(944, 864)
-        Me.子會科編號_cb.Name = "子會科編號_cb"
-        Me.子會科編號_cb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.子會科編號_cb)
-        '
-        '營運成本收支單號_tb
-        '
-        Me.營運成本收支單號_tb.Location = New System.Drawing.Point(1100, 864)
-        Me.營運成本收支單號_tb.Name = "營運成本收支單號_tb"
-        Me.營運成本收支單號_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.營運成本收支單號_tb)
-        '
-        '申請人_tb
-        '
-        Me.申請人_tb.Location = New System.Drawing.Point(8, 892)
-        Me.申請人_tb.Name = "申請人_tb"
-        Me.申請人_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.申請人_tb)
-        '
-        '日期_dtp
-        '
-        Me.日期_dtp.Location = New System.Drawing.Point(164, 892)
-        Me.日期_dtp.Name = "日期_dtp"
-        Me.日期_dtp.Size = New System.Drawing.Size(150, 22)
-        Me.日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.日期_dtp.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.日期_dtp)
-        '
-        '日期3_dtp
-        '
-        Me.日期3_dtp.Location = New System.Drawing.Point(320, 892)
-        Me.日期3_dtp.Name = "日期3_dtp"
-        Me.日期3_dtp.Size = New System.Drawing.Size(150, 22)
-        Me.日期3_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.日期3_dtp.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.日期3_dtp)
-        '
-        '日期5_dtp
-        '
-        Me.日期5_dtp.Location = New System.Drawing.Point(476, 892)
-        Me.日期5_dtp.Name = "日期5_dtp"
-        Me.日期5_dtp.Size = New System.Drawing.Size(150, 22)
-        Me.日期5_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.日期5_dtp.CustomFormat = "yyyy/MM/dd"
-        Me.Controls.Add(Me.日期5_dtp)
-        '
-        '供應商1_dgv
-        '
-        Me.供應商1_dgv.Location = New System.Drawing.Point(632, 892)
-        Me.供應商1_dgv.Name = "供應商1_dgv"
-        Me.供應商1_dgv.Size = New System.Drawing.Size(400, 200)
-        Me.供應商1_dgv.AllowUserToAddRows = False
-        Me.Controls.Add(Me.供應商1_dgv)
-        '
-        '子會科_cb
-        '
-        Me.子會科_cb.Location = New System.Drawing.Point(1038, 892)
-        Me.子會科_cb.Name = "子會科_cb"
-        Me.子會科_cb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.子會科_cb)
-        '
-        '備註_ch
-        '
-        Me.備註_ch.Location = New System.Drawing.Point(8, 1098)
-        Me.備註_ch.Name = "備註_ch"
-        Me.備註_ch.Size = New System.Drawing.Size(150, 22)
-        Me.備註_ch.Text = "備註"
-        Me.Controls.Add(Me.備註_ch)
-        '
-        '申請與採購日期_ch
-        '
-        Me.申請與採購日期_ch.Location = New System.Drawing.Point(164, 1098)
-        Me.申請與採購日期_ch.Name = "申請與採購日期_ch"
-        Me.申請與採購日期_ch.Size = New System.Drawing.Size(150, 22)
-        Me.申請與採購日期_ch.Text = "申請與採購日期"
-        Me.Controls.Add(Me.申請與採購日期_ch)
-        '
-        'Label18
-        '
-        Me.Label18.Location = New System.Drawing.Point(320, 1098)
-        Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(150, 22)
-        Me.Label18.Text = "Label18"
-        Me.Controls.Add(Me.Label18)
-        '
-        '明細表存檔_bt
-        '
-        Me.明細表存檔_bt.Location = New System.Drawing.Point(476, 1098)
-        Me.明細表存檔_bt.Name = "明細表存檔_bt"
-        Me.明細表存檔_bt.Size = New System.Drawing.Size(150, 22)
-        Me.明細表存檔_bt.Text = "明細表存檔"
-        Me.Controls.Add(Me.明細表存檔_bt)
-        '
-        'Label19
-        '
-        Me.Label19.Location = New System.Drawing.Point(632, 1098)
-        Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(150, 22)
-        Me.Label19.Text = "Label19"
-        Me.Controls.Add(Me.Label19)
-        '
-        '指定_bt
-        '
-        Me.指定_bt.Location = New System.Drawing.Point(788, 1098)
-        Me.指定_bt.Name = "指定_bt"
-        Me.指定_bt.Size = New System.Drawing.Size(150, 22)
-        Me.指定_bt.Text = "指定"
-        Me.Controls.Add(Me.指定_bt)
-        '
-        'Panel1
-        '
-        Me.Panel1.Location = New System.Drawing.Point(944, 1098)
-        Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(120, 120)
-        Me.Controls.Add(Me.Panel1)
-        '
-        '外埔報表_dgv
-        '
-        Me.外埔報表_dgv.Location = New System.Drawing.Point(8, 1224)
-        Me.外埔報表_dgv.Name = "外埔報表_dgv"
-        Me.外埔報表_dgv.Size = New System.Drawing.Size(400, 200)
-        Me.外埔報表_dgv.AllowUserToAddRows = False
-        Me.Controls.Add(Me.外埔報表_dgv)
+        應負帳款_bt.Enabled = False
+        應負帳款_bt.Location = New System.Drawing.Point(102, 38)
+        應負帳款_bt.Name = "應負帳款_bt"
+        應負帳款_bt.Size = New System.Drawing.Size(90, 27)
+        應負帳款_bt.TabIndex = 16
+        應負帳款_bt.Text = "應付帳款"
+        應負帳款_bt.UseVisualStyleBackColor = True
         '
         '補充備註_bt
         '
-        Me.補充備註_bt.Location = New System.Drawing.Point(414, 1224)
-        Me.補充備註_bt.Name = "補充備註_bt"
-        Me.補充備註_bt.Size = New System.Drawing.Size(150, 22)
-        Me.補充備註_bt.Text = "補充備註"
-        Me.Controls.Add(Me.補充備註_bt)
+        補充備註_bt.Location = New System.Drawing.Point(196, 38)
+        補充備註_bt.Name = "補充備註_bt"
+        補充備註_bt.Size = New System.Drawing.Size(90, 27)
+        補充備註_bt.TabIndex = 17
+        補充備註_bt.Text = "補充備註"
+        補充備註_bt.UseVisualStyleBackColor = True
+        '
+        '應負帳款退回_bt
+        '
+        應負帳款退回_bt.Location = New System.Drawing.Point(290, 38)
+        應負帳款退回_bt.Name = "應負帳款退回_bt"
+        應負帳款退回_bt.Size = New System.Drawing.Size(110, 27)
+        應負帳款退回_bt.TabIndex = 18
+        應負帳款退回_bt.Text = "應付帳款退回"
+        應負帳款退回_bt.UseVisualStyleBackColor = True
+        '
+        '資料流水號_tb
+        '
+        資料流水號_tb.Location = New System.Drawing.Point(404, 40)
+        資料流水號_tb.Name = "資料流水號_tb"
+        資料流水號_tb.ReadOnly = True
+        資料流水號_tb.Size = New System.Drawing.Size(110, 23)
+        資料流水號_tb.TabIndex = 19
         '
         '流水號_tb
         '
-        Me.流水號_tb.Location = New System.Drawing.Point(570, 1224)
-        Me.流水號_tb.Name = "流水號_tb"
-        Me.流水號_tb.Size = New System.Drawing.Size(150, 22)
-        Me.Controls.Add(Me.流水號_tb)
+        流水號_tb.Location = New System.Drawing.Point(518, 40)
+        流水號_tb.Name = "流水號_tb"
+        流水號_tb.ReadOnly = True
+        流水號_tb.Size = New System.Drawing.Size(110, 23)
+        流水號_tb.TabIndex = 20
         '
-        '明細表存檔_bt
+        '小間距_ch
         '
-        Me.明細表存檔_bt.Location = New System.Drawing.Point(726, 1224)
-        Me.明細表存檔_bt.Name = "明細表存檔_bt"
-        Me.明細表存檔_bt.Size = New System.Drawing.Size(150, 22)
-        Me.明細表存檔_bt.Text = "明細表存檔"
-        Me.Controls.Add(Me.明細表存檔_bt)
+        小間距_ch.AutoSize = True
+        小間距_ch.Location = New System.Drawing.Point(640, 42)
+        小間距_ch.Name = "小間距_ch"
+        小間距_ch.TabIndex = 21
+        小間距_ch.Text = "小間距"
+        小間距_ch.UseVisualStyleBackColor = True
         '
-        '指定_bt
+        '中間距_ch
         '
-        Me.指定_bt.Location = New System.Drawing.Point(882, 1224)
-        Me.指定_bt.Name = "指定_bt"
-        Me.指定_bt.Size = New System.Drawing.Size(150, 22)
-        Me.指定_bt.Text = "指定"
-        Me.Controls.Add(Me.指定_bt)
+        中間距_ch.AutoSize = True
+        中間距_ch.Location = New System.Drawing.Point(704, 42)
+        中間距_ch.Name = "中間距_ch"
+        中間距_ch.TabIndex = 22
+        中間距_ch.Text = "中間距"
+        中間距_ch.UseVisualStyleBackColor = True
+        '
+        '大間距_ch
+        '
+        大間距_ch.AutoSize = True
+        大間距_ch.Location = New System.Drawing.Point(768, 42)
+        大間距_ch.Name = "大間距_ch"
+        大間距_ch.TabIndex = 23
+        大間距_ch.Text = "大間距"
+        大間距_ch.UseVisualStyleBackColor = True
         '
         '備註_ch
         '
-        Me.備註_ch.Location = New System.Drawing.Point(1038, 1224)
-        Me.備註_ch.Name = "備註_ch"
-        Me.備註_ch.Size = New System.Drawing.Size(150, 22)
-        Me.備註_ch.Text = "備註"
-        Me.Controls.Add(Me.備註_ch)
+        備註_ch.AutoSize = True
+        備註_ch.Location = New System.Drawing.Point(840, 42)
+        備註_ch.Name = "備註_ch"
+        備註_ch.TabIndex = 24
+        備註_ch.Text = "備註"
+        備註_ch.UseVisualStyleBackColor = True
         '
         '申請與採購日期_ch
         '
-        Me.申請與採購日期_ch.Location = New System.Drawing.Point(8, 1430)
-        Me.申請與採購日期_ch.Name = "申請與採購日期_ch"
-        Me.申請與採購日期_ch.Size = New System.Drawing.Size(150, 22)
-        Me.申請與採購日期_ch.Text = "申請與採購日期"
-        Me.Controls.Add(Me.申請與採購日期_ch)
+        申請與採購日期_ch.AutoSize = True
+        申請與採購日期_ch.Location = New System.Drawing.Point(898, 42)
+        申請與採購日期_ch.Name = "申請與採購日期_ch"
+        申請與採購日期_ch.TabIndex = 25
+        申請與採購日期_ch.Text = "申請與採購日期"
+        申請與採購日期_ch.UseVisualStyleBackColor = True
+        '
+        'Label14
+        '
+        Label14.AutoSize = True
+        Label14.Location = New System.Drawing.Point(8, 75)
+        Label14.Name = "Label14"
+        Label14.TabIndex = 26
+        Label14.Text = "會計科目"
+        '
+        '主會科_cb
+        '
+        主會科_cb.FormattingEnabled = True
+        主會科_cb.Location = New System.Drawing.Point(66, 72)
+        主會科_cb.Name = "主會科_cb"
+        主會科_cb.Size = New System.Drawing.Size(110, 24)
+        主會科_cb.TabIndex = 27
+        '
+        '主會科編號_cb
+        '
+        主會科編號_cb.FormattingEnabled = True
+        主會科編號_cb.Location = New System.Drawing.Point(180, 72)
+        主會科編號_cb.Name = "主會科編號_cb"
+        主會科編號_cb.Size = New System.Drawing.Size(60, 24)
+        主會科編號_cb.TabIndex = 28
+        '
+        '副會科_cb
+        '
+        副會科_cb.FormattingEnabled = True
+        副會科_cb.Location = New System.Drawing.Point(244, 72)
+        副會科_cb.Name = "副會科_cb"
+        副會科_cb.Size = New System.Drawing.Size(120, 24)
+        副會科_cb.TabIndex = 29
+        '
+        '副會科編號_cb
+        '
+        副會科編號_cb.FormattingEnabled = True
+        副會科編號_cb.Location = New System.Drawing.Point(368, 72)
+        副會科編號_cb.Name = "副會科編號_cb"
+        副會科編號_cb.Size = New System.Drawing.Size(76, 24)
+        副會科編號_cb.TabIndex = 30
+        '
+        '子會科_cb
+        '
+        子會科_cb.FormattingEnabled = True
+        子會科_cb.Location = New System.Drawing.Point(448, 72)
+        子會科_cb.Name = "子會科_cb"
+        子會科_cb.Size = New System.Drawing.Size(150, 24)
+        子會科_cb.TabIndex = 31
+        '
+        '子會科編號_cb
+        '
+        子會科編號_cb.FormattingEnabled = True
+        子會科編號_cb.Location = New System.Drawing.Point(602, 72)
+        子會科編號_cb.Name = "子會科編號_cb"
+        子會科編號_cb.Size = New System.Drawing.Size(96, 24)
+        子會科編號_cb.TabIndex = 32
+        '
+        'Label18
+        '
+        Label18.AutoSize = True
+        Label18.Location = New System.Drawing.Point(702, 75)
+        Label18.Name = "Label18"
+        Label18.TabIndex = 33
+        Label18.Text = "幣別"
+        '
+        '幣別_cb
+        '
+        幣別_cb.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        幣別_cb.FormattingEnabled = True
+        幣別_cb.Items.AddRange(New Object() {"台幣現金", "人民幣現金"})
+        幣別_cb.Location = New System.Drawing.Point(734, 72)
+        幣別_cb.Name = "幣別_cb"
+        幣別_cb.Size = New System.Drawing.Size(96, 24)
+        幣別_cb.TabIndex = 34
+        '
+        '日期_dtp
+        '
+        日期_dtp.CustomFormat = "yyyy/MM/dd"
+        日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        日期_dtp.Location = New System.Drawing.Point(836, 72)
+        日期_dtp.Name = "日期_dtp"
+        日期_dtp.Size = New System.Drawing.Size(105, 23)
+        日期_dtp.TabIndex = 35
+        '
+        '轉財務系統_bt
+        '
+        轉財務系統_bt.Location = New System.Drawing.Point(946, 70)
+        轉財務系統_bt.Name = "轉財務系統_bt"
+        轉財務系統_bt.Size = New System.Drawing.Size(100, 27)
+        轉財務系統_bt.TabIndex = 36
+        轉財務系統_bt.Text = "轉財務系統"
+        轉財務系統_bt.UseVisualStyleBackColor = True
+        '
+        '開單_bt
+        '
+        開單_bt.Location = New System.Drawing.Point(1050, 70)
+        開單_bt.Name = "開單_bt"
+        開單_bt.Size = New System.Drawing.Size(56, 27)
+        開單_bt.TabIndex = 37
+        開單_bt.Text = "開單"
+        開單_bt.UseVisualStyleBackColor = True
+        '
+        '營運成本收支單號_tb
+        '
+        營運成本收支單號_tb.Location = New System.Drawing.Point(1110, 72)
+        營運成本收支單號_tb.Name = "營運成本收支單號_tb"
+        營運成本收支單號_tb.ReadOnly = True
+        營運成本收支單號_tb.Size = New System.Drawing.Size(150, 23)
+        營運成本收支單號_tb.TabIndex = 38
+        '
+        '申請人_tb
+        '
+        申請人_tb.Location = New System.Drawing.Point(1264, 72)
+        申請人_tb.Name = "申請人_tb"
+        申請人_tb.ReadOnly = True
+        申請人_tb.Size = New System.Drawing.Size(80, 23)
+        申請人_tb.TabIndex = 39
+        '
+        'Label19
+        '
+        Label19.AutoSize = True
+        Label19.Location = New System.Drawing.Point(8, 107)
+        Label19.Name = "Label19"
+        Label19.TabIndex = 40
+        Label19.Text = "過帳日期"
+        '
+        '日期5_dtp
+        '
+        日期5_dtp.CustomFormat = "yyyy/MM/dd"
+        日期5_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        日期5_dtp.Location = New System.Drawing.Point(66, 104)
+        日期5_dtp.Name = "日期5_dtp"
+        日期5_dtp.Size = New System.Drawing.Size(105, 23)
+        日期5_dtp.TabIndex = 41
+        '
+        '指定_bt
+        '
+        指定_bt.Location = New System.Drawing.Point(176, 102)
+        指定_bt.Name = "指定_bt"
+        指定_bt.Size = New System.Drawing.Size(56, 27)
+        指定_bt.TabIndex = 42
+        指定_bt.Text = "指定"
+        指定_bt.UseVisualStyleBackColor = True
+        '
+        '明細表存檔_bt
+        '
+        明細表存檔_bt.Location = New System.Drawing.Point(236, 102)
+        明細表存檔_bt.Name = "明細表存檔_bt"
+        明細表存檔_bt.Size = New System.Drawing.Size(100, 27)
+        明細表存檔_bt.TabIndex = 43
+        明細表存檔_bt.Text = "明細表存檔"
+        明細表存檔_bt.UseVisualStyleBackColor = True
+        '
+        '提示_lb
+        '
+        提示_lb.ForeColor = System.Drawing.Color.Blue
+        提示_lb.Location = New System.Drawing.Point(344, 107)
+        提示_lb.Name = "提示_lb"
+        提示_lb.Size = New System.Drawing.Size(600, 16)
+        提示_lb.TabIndex = 44
+        提示_lb.Text = ""
+        '
+        'Label3
+        '
+        Label3.AutoSize = True
+        Label3.Location = New System.Drawing.Point(8, 139)
+        Label3.Name = "Label3"
+        Label3.TabIndex = 45
+        Label3.Text = "當月貨款"
+        '
+        '當月貨款_tb
+        '
+        當月貨款_tb.Location = New System.Drawing.Point(66, 136)
+        當月貨款_tb.Name = "當月貨款_tb"
+        當月貨款_tb.ReadOnly = True
+        當月貨款_tb.Size = New System.Drawing.Size(84, 23)
+        當月貨款_tb.TabIndex = 46
+        當月貨款_tb.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label13
+        '
+        Label13.AutoSize = True
+        Label13.Location = New System.Drawing.Point(156, 139)
+        Label13.Name = "Label13"
+        Label13.TabIndex = 47
+        Label13.Text = "稅金"
+        '
+        '稅金_tb
+        '
+        稅金_tb.Location = New System.Drawing.Point(214, 136)
+        稅金_tb.Name = "稅金_tb"
+        稅金_tb.ReadOnly = True
+        稅金_tb.Size = New System.Drawing.Size(84, 23)
+        稅金_tb.TabIndex = 48
+        稅金_tb.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label12
+        '
+        Label12.AutoSize = True
+        Label12.Location = New System.Drawing.Point(304, 139)
+        Label12.Name = "Label12"
+        Label12.TabIndex = 49
+        Label12.Text = "廣告費"
+        '
+        '廣告費_tb
+        '
+        廣告費_tb.Location = New System.Drawing.Point(362, 136)
+        廣告費_tb.Name = "廣告費_tb"
+        廣告費_tb.ReadOnly = True
+        廣告費_tb.Size = New System.Drawing.Size(84, 23)
+        廣告費_tb.TabIndex = 50
+        廣告費_tb.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label11
+        '
+        Label11.AutoSize = True
+        Label11.Location = New System.Drawing.Point(452, 139)
+        Label11.Name = "Label11"
+        Label11.TabIndex = 51
+        Label11.Text = "其他扣款"
+        '
+        '其他扣款_tb
+        '
+        其他扣款_tb.Location = New System.Drawing.Point(510, 136)
+        其他扣款_tb.Name = "其他扣款_tb"
+        其他扣款_tb.ReadOnly = True
+        其他扣款_tb.Size = New System.Drawing.Size(84, 23)
+        其他扣款_tb.TabIndex = 52
+        其他扣款_tb.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label8
+        '
+        Label8.AutoSize = True
+        Label8.Location = New System.Drawing.Point(600, 139)
+        Label8.Name = "Label8"
+        Label8.TabIndex = 53
+        Label8.Text = "實付金額"
+        '
+        '實付金額_tb
+        '
+        實付金額_tb.Location = New System.Drawing.Point(658, 136)
+        實付金額_tb.Name = "實付金額_tb"
+        實付金額_tb.ReadOnly = True
+        實付金額_tb.Size = New System.Drawing.Size(84, 23)
+        實付金額_tb.TabIndex = 54
+        實付金額_tb.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label7
+        '
+        Label7.AutoSize = True
+        Label7.Location = New System.Drawing.Point(748, 139)
+        Label7.Name = "Label7"
+        Label7.TabIndex = 55
+        Label7.Text = "公司實付"
+        '
+        '公司實付_tb
+        '
+        公司實付_tb.Location = New System.Drawing.Point(806, 136)
+        公司實付_tb.Name = "公司實付_tb"
+        公司實付_tb.ReadOnly = True
+        公司實付_tb.Size = New System.Drawing.Size(84, 23)
+        公司實付_tb.TabIndex = 56
+        公司實付_tb.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label5
+        '
+        Label5.AutoSize = True
+        Label5.Location = New System.Drawing.Point(896, 139)
+        Label5.Name = "Label5"
+        Label5.TabIndex = 57
+        Label5.Text = "個人實付"
+        '
+        '個人實付_tb
+        '
+        個人實付_tb.Location = New System.Drawing.Point(954, 136)
+        個人實付_tb.Name = "個人實付_tb"
+        個人實付_tb.ReadOnly = True
+        個人實付_tb.Size = New System.Drawing.Size(84, 23)
+        個人實付_tb.TabIndex = 58
+        個人實付_tb.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label6
+        '
+        Label6.AutoSize = True
+        Label6.Location = New System.Drawing.Point(1044, 139)
+        Label6.Name = "Label6"
+        Label6.TabIndex = 59
+        Label6.Text = "採購金額"
+        '
+        '採購金額1_tb
+        '
+        採購金額1_tb.Location = New System.Drawing.Point(1102, 136)
+        採購金額1_tb.Name = "採購金額1_tb"
+        採購金額1_tb.ReadOnly = True
+        採購金額1_tb.Size = New System.Drawing.Size(84, 23)
+        採購金額1_tb.TabIndex = 60
+        採購金額1_tb.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label10
+        '
+        Label10.AutoSize = True
+        Label10.Location = New System.Drawing.Point(1192, 139)
+        Label10.Name = "Label10"
+        Label10.TabIndex = 61
+        Label10.Text = "供應商"
+        '
+        '供應商_tb
+        '
+        供應商_tb.Location = New System.Drawing.Point(1250, 136)
+        供應商_tb.Name = "供應商_tb"
+        供應商_tb.ReadOnly = True
+        供應商_tb.Size = New System.Drawing.Size(84, 23)
+        供應商_tb.TabIndex = 62
+        '
+        'Label1
+        '
+        Label1.AutoSize = True
+        Label1.Location = New System.Drawing.Point(1340, 139)
+        Label1.Name = "Label1"
+        Label1.TabIndex = 63
+        Label1.Text = "明細筆數"
+        '
+        '資料筆數_tb
+        '
+        資料筆數_tb.Location = New System.Drawing.Point(1398, 136)
+        資料筆數_tb.Name = "資料筆數_tb"
+        資料筆數_tb.ReadOnly = True
+        資料筆數_tb.Size = New System.Drawing.Size(40, 23)
+        資料筆數_tb.TabIndex = 64
+        '
+        'Label9
+        '
+        Label9.AutoSize = True
+        Label9.Location = New System.Drawing.Point(1444, 139)
+        Label9.Name = "Label9"
+        Label9.TabIndex = 65
+        Label9.Text = "供應商筆數"
+        '
+        '資料筆數1_tb
+        '
+        資料筆數1_tb.Location = New System.Drawing.Point(1514, 136)
+        資料筆數1_tb.Name = "資料筆數1_tb"
+        資料筆數1_tb.ReadOnly = True
+        資料筆數1_tb.Size = New System.Drawing.Size(40, 23)
+        資料筆數1_tb.TabIndex = 66
+        '
+        '採購清單_dgv
+        '
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(245, Byte), Integer), CType(CType(255, Byte), Integer))
+        採購清單_dgv.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        採購清單_dgv.AllowUserToAddRows = False
+        採購清單_dgv.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        採購清單_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        採購清單_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        採購清單_dgv.Location = New System.Drawing.Point(8, 168)
+        採購清單_dgv.Name = "採購清單_dgv"
+        採購清單_dgv.RowHeadersWidth = 20
+        採購清單_dgv.RowTemplate.Height = 24
+        採購清單_dgv.Size = New System.Drawing.Size(1100, 640)
+        採購清單_dgv.TabIndex = 67
+        '
+        '供應商1_dgv
+        '
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(245, Byte), Integer), CType(CType(255, Byte), Integer))
+        供應商1_dgv.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle2
+        供應商1_dgv.AllowUserToAddRows = False
+        供應商1_dgv.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        供應商1_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        供應商1_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        供應商1_dgv.Location = New System.Drawing.Point(8, 168)
+        供應商1_dgv.Name = "供應商1_dgv"
+        供應商1_dgv.RowHeadersWidth = 20
+        供應商1_dgv.RowTemplate.Height = 24
+        供應商1_dgv.Size = New System.Drawing.Size(1100, 640)
+        供應商1_dgv.TabIndex = 68
+        '
+        '外埔報表_dgv
+        '
+        DataGridViewCellStyle3.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(245, Byte), Integer), CType(CType(255, Byte), Integer))
+        外埔報表_dgv.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle3
+        外埔報表_dgv.AllowUserToAddRows = False
+        外埔報表_dgv.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        外埔報表_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        外埔報表_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        外埔報表_dgv.Location = New System.Drawing.Point(8, 168)
+        外埔報表_dgv.Name = "外埔報表_dgv"
+        外埔報表_dgv.RowHeadersWidth = 20
+        外埔報表_dgv.RowTemplate.Height = 24
+        外埔報表_dgv.Size = New System.Drawing.Size(1100, 640)
+        外埔報表_dgv.TabIndex = 69
+        '
+        '供應商_dgv
+        '
+        DataGridViewCellStyle4.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(245, Byte), Integer), CType(CType(255, Byte), Integer))
+        供應商_dgv.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle4
+        供應商_dgv.AllowUserToAddRows = False
+        供應商_dgv.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        供應商_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        供應商_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        供應商_dgv.Location = New System.Drawing.Point(8, 168)
+        供應商_dgv.Name = "供應商_dgv"
+        供應商_dgv.RowHeadersWidth = 20
+        供應商_dgv.RowTemplate.Height = 24
+        供應商_dgv.Size = New System.Drawing.Size(1100, 640)
+        供應商_dgv.TabIndex = 70
+        供應商_dgv.Visible = False
+        '
+        '合計_dgv
+        '
+        DataGridViewCellStyle5.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(245, Byte), Integer), CType(CType(255, Byte), Integer))
+        合計_dgv.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle5
+        合計_dgv.AllowUserToAddRows = False
+        合計_dgv.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        合計_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        合計_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        合計_dgv.Location = New System.Drawing.Point(1114, 168)
+        合計_dgv.Name = "合計_dgv"
+        合計_dgv.RowHeadersWidth = 20
+        合計_dgv.RowTemplate.Height = 24
+        合計_dgv.Size = New System.Drawing.Size(270, 300)
+        合計_dgv.TabIndex = 71
+        '
+        'Label2
+        '
+        Label2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Label2.AutoSize = True
+        Label2.Location = New System.Drawing.Point(1114, 474)
+        Label2.Name = "Label2"
+        Label2.TabIndex = 72
+        Label2.Text = "物料圖片"
+        '
+        '物料圖1_pb
+        '
+        物料圖1_pb.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        物料圖1_pb.Location = New System.Drawing.Point(1114, 492)
+        物料圖1_pb.Name = "物料圖1_pb"
+        物料圖1_pb.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        物料圖1_pb.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        物料圖1_pb.Size = New System.Drawing.Size(270, 250)
+        物料圖1_pb.TabIndex = 73
+        '
+        'DTP1
+        '
+        DTP1.CustomFormat = "yyyy/MM/dd"
+        DTP1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        DTP1.Location = New System.Drawing.Point(1114, 760)
+        DTP1.Name = "DTP1"
+        DTP1.Size = New System.Drawing.Size(105, 23)
+        DTP1.TabIndex = 74
+        DTP1.Visible = False
+        '
+        'DTP2
+        '
+        DTP2.CustomFormat = "yyyy/MM/dd"
+        DTP2.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        DTP2.Location = New System.Drawing.Point(1114, 760)
+        DTP2.Name = "DTP2"
+        DTP2.Size = New System.Drawing.Size(105, 23)
+        DTP2.TabIndex = 75
+        DTP2.Visible = False
+        '
+        '日期1_dtp
+        '
+        日期1_dtp.CustomFormat = "yyyy/MM/dd"
+        日期1_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        日期1_dtp.Location = New System.Drawing.Point(1114, 760)
+        日期1_dtp.Name = "日期1_dtp"
+        日期1_dtp.Size = New System.Drawing.Size(105, 23)
+        日期1_dtp.TabIndex = 76
+        日期1_dtp.Visible = False
+        '
+        '日期2_dtp
+        '
+        日期2_dtp.CustomFormat = "yyyy/MM/dd"
+        日期2_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        日期2_dtp.Location = New System.Drawing.Point(1114, 760)
+        日期2_dtp.Name = "日期2_dtp"
+        日期2_dtp.Size = New System.Drawing.Size(105, 23)
+        日期2_dtp.TabIndex = 77
+        日期2_dtp.Visible = False
+        '
+        '日期3_dtp
+        '
+        日期3_dtp.CustomFormat = "yyyy/MM/dd"
+        日期3_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        日期3_dtp.Location = New System.Drawing.Point(1114, 760)
+        日期3_dtp.Name = "日期3_dtp"
+        日期3_dtp.Size = New System.Drawing.Size(105, 23)
+        日期3_dtp.TabIndex = 78
+        日期3_dtp.Visible = False
+        '
+        'Panel1
+        '
+        Panel1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Panel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(248, Byte), Integer))
+        Panel1.Location = New System.Drawing.Point(0, 0)
+        Panel1.Name = "Panel1"
+        Panel1.Size = New System.Drawing.Size(1400, 164)
+        Panel1.TabIndex = 79
         '
         '採購應付帳款
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(1264, 761)
-        Me.Name = "採購應付帳款"
-        Me.Text = "採購應付帳款"
-        Me.ResumeLayout(False)
-        Me.PerformLayout()
+        AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
+        AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ClientSize = New System.Drawing.Size(1392, 816)
+        Controls.Add(上個月_bt)
+        Controls.Add(中間日期_dtp)
+        Controls.Add(下個月_bt)
+        Controls.Add(會計月_ch)
+        Controls.Add(一般月_ch)
+        Controls.Add(Label4)
+        Controls.Add(開始日期_dtp)
+        Controls.Add(Label16)
+        Controls.Add(結束日期_dtp)
+        Controls.Add(重新讀取_bt)
+        Controls.Add(存檔_bt)
+        Controls.Add(匯出Excel_bt)
+        Controls.Add(開啟供應商資料表_bt)
+        Controls.Add(字體大小調整_lb)
+        Controls.Add(字體_NUD)
+        Controls.Add(採購明細_bt)
+        Controls.Add(應負帳款_bt)
+        Controls.Add(補充備註_bt)
+        Controls.Add(應負帳款退回_bt)
+        Controls.Add(資料流水號_tb)
+        Controls.Add(流水號_tb)
+        Controls.Add(小間距_ch)
+        Controls.Add(中間距_ch)
+        Controls.Add(大間距_ch)
+        Controls.Add(備註_ch)
+        Controls.Add(申請與採購日期_ch)
+        Controls.Add(Label14)
+        Controls.Add(主會科_cb)
+        Controls.Add(主會科編號_cb)
+        Controls.Add(副會科_cb)
+        Controls.Add(副會科編號_cb)
+        Controls.Add(子會科_cb)
+        Controls.Add(子會科編號_cb)
+        Controls.Add(Label18)
+        Controls.Add(幣別_cb)
+        Controls.Add(日期_dtp)
+        Controls.Add(轉財務系統_bt)
+        Controls.Add(開單_bt)
+        Controls.Add(營運成本收支單號_tb)
+        Controls.Add(申請人_tb)
+        Controls.Add(Label19)
+        Controls.Add(日期5_dtp)
+        Controls.Add(指定_bt)
+        Controls.Add(明細表存檔_bt)
+        Controls.Add(提示_lb)
+        Controls.Add(Label3)
+        Controls.Add(當月貨款_tb)
+        Controls.Add(Label13)
+        Controls.Add(稅金_tb)
+        Controls.Add(Label12)
+        Controls.Add(廣告費_tb)
+        Controls.Add(Label11)
+        Controls.Add(其他扣款_tb)
+        Controls.Add(Label8)
+        Controls.Add(實付金額_tb)
+        Controls.Add(Label7)
+        Controls.Add(公司實付_tb)
+        Controls.Add(Label5)
+        Controls.Add(個人實付_tb)
+        Controls.Add(Label6)
+        Controls.Add(採購金額1_tb)
+        Controls.Add(Label10)
+        Controls.Add(供應商_tb)
+        Controls.Add(Label1)
+        Controls.Add(資料筆數_tb)
+        Controls.Add(Label9)
+        Controls.Add(資料筆數1_tb)
+        Controls.Add(採購清單_dgv)
+        Controls.Add(供應商1_dgv)
+        Controls.Add(外埔報表_dgv)
+        Controls.Add(供應商_dgv)
+        Controls.Add(合計_dgv)
+        Controls.Add(Label2)
+        Controls.Add(物料圖1_pb)
+        Controls.Add(DTP1)
+        Controls.Add(DTP2)
+        Controls.Add(日期1_dtp)
+        Controls.Add(日期2_dtp)
+        Controls.Add(日期3_dtp)
+        Controls.Add(Panel1)
+        Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
+        Name = "採購應付帳款"
+        Text = "採購應付帳款"
+        CType(字體_NUD, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(採購清單_dgv, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(供應商1_dgv, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(外埔報表_dgv, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(供應商_dgv, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(合計_dgv, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(物料圖1_pb, System.ComponentModel.ISupportInitialize).EndInit()
+        ResumeLayout(False)
+        PerformLayout()
 
     End Sub
+
 End Class

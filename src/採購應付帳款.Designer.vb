@@ -795,7 +795,7 @@ Partial Class 採購應付帳款
         '
         'DTP2
         '
-        DTP2.CustomFormat = "yyyy/MM/dd"
+        DTP2.CustomFormat = "yyyy/M/d"
         DTP2.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         DTP2.Location = New System.Drawing.Point(1114, 760)
         DTP2.Name = "DTP2"
@@ -805,7 +805,7 @@ Partial Class 採購應付帳款
         '
         '日期1_dtp
         '
-        日期1_dtp.CustomFormat = "yyyy/MM/dd"
+        日期1_dtp.CustomFormat = "yyyy/M/d"
         日期1_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         日期1_dtp.Location = New System.Drawing.Point(1114, 760)
         日期1_dtp.Name = "日期1_dtp"
@@ -815,7 +815,7 @@ Partial Class 採購應付帳款
         '
         '日期2_dtp
         '
-        日期2_dtp.CustomFormat = "yyyy/MM/dd"
+        日期2_dtp.CustomFormat = "yyyy/M/d"
         日期2_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         日期2_dtp.Location = New System.Drawing.Point(1114, 760)
         日期2_dtp.Name = "日期2_dtp"

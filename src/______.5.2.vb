@@ -61,18 +61,18 @@ Partial Public Class 採購應付帳款
         xlSheet.Cells(N2 + 4, 8) = "票期"
         xlSheet.Cells(N2 + 4, 9) = "公司"
         xlSheet.Cells(N2 + 4, 10) = "個人"
-        CC(xlApp, xlSheet)
-
+        N1 = N2 + 4
         If (合計_dgv.Rows.Count = 0) Then
         Else
             For X1 As Integer = 0 To 合計_dgv.Rows.Count - 1
                 xlSheet.Cells(X1 + N2 + 5, 8) = 合計_dgv.Rows(X1).Cells("票期").Value
                 xlSheet.Cells(X1 + N2 + 5, 9) = 合計_dgv.Rows(X1).Cells("公司").Value
                 xlSheet.Cells(X1 + N2 + 5, 10) = 合計_dgv.Rows(X1).Cells("個人").Value
-                ' N1 ends on the last per-term row and stays unchanged when 合計_dgv is empty.
+                ' N1 ends on the last per-term row, or stays on the header row when 合計_dgv is empty.
                 N1 = X1 + N2 + 5
             Next
         End If
+        CC(xlApp, xlSheet)
 
         '列印設定
         xlSheet.PageSetup.PrintArea = ""

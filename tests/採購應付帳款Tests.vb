@@ -132,6 +132,29 @@ Public Class 採購應付帳款Tests
     End Sub
 
     <Fact>
+    Public Sub 匯出Excel_writes_the_statement_its_totals_and_the_票期_block()
+        執行(Sub()
+               Dim 月 = #2031/05/15#
+               準備("PA51", 月)
+               Dim 表 = 開啟(月)
+               Try
+                   編輯(表.供應商1_dgv, "公司%", 列(表.供應商1_dgv, "PA51").Index, "60")
+                   表.存檔_bt.PerformClick()
+                   表.匯出Excel_bt.PerformClick()
+                   Assert.Contains("列印完成!!!", 訊息)
+                   Dim 頁 = 表.GetType().GetField("xlSheet", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(表)
+                   Assert.Equal("範例公司-採購應付帳款 - 2031/05", 頁.Range("A1").Value)
+                   Assert.Equal({"PA51", "簡PA51", 350.0, 350.0, "2031/06/30", 210.0, 140.0}, {"A3", "B3", "C3", "G3", "H3", "I3", "J3"}.Select(Function(格) 頁.Range(格).Value))
+                   Assert.Equal("合計", 頁.Range("A4").Value)
+                   Assert.Equal(210.0, 頁.Range("I4").Value)
+                   Assert.Equal({"票期", "2031/06/30", 210.0}, {"H7", "H8", "I8"}.Select(Function(格) 頁.Range(格).Value))
+               Finally
+                   表.Close()
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub 轉財務系統_makes_the_voucher_and_again_replaces_it_keeping_the_approval()
         執行(Sub()
                Dim 月 = #2031/06/15#
@@ -210,13 +233,11 @@ Public Class 採購應付帳款Tests
         Next
     End Sub
 
-    ' The screen from the main window, moved (會計月) to the month of 月: the 26th of the month before to the 25th.
-    ' MdiParent is set before Show because under Mono a Load that sets it runs a second time, nested in the first.
+    ' The screen opened from the main window's menu, moved (會計月) to the month of 月: the 26th of the month before to the 25th.
     Private Shared Function 開啟(月 As Date) As 採購應付帳款
         MyProject.Forms.YD_ERP_SYS.Show()
+        MyProject.Forms.YD_ERP_SYS.選單_ms.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(區) 區.DropDownItems.Cast(Of ToolStripItem)).First(Function(項) 項.Text = "採購應付帳款").PerformClick()
         Dim 表 = MyProject.Forms.採購應付帳款
-        表.MdiParent = MyProject.Forms.YD_ERP_SYS
-        表.Show()
         表.中間日期_dtp.Value = 月.AddMonths(-1)
         表.下個月_bt.PerformClick()
         Return 表

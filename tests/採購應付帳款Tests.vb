@@ -210,7 +210,7 @@ Public Class 採購應付帳款Tests
 
     ' Supplier 代號 (結算日 30) with two approved purchase lines, 2 × 100 and 3 × 50, arriving on day 10 of 月.
     Private Shared Sub 準備(代號 As String, 月 As Date)
-        gUserName = "管理員" : 登入人職稱 = "系統管理員" : 登入人級別 = "00"
+        以管理員登入()
         If 查("SELECT 編號 FROM 會計科目 WHERE 編號 = N'0901'").Rows.Count = 0 Then
             寫("INSERT INTO 會計科目 (編號, 會計科目, 第一階, 第二階, 層級, 統制科目, 停用) VALUES (N'0901', N'應付測試', N'應付測試', N'應付測試', N'1', 1, 0)",
               "INSERT INTO 會計科目 (編號, 會計科目, 第一階, 第二階, 層級, 統制科目, 停用) VALUES (N'0901-01', N'應付帳款', N'應付測試', N'應付帳款', N'2', 1, 0)",

@@ -23,7 +23,7 @@ Partial Public Class 採購應付帳款
         conn.Close()
     End Sub
 #Region "副程式"
-    Private Sub 採購對帳單_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 採購應付帳款_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MdiParent = YD_ERP_SYS
         WindowState = FormWindowState.Maximized
         AutoScroll = True
@@ -79,7 +79,7 @@ Partial Public Class 採購應付帳款
     End Sub
 #End Region
 
-    Private Sub 採購對帳單_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub 採購應付帳款_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         ' Resize events raised before Load sets 首次開啟 are ignored.
         If 首次開啟 = True Then
             If YD_ERP_SYS.Size.Width > 1440 And YD_ERP_SYS.Size.Height > 900 Then

@@ -250,6 +250,7 @@ Partial Public Class 採購應付帳款
     End Sub
     Private Sub 開啟供應商資料表_bt_Click(sender As Object, e As EventArgs) Handles 開啟供應商資料表_bt.Click
         PA = ""
+        供應商資料表.MdiParent = YD_ERP_SYS '它的 Load 也會設定; 先設定, Mono 才不會在已有子畫面時停住
         供應商資料表.Show()
         供應商資料表.BringToFront()
     End Sub

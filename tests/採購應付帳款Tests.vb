@@ -28,7 +28,6 @@ Public Class 採購應付帳款Tests
                    Assert.Equal(Format(CDbl(表.採購清單_dgv("金額", 1).Value), "#,##0"), 表.採購金額1_tb.Text)
                    表.補充備註_bt.PerformClick()
                    Assert.Equal(2, 表.外埔報表_dgv.Rows.Count)
-                   MyProject.Forms.供應商資料表.MdiParent = 表.MdiParent
                    表.開啟供應商資料表_bt.PerformClick()
                    Assert.True(MyProject.Forms.供應商資料表.Visible)
                    MyProject.Forms.供應商資料表.Close()

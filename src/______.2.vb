@@ -39,7 +39,7 @@ Module SQL_採購系統管理
                                (公司地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 店面地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 工廠地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%') 
                         ORDER BY   編號"
 
-            ElseIf 物料檔案.地區編碼_cb.Text <> "9" Or 物料檔案.地區編碼_cb.Text = "Y" Or 供應商資料表.地區編碼_cb.Text = "Y" Then
+            ElseIf 供應商資料表.地區編碼_cb.Text = "9" Or 供應商資料表.地區編碼_cb.Text = "Y" Then
                 SQL1 = "SELECT 編號, 簡稱, 供應商, 公司地址, 電話1, 電話2, 電話3, 電話4, 店面地址, 店面電話, 工廠地址, 聯繫人1, 聯繫人2, 電話 AS 手機, 傳真, POS, 備註1, 備註2, 登入日期, 結算日, 
                                KR1, KR2, KR3, PEC, 停用
                         FROM   供應商資料表
@@ -59,7 +59,7 @@ Module SQL_採購系統管理
                                備註2 LIKE N'%" & SQL字串(PA) & "%')
                         ORDER BY   編號"
 
-            ElseIf (物料檔案.地區編碼_cb.Text <> "9" Or 物料檔案.地區編碼_cb.Text = "Y") And 供應商資料表.地區編碼_cb.Text <> "" Then
+            ElseIf 供應商資料表.地區編碼_cb.Text <> "9" And 供應商資料表.地區編碼_cb.Text <> "" Then
                 ' When SQL2 is OR, SQL applies AND first, so this reads prefix OR (address AND
                 ' keyword). A row with the matching code prefix is returned even when the keyword
                 ' is absent.

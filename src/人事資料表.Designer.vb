@@ -43,6 +43,8 @@ Partial Class 人事資料表
         Me.職務_cb = New System.Windows.Forms.ComboBox()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.備註_tb = New System.Windows.Forms.TextBox()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.到職日_dtp = New System.Windows.Forms.DateTimePicker()
         Me.新增_bt = New System.Windows.Forms.Button()
         Me.修改_bt = New System.Windows.Forms.Button()
         Me.刪除_bt = New System.Windows.Forms.Button()
@@ -213,6 +215,24 @@ Partial Class 人事資料表
         Me.備註_tb.Size = New System.Drawing.Size(120, 23)
         Me.備註_tb.TabIndex = 19
         '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Location = New System.Drawing.Point(260, 78)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(44, 16)
+        Me.Label11.TabIndex = 24
+        Me.Label11.Text = "到職日"
+        '
+        '到職日_dtp
+        '
+        Me.到職日_dtp.CustomFormat = "yyyy/MM/dd"
+        Me.到職日_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.到職日_dtp.Location = New System.Drawing.Point(308, 74)
+        Me.到職日_dtp.Name = "到職日_dtp"
+        Me.到職日_dtp.Size = New System.Drawing.Size(120, 23)
+        Me.到職日_dtp.TabIndex = 25
+        '
         '新增_bt
         '
         Me.新增_bt.ForeColor = System.Drawing.Color.Blue
@@ -286,6 +306,8 @@ Partial Class 人事資料表
         Me.Controls.Add(Me.職務_cb)
         Me.Controls.Add(Me.Label10)
         Me.Controls.Add(Me.備註_tb)
+        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.到職日_dtp)
         Me.Controls.Add(Me.新增_bt)
         Me.Controls.Add(Me.修改_bt)
         Me.Controls.Add(Me.刪除_bt)
@@ -319,6 +341,8 @@ Partial Class 人事資料表
     Friend WithEvents 職務_cb As ComboBox
     Friend WithEvents Label10 As Label
     Friend WithEvents 備註_tb As TextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents 到職日_dtp As DateTimePicker
     Friend WithEvents 新增_bt As Button
     Friend WithEvents 修改_bt As Button
     Friend WithEvents 刪除_bt As Button

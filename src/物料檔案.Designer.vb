@@ -40,7 +40,9 @@ Partial Class 物料檔案
         Me.圖片修改_bt = New System.Windows.Forms.Button()
         Me.圖片下載_bt = New System.Windows.Forms.Button()
         Me.物料_dgv = New System.Windows.Forms.DataGridView()
+        Me.物料圖_pb = New System.Windows.Forms.PictureBox()
         CType(Me.物料_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.物料圖_pb, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Label1
@@ -194,12 +196,21 @@ Partial Class 物料檔案
         Me.物料_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.物料_dgv.Location = New System.Drawing.Point(12, 107)
         Me.物料_dgv.Name = "物料_dgv"
-        Me.物料_dgv.ReadOnly = True
         Me.物料_dgv.RowHeadersWidth = 5
         Me.物料_dgv.RowTemplate.Height = 24
-        Me.物料_dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.物料_dgv.Size = New System.Drawing.Size(960, 492)
+        Me.物料_dgv.Size = New System.Drawing.Size(700, 492)
         Me.物料_dgv.TabIndex = 16
+        '
+        '物料圖_pb
+        '
+        Me.物料圖_pb.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.物料圖_pb.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.物料圖_pb.Location = New System.Drawing.Point(722, 107)
+        Me.物料圖_pb.Name = "物料圖_pb"
+        Me.物料圖_pb.Size = New System.Drawing.Size(250, 250)
+        Me.物料圖_pb.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.物料圖_pb.TabIndex = 17
+        Me.物料圖_pb.TabStop = False
         '
         '物料檔案
         '
@@ -223,11 +234,13 @@ Partial Class 物料檔案
         Me.Controls.Add(Me.圖片修改_bt)
         Me.Controls.Add(Me.圖片下載_bt)
         Me.Controls.Add(Me.物料_dgv)
+        Me.Controls.Add(Me.物料圖_pb)
         Me.Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
         Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.Name = "物料檔案"
         Me.Text = "物料檔案"
         CType(Me.物料_dgv, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.物料圖_pb, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -249,4 +262,5 @@ Partial Class 物料檔案
     Friend WithEvents 圖片修改_bt As Button
     Friend WithEvents 圖片下載_bt As Button
     Friend WithEvents 物料_dgv As DataGridView
+    Friend WithEvents 物料圖_pb As PictureBox
 End Class

@@ -33,7 +33,9 @@ Partial Class 簽名檔管理
         Me.新增_bt = New System.Windows.Forms.Button()
         Me.刪除_bt = New System.Windows.Forms.Button()
         Me.簽名檔_dgv = New System.Windows.Forms.DataGridView()
+        Me.簽名檔_pb = New System.Windows.Forms.PictureBox()
         CType(Me.簽名檔_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.簽名檔_pb, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Label1
@@ -129,8 +131,19 @@ Partial Class 簽名檔管理
         Me.簽名檔_dgv.RowHeadersWidth = 5
         Me.簽名檔_dgv.RowTemplate.Height = 24
         Me.簽名檔_dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.簽名檔_dgv.Size = New System.Drawing.Size(960, 521)
+        Me.簽名檔_dgv.Size = New System.Drawing.Size(600, 521)
         Me.簽名檔_dgv.TabIndex = 9
+        '
+        '簽名檔_pb
+        '
+        Me.簽名檔_pb.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.簽名檔_pb.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.簽名檔_pb.Location = New System.Drawing.Point(622, 78)
+        Me.簽名檔_pb.Name = "簽名檔_pb"
+        Me.簽名檔_pb.Size = New System.Drawing.Size(350, 200)
+        Me.簽名檔_pb.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.簽名檔_pb.TabIndex = 10
+        Me.簽名檔_pb.TabStop = False
         '
         '簽名檔管理
         '
@@ -147,11 +160,13 @@ Partial Class 簽名檔管理
         Me.Controls.Add(Me.新增_bt)
         Me.Controls.Add(Me.刪除_bt)
         Me.Controls.Add(Me.簽名檔_dgv)
+        Me.Controls.Add(Me.簽名檔_pb)
         Me.Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
         Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.Name = "簽名檔管理"
         Me.Text = "簽名檔管理"
         CType(Me.簽名檔_dgv, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.簽名檔_pb, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -166,4 +181,5 @@ Partial Class 簽名檔管理
     Friend WithEvents 新增_bt As Button
     Friend WithEvents 刪除_bt As Button
     Friend WithEvents 簽名檔_dgv As DataGridView
+    Friend WithEvents 簽名檔_pb As PictureBox
 End Class

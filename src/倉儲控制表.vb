@@ -14,17 +14,21 @@ Public Class 倉儲控制表
 
         SQL_倉儲系統管理.SQL_倉儲控制表_控制表()
         da.Fill(ds1)
+        ' The query gives 可領用 = 庫存; what is still to go out is not available.
+        For Each 列 As DataRow In ds1.Tables(0).Rows
+            列("可領用") = Val(列("庫存").ToString) - Val(列("未出庫").ToString)
+        Next
         控制表_dgv.DataSource = ds1.Tables(0)
         conn.Close()
 
-        ' The query gives 可領用 = 庫存; what is still to go out is not available.
-        For i = 0 To 控制表_dgv.Rows.Count - 1
-            控制表_dgv.Rows(i).Cells("可領用").Value = Val(控制表_dgv.Rows(i).Cells("庫存").Value.ToString) - Val(控制表_dgv.Rows(i).Cells("未出庫").Value.ToString)
-        Next
         控制表_dgv.Columns("倉名1").Visible = False
         控制表_dgv.Columns("倉名2").Visible = False
         控制表_dgv.Columns("倉名3").Visible = False
-        控制表_dgv.Columns("物料狀態").Visible = False
+        ' Mono's grid makes no column of a Byte() field; the bar then goes into a column of its own.
+        If 控制表_dgv.Columns.Contains("庫存比例") = False Then
+            控制表_dgv.Columns.Add(New DataGridViewImageColumn With {.Name = "庫存比例", .HeaderText = "庫存比例"})
+            控制表_dgv.Columns("庫存比例").DisplayIndex = 11
+        End If
     End Sub
 
     '明細: 選定物料的出入庫
@@ -71,15 +75,16 @@ Public Class 倉儲控制表
 
     Private Sub 控制表_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 控制表_dgv.CellEnter
         If 首次開啟 = False Or e.RowIndex = -1 Then Exit Sub
-        With 控制表_dgv.Rows(e.RowIndex)
-            ' A row with nothing executed yet has its warehouse only from the pending in (倉名2) or out (倉名3).
-            PA17 = .Cells("倉名").Value.ToString
-            If PA17 = "" Then PA17 = .Cells("倉名2").Value.ToString
-            If PA17 = "" Then PA17 = .Cells("倉名3").Value.ToString
-            PA18 = .Cells("狀態").Value.ToString
-            PA19 = .Cells("訂製").Value.ToString
-            選定料號 = .Cells("料號").Value.ToString
-        End With
+        ' Read from the row's data: the grid may be rebinding its columns when it enters a cell.
+        Dim 列 = TryCast(控制表_dgv.Rows(e.RowIndex).DataBoundItem, DataRowView)
+        If 列 Is Nothing Then Exit Sub
+        ' A row with nothing executed yet has its warehouse only from the pending in (倉名2) or out (倉名3).
+        PA17 = 列(0).ToString  '倉名
+        If PA17 = "" Then PA17 = 列("倉名2").ToString
+        If PA17 = "" Then PA17 = 列("倉名3").ToString
+        PA18 = 列("狀態").ToString
+        PA19 = 列("訂製").ToString
+        選定料號 = 列(1).ToString  '料號
         Set_清單2()
     End Sub
 

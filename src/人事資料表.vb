@@ -7,6 +7,8 @@ Public Class 人事資料表
     Private ESTR1 As String
 
     Private Sub Set_清單1()
+        ' Rebinding moves the current cell; the boxes keep what was typed or saved.
+        首次開啟 = False
         人事_dgv.DataSource = Nothing
         ds1.Clear()
         人事_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -17,6 +19,7 @@ Public Class 人事資料表
         da.Fill(ds1)
         人事_dgv.DataSource = ds1.Tables(0)
         conn.Close()
+        首次開啟 = True
     End Sub
 
     Private Sub 人事資料表_Load(sender As Object, e As EventArgs) Handles MyBase.Load

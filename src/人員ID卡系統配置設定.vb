@@ -3,6 +3,8 @@ Public Class 人員ID卡系統配置設定
     Private 首次開啟 As Boolean = False
 
     Private Sub Set_清單1()
+        ' Rebinding moves the current cell; the boxes keep what was typed or saved.
+        首次開啟 = False
         使用者_dgv.DataSource = Nothing
         ds1.Clear()
         使用者_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -13,6 +15,7 @@ Public Class 人員ID卡系統配置設定
         da.Fill(ds1)
         使用者_dgv.DataSource = ds1.Tables(0)
         conn.Close()
+        首次開啟 = True
     End Sub
 
     Private Sub 人員ID卡系統配置設定_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -5,6 +5,8 @@ Public Class 供應商資料表
     Private ESTR As String
 
     Private Sub Set_清單1()
+        ' Rebinding moves the current cell; the boxes keep what was typed or saved.
+        首次開啟 = False
         供應商_dgv.DataSource = Nothing
         ds1.Clear()
         供應商_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -16,6 +18,7 @@ Public Class 供應商資料表
         da.Fill(ds1)
         供應商_dgv.DataSource = ds1.Tables(0)
         conn.Close()
+        首次開啟 = True
     End Sub
 
     Private Sub 供應商資料表_Load(sender As Object, e As EventArgs) Handles MyBase.Load

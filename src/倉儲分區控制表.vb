@@ -5,6 +5,8 @@ Public Class 倉儲分區控制表
     Private ESTR As String
 
     Private Sub Set_清單1()
+        ' Rebinding moves the current cell; the boxes keep what was typed or saved.
+        首次開啟 = False
         倉儲分區_dgv.DataSource = Nothing
         ds1.Clear()
         倉儲分區_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -15,6 +17,7 @@ Public Class 倉儲分區控制表
         da.Fill(ds1)
         倉儲分區_dgv.DataSource = ds1.Tables(0)
         conn.Close()
+        首次開啟 = True
     End Sub
 
     Private Sub 倉儲分區控制表_Load(sender As Object, e As EventArgs) Handles MyBase.Load

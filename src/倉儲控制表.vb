@@ -6,6 +6,8 @@ Public Class 倉儲控制表
 
     '控制表: 每個物料與倉庫的庫存
     Private Sub Set_清單1()
+        ' Rebinding moves the current cell; the boxes keep what was typed or saved.
+        首次開啟 = False
         控制表_dgv.DataSource = Nothing
         ds1.Clear()
         控制表_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -29,6 +31,7 @@ Public Class 倉儲控制表
             控制表_dgv.Columns.Add(New DataGridViewImageColumn With {.Name = "庫存比例", .HeaderText = "庫存比例"})
             控制表_dgv.Columns("庫存比例").DisplayIndex = 11
         End If
+        首次開啟 = True
     End Sub
 
     '明細: 選定物料的出入庫
@@ -114,10 +117,7 @@ Public Class 倉儲控制表
                     SQL_倉儲系統管理.SQL_倉儲控制表_刪除明細()
                     conn.Close()
                     MsgBox("刪除完成")
-                    ' The reload keeps the chosen material's movements in view.
-                    首次開啟 = False
                     Set_清單1()
-                    首次開啟 = True
                     Set_清單2()
             End Select
         End If

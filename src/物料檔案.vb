@@ -6,6 +6,8 @@ Public Class 物料檔案
     Private ESTR As String
 
     Private Sub Set_清單1()
+        ' Rebinding moves the current cell; the boxes keep what was typed or saved.
+        首次開啟 = False
         物料_dgv.DataSource = Nothing
         ds1.Clear()
         物料_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -23,6 +25,7 @@ Public Class 物料檔案
         物料_dgv.Columns("供應商").ReadOnly = True  '唯讀
         物料_dgv.Columns("圖片").ReadOnly = True  '唯讀
         物料_dgv.Columns("成本").DefaultCellStyle.Format = "#,##0.0"
+        首次開啟 = True
     End Sub
 
     '供應商下拉清單，依地區編碼

@@ -5,6 +5,8 @@ Public Class 簽名檔管理
     Private ESTR As String
 
     Private Sub Set_清單1()
+        ' Rebinding moves the current cell; the boxes keep what was typed or saved.
+        首次開啟 = False
         簽名檔_dgv.DataSource = Nothing
         ds1.Clear()
         簽名檔_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -15,6 +17,7 @@ Public Class 簽名檔管理
         da.Fill(ds1)
         簽名檔_dgv.DataSource = ds1.Tables(0)
         conn.Close()
+        首次開啟 = True
     End Sub
 
     '簽名檔顯示
@@ -83,9 +86,7 @@ Public Class 簽名檔管理
             檔案名稱_tb.Text = ""
             Set_簽名檔()
         End If
-        首次開啟 = False
         Set_清單1()
-        首次開啟 = True
     End Sub
 
     Private Sub 刪除_bt_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
@@ -101,8 +102,6 @@ Public Class 簽名檔管理
                     圖檔編號_tb.Text = ""
             End Select
         End If
-        首次開啟 = False
         Set_清單1()
-        首次開啟 = True
     End Sub
 End Class

@@ -3,6 +3,8 @@ Public Class 系統使用者管理
     Private 首次開啟 As Boolean = False
 
     Private Sub Set_清單1()
+        ' Rebinding moves the current cell; the boxes keep what was typed or saved.
+        首次開啟 = False
         使用者_dgv.DataSource = Nothing
         ds1.Clear()
         使用者_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -15,6 +17,7 @@ Public Class 系統使用者管理
         conn.Close()
         ' The password is shown only by 密碼顯示_bt.
         使用者_dgv.Columns("密碼").Visible = False
+        首次開啟 = True
     End Sub
 
     Private Sub 系統使用者管理_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -1,5 +1,16 @@
 ' 主檔測試共用: small helpers of the master-data and administration screen tests (issues 18 and 19).
 Public Module 主檔測試共用
+    ''' <summary>The globals LoginForm1.登入程序 sets for the administrator x00001 (a second 以管理員登入 in one run
+    ''' leaves the next MDI child's Show hanging under Mono).</summary>
+    Public Sub 重新以管理員登入()
+        gUserName = "管理員"
+        登入人職稱 = "系統管理員"
+        登入人級別 = "00"
+        For i = 1 To 37
+            CC(i) = True
+        Next
+    End Sub
+
     ''' <summary>First column of the first row of a query on the test database (Nothing when no row).</summary>
     Public Function 查值(sql As String) As Object
         Using 連線 As New SqlClient.SqlConnection(ConString)

@@ -4,7 +4,7 @@ Public Class 人事資料表Tests
     <Fact>
     Public Sub 人員_新增下一個流水號與編號_修改到職日與職務_刪除()
         執行(Sub()
-               以管理員登入()
+               重新以管理員登入()
                Dim 名 = "員" & 唯一()
                Dim 職稱 = "職" & 唯一()
                執行SQL("INSERT INTO 職稱清單 (職稱, 級別) VALUES (N'" & 職稱 & "', N'05')")

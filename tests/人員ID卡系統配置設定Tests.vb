@@ -4,7 +4,7 @@ Public Class 人員ID卡系統配置設定Tests
     <Fact>
     Public Sub 配卡後_LoginForm1刷卡找到該使用者()
         執行(Sub()
-               以管理員登入()
+               重新以管理員登入()
                Dim 號 = 唯一()
                Dim 帳號 = "c" & 號
                Dim 卡號 = "8" & 號

@@ -4,7 +4,7 @@ Public Class 供應商資料表Tests
     <Fact>
     Public Sub 供應商_新增下一個地區編號_查詢_修改_刪除()
         執行(Sub()
-               以管理員登入()
+               重新以管理員登入()
                MyProject.Forms.YD_ERP_SYS.Show()
                Dim 表 = MyProject.Forms.供應商資料表
                表.Show()

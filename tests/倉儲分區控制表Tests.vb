@@ -4,7 +4,7 @@ Public Class 倉儲分區控制表Tests
     <Fact>
     Public Sub 倉庫_新增下一個倉名編號_重複不收_改名_刪除()
         執行(Sub()
-               以管理員登入()
+               重新以管理員登入()
                Dim 名 = "倉" & 唯一()
                MyProject.Forms.YD_ERP_SYS.Show()
                Dim 表 = MyProject.Forms.倉儲分區控制表

@@ -4,7 +4,7 @@ Public Class 物料檔案Tests
     <Fact>
     Public Sub 物料_新增下一個料號_修改_圖片存入與下載_刪除()
         執行(Sub()
-               以管理員登入()
+               重新以管理員登入()
                Dim 供應商 = "3" & 唯一().Substring(6)
                執行SQL("DELETE FROM 物料資料庫 WHERE 料號 LIKE N'" & 供應商 & "%'")
                MyProject.Forms.YD_ERP_SYS.Show()

@@ -1,14 +1,15 @@
 ' 主檔測試共用: small helpers of the master-data and administration screen tests (issues 18 and 19).
 Public Module 主檔測試共用
-    ''' <summary>The globals LoginForm1.登入程序 sets for the administrator x00001 (a second 以管理員登入 in one run
-    ''' leaves the next MDI child's Show hanging under Mono).</summary>
+    ''' <summary>以管理員登入 again in a run: 登入 types the account only when the box changes (a login clears 帳號_tb).</summary>
     Public Sub 重新以管理員登入()
-        gUserName = "管理員"
-        登入人職稱 = "系統管理員"
-        登入人級別 = "00"
-        For i = 1 To 37
-            CC(i) = True
-        Next
+        YD_ERP_SYS.My.MyProject.Forms.LoginForm1.使用者帳號_cb.Text = ""
+        以管理員登入()
+    End Sub
+
+    ''' <summary>Opens a screen from the main window's menu, as a user does.</summary>
+    Public Sub 從選單開啟(名稱 As String)
+        Dim 項 = YD_ERP_SYS.My.MyProject.Forms.YD_ERP_SYS.選單_ms.Items.OfType(Of ToolStripMenuItem)().SelectMany(Function(區) 區.DropDownItems.Cast(Of ToolStripItem)()).First(Function(i) i.Text = 名稱)
+        項.PerformClick()
     End Sub
 
     ''' <summary>First column of the first row of a query on the test database (Nothing when no row).</summary>

@@ -8,9 +8,8 @@ Public Class 人事資料表Tests
                Dim 名 = "員" & 唯一()
                Dim 職稱 = "職" & 唯一()
                執行SQL("INSERT INTO 職稱清單 (職稱, 級別) VALUES (N'" & 職稱 & "', N'05')")
-               MyProject.Forms.YD_ERP_SYS.Show()
+               從選單開啟("人事資料表")
                Dim 表 = MyProject.Forms.人事資料表
-               表.Show()
                表.姓名_tb.Text = ""
                表.新增_bt.PerformClick()
                Assert.Contains("資料有缺或有誤，請重新檢查", 訊息)
@@ -42,6 +41,7 @@ Public Class 人事資料表Tests
                表.刪除_bt.PerformClick()
                Assert.Contains("刪除完成", 訊息)
                Assert.Null(查值("SELECT 姓名 FROM 人事資料表 WHERE 流水號 = N'" & 流水號 & "'"))
+               表.Close()
            End Sub)
     End Sub
 End Class

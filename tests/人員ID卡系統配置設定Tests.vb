@@ -9,9 +9,8 @@ Public Class 人員ID卡系統配置設定Tests
                Dim 帳號 = "c" & 號
                Dim 卡號 = "8" & 號
                執行SQL("INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 職稱, 級別, ID卡號) VALUES (N'卡" & 號 & "', N'" & 帳號 & "', N'pw" & 號 & "', N'業務', N'05', N'')")
-               MyProject.Forms.YD_ERP_SYS.Show()
+               從選單開啟("人員ID卡系統配置設定")
                Dim 表 = MyProject.Forms.人員ID卡系統配置設定
-               表.Show()
 
                ' A user above level 02 does not see levels 00 to 02; the refused click reloads the list.
                登入人級別 = "05"
@@ -32,13 +31,12 @@ Public Class 人員ID卡系統配置設定Tests
                Assert.Contains("修改完成", 訊息)
                Assert.Equal(卡號, 查值("SELECT ID卡號 FROM 使用者權限管理表 WHERE 帳號 = N'" & 帳號 & "'"))
 
-               ' The card reader types the ten digits into LoginForm1's account box (no login: 驗證_tb is empty).
+               ' The card reader types the ten digits into LoginForm1's account box (behind 以管理員登入's registration check).
                Dim 登入 = MyProject.Forms.LoginForm1
-               登入.驗證_tb.Text = ""
-               登入.刷卡登入_ch.Checked = True
                登入.帳號_tb.Text = 卡號
                Assert.Equal(帳號, 登入.帳號_tb.Text)
                Assert.Equal("pw" & 號, 登入.密碼_tb.Text)
+               表.Close()
            End Sub)
     End Sub
 End Class

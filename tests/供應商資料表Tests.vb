@@ -5,9 +5,8 @@ Public Class 供應商資料表Tests
     Public Sub 供應商_新增下一個地區編號_查詢_修改_刪除()
         執行(Sub()
                重新以管理員登入()
-               MyProject.Forms.YD_ERP_SYS.Show()
+               從選單開啟("供應商資料表")
                Dim 表 = MyProject.Forms.供應商資料表
-               表.Show()
                Dim 名 = "供" & 唯一()
                表.查詢_tb.Text = ""
                表.地區編碼_cb.Text = "Y"
@@ -57,6 +56,7 @@ Public Class 供應商資料表Tests
                表.刪除_bt.PerformClick()
                Assert.Contains("刪除完成", 訊息)
                Assert.Null(查值("SELECT 編號 FROM 供應商資料表 WHERE 編號 = N'" & 編號 & "'"))
+               表.Close()
            End Sub)
     End Sub
 End Class

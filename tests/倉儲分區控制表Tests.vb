@@ -6,9 +6,8 @@ Public Class 倉儲分區控制表Tests
         執行(Sub()
                重新以管理員登入()
                Dim 名 = "倉" & 唯一()
-               MyProject.Forms.YD_ERP_SYS.Show()
+               從選單開啟("倉儲分區控制表")
                Dim 表 = MyProject.Forms.倉儲分區控制表
-               表.Show()
                Dim 前 = 查值("SELECT TOP(1) 倉名編號 FROM 倉儲分區控制表 ORDER BY 倉名編號 DESC")
                Dim 編號 = "N" & Format(If(前 Is Nothing, 0, Val(Mid(前.ToString, 2))) + 1, "00")
                表.倉級_tb.Text = "1"
@@ -34,6 +33,7 @@ Public Class 倉儲分區控制表Tests
                表.刪除_bt.PerformClick()
                Assert.Contains("刪除完成", 訊息)
                Assert.Null(查值("SELECT 倉名 FROM 倉儲分區控制表 WHERE 倉名編號 = N'" & 編號 & "'"))
+               表.Close()
            End Sub)
     End Sub
 End Class

@@ -21,9 +21,8 @@ Public Class 倉儲控制表Tests
                明細("WC" & 號, 料1, 5, 0, "")
                明細("WD" & 號, 料2, 2, 0, "管理員")
                明細("WE" & 號, 料2, 0, 2, "管理員")
-               MyProject.Forms.YD_ERP_SYS.Show()
+               從選單開啟("倉儲控制表")
                Dim 表 = MyProject.Forms.倉儲控制表
-               表.Show()
                表.指定倉庫_cb.Text = 倉名
                表.倉儲狀態_cb.Text = 狀態
                表.不顯示歸零_ch.Checked = False
@@ -52,6 +51,7 @@ Public Class 倉儲控制表Tests
                Assert.Null(查值("SELECT 料號 FROM 倉儲明細表 WHERE 資料流水號 = N'WB" & 號 & "'"))
                Assert.Equal(2, 表.明細_dgv.Rows.Count)
                Assert.Equal(8.0, CDbl(表.控制表_dgv.Rows(0).Cells("可領用").Value))
+               表.Close()
            End Sub)
     End Sub
 End Class

@@ -7,9 +7,8 @@ Public Class 物料檔案Tests
                重新以管理員登入()
                Dim 供應商 = "3" & 唯一().Substring(6)
                執行SQL("DELETE FROM 物料資料庫 WHERE 料號 LIKE N'" & 供應商 & "%'")
-               MyProject.Forms.YD_ERP_SYS.Show()
+               從選單開啟("物料檔案")
                Dim 表 = MyProject.Forms.物料檔案
-               表.Show()
                表.查詢_tb.Text = ""
                表.供應商編碼_cb.Text = ""
                表.新增_bt.PerformClick()
@@ -59,6 +58,7 @@ Public Class 物料檔案Tests
                Assert.Contains("刪除完成", 訊息)
                Assert.Equal(0, CInt(查值("SELECT COUNT(*) FROM 物料資料庫 WHERE 料號 = N'" & 供應商 & "0002'")))
                Assert.Equal(1, 表.物料_dgv.Rows.Count)
+               表.Close()
            End Sub)
     End Sub
 End Class

@@ -7,9 +7,8 @@ Public Class 簽名檔管理Tests
                重新以管理員登入()
                Dim 號 = 唯一()
                Dim 圖檔 = 放入FTP圖檔("簽" & 號 & ".png")
-               MyProject.Forms.YD_ERP_SYS.Show()
+               從選單開啟("簽名檔管理")
                Dim 表 = MyProject.Forms.簽名檔管理
-               表.Show()
                Assert.Contains("管理員", 表.簽名檔持有人_cb.Items.Cast(Of Object).Select(Function(o) CStr(o)))
                表.簽名檔持有人_cb.Text = "管理員"
                表.檔案名稱_tb.Text = ""
@@ -34,6 +33,7 @@ Public Class 簽名檔管理Tests
                表.刪除_bt.PerformClick()
                Assert.Contains("刪除完成", 訊息)
                Assert.Null(查值("SELECT 簽名檔人名 FROM YD主管簽名檔管理 WHERE 圖片流水號 = N'" & 編號 & "'"))
+               表.Close()
            End Sub)
     End Sub
 End Class

@@ -8,9 +8,8 @@ Public Class 系統使用者管理Tests
                Dim 號 = 唯一()
                Dim 帳號 = "u" & 號, 職稱 = "管" & 號
                執行SQL("INSERT INTO 職稱清單 (職稱, 級別) VALUES (N'" & 職稱 & "', N'04')")
-               MyProject.Forms.YD_ERP_SYS.Show()
+               從選單開啟("系統使用者管理")
                Dim 表 = MyProject.Forms.系統使用者管理
-               表.Show()
                表.姓名_tb.Text = "用" & 號
                表.帳號_tb.Text = ""
                表.密碼_tb.Text = "pw1"
@@ -56,6 +55,7 @@ Public Class 系統使用者管理Tests
                表.刪除_bt.PerformClick()
                Assert.Contains("刪除完成", 訊息)
                Assert.Null(查值("SELECT 姓名 FROM 使用者權限管理表 WHERE 帳號 = N'" & 帳號 & "'"))
+               表.Close()
            End Sub)
     End Sub
 End Class

@@ -28,6 +28,9 @@ Public Class 簽名檔管理Tests
                選列(表.簽名檔_dgv, "圖檔編碼", 編號)
                Assert.Equal(編號, 表.圖檔編號_tb.Text)
                Assert.Equal(40, 表.簽名檔_pb.Image.Width)
+               ' 財務_收支單一覽表 shows it by its code.
+               MyProject.Forms.財務_收支單一覽表.圖片編碼_tb.Text = 編號
+               Assert.Equal(40, MyProject.Forms.財務_收支單一覽表.簽名圖_pb.Image.Width)
 
                回答.Enqueue("OK")
                表.刪除_bt.PerformClick()

@@ -63,7 +63,7 @@ Public Class 人事資料表
         Else
             SQL_人事系統管理.SQL_人事資料表_流水號_最後一筆資料()
             If dr.Read Then
-                EDR = Double.Parse(Microsoft.VisualBasic.Right(dr("流水號").ToString, 9))
+                EDR = Val(Microsoft.VisualBasic.Right(dr("流水號").ToString, 9))
             Else
                 EDR = 0
             End If

@@ -80,7 +80,7 @@ Public Class 供應商資料表
         Else
             SQL_採購系統管理.SQL_供應商資料表_編號_最後一筆資料()
             If dr.Read Then
-                EDR = Double.Parse(Microsoft.VisualBasic.Right(dr("編號").ToString, 3))
+                EDR = Val(Microsoft.VisualBasic.Right(dr("編號").ToString, 3))
             Else
                 EDR = 0
             End If

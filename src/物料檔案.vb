@@ -71,7 +71,7 @@ Public Class 物料檔案
         Else
             SQL_倉儲系統管理.SQL_物料檔案_料號_最後一筆資料()
             If dr.Read Then
-                EDR = Double.Parse(Microsoft.VisualBasic.Right(dr("料號").ToString, 4))
+                EDR = Val(Microsoft.VisualBasic.Right(dr("料號").ToString, 4))
             Else
                 EDR = 0
             End If

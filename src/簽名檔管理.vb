@@ -71,7 +71,7 @@ Public Class 簽名檔管理
         Else
             SQL_資料庫系統管理.SQL_簽名檔管理_主管簽名檔最後一筆查詢()
             If dr.Read Then
-                EDR = Double.Parse(Microsoft.VisualBasic.Right(dr("圖片流水號").ToString, 9))
+                EDR = Val(Microsoft.VisualBasic.Right(dr("圖片流水號").ToString, 9))
             Else
                 EDR = 0
             End If

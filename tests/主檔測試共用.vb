@@ -1,9 +1,11 @@
 ' 主檔測試共用: small helpers of the master-data and administration screen tests (issues 18 and 19).
 Public Module 主檔測試共用
-    ''' <summary>以管理員登入 again in a run: 登入 types the account only when the box changes (a login clears 帳號_tb).</summary>
+    ''' <summary>以管理員登入 again in a run: 登入 types the account only when the box changes (a login clears 帳號_tb),
+    ''' so the box is emptied before and after.</summary>
     Public Sub 重新以管理員登入()
         YD_ERP_SYS.My.MyProject.Forms.LoginForm1.使用者帳號_cb.Text = ""
         以管理員登入()
+        YD_ERP_SYS.My.MyProject.Forms.LoginForm1.使用者帳號_cb.Text = ""
     End Sub
 
     ''' <summary>Opens a screen from the main window's menu, as a user does.</summary>

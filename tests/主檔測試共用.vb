@@ -1,11 +1,12 @@
 ' 主檔測試共用: small helpers of the master-data and administration screen tests (issues 18 and 19).
 Public Module 主檔測試共用
-    ''' <summary>以管理員登入 again in a run: 登入 types the account only when the box changes (a login clears 帳號_tb),
-    ''' so the box is emptied before and after.</summary>
+    ''' <summary>以管理員登入 again in a run: 登入 types the account only when 使用者帳號_cb changes, and a login clears
+    ''' 帳號_tb but not the box, so 帳號_tb is set to what the box says, before and after.</summary>
     Public Sub 重新以管理員登入()
-        YD_ERP_SYS.My.MyProject.Forms.LoginForm1.使用者帳號_cb.Text = ""
+        Dim 表 = YD_ERP_SYS.My.MyProject.Forms.LoginForm1
+        表.帳號_tb.Text = "x00001"
         以管理員登入()
-        YD_ERP_SYS.My.MyProject.Forms.LoginForm1.使用者帳號_cb.Text = ""
+        表.帳號_tb.Text = 表.使用者帳號_cb.Text
     End Sub
 
     ''' <summary>Opens a screen from the main window's menu, as a user does.</summary>

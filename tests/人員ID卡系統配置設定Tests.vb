@@ -36,6 +36,8 @@ Public Class 人員ID卡系統配置設定Tests
                登入.帳號_tb.Text = 卡號
                Assert.Equal(帳號, 登入.帳號_tb.Text)
                Assert.Equal("pw" & 號, 登入.密碼_tb.Text)
+               登入.帳號_tb.Text = 登入.使用者帳號_cb.Text
+               登入.密碼_tb.Text = ""
                表.Close()
            End Sub)
     End Sub

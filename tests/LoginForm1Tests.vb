@@ -21,7 +21,7 @@ Public Class LoginForm1Tests
                Assert.Equal("帳號或密碼錯誤，請重新輸入!", 訊息.Last())
                Assert.False(MyProject.Forms.YD_ERP_SYS.Visible)
                以管理員登入()
-               Assert.True(MyProject.Forms.YD_ERP_SYS.Visible)
+               Assert.True(MyProject.Forms.YD_ERP_SYS.Visible, String.Join("|", 訊息))
                Assert.Equal("管理員", gUserName)
                Assert.True(CC(1) And CC(37))
            End Sub)

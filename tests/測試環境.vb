@@ -35,8 +35,8 @@ Public Module 測試環境
         Dim 表 = YD_ERP_SYS.My.MyProject.Forms.LoginForm1
         表.執行檔版本號_lb.Text = "執行檔版本號 : " & 版本
         表.伺服器區域_ch.Text = "總部"
-        表.使用者帳號_cb.Text = "" '登入成功後 帳號_tb 已清空, 帳號要有變動才會再帶入
         表.使用者帳號_cb.Text = 帳號
+        表.帳號_tb.Text = 表.使用者帳號_cb.Text '同 使用者帳號_cb 的 TextChanged (Mono 的 ComboBox 在文字未變時不引發)
         表.密碼_tb.Text = 密碼
         '隱藏的表單上 PerformClick 不會觸發, 直接引發 Click
         GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表.確認_bt, {EventArgs.Empty})
@@ -67,6 +67,7 @@ Public Module 測試環境
                                    介面.CreateControl()
                                    Dim 計時 As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
                                    AddHandler 計時.Tick, AddressOf 關閉對話框
+                                   AddHandler Application.ThreadException, Sub(s, e) 訊息.Add("例外: " & e.Exception.Message)
                                    就緒.Set()
                                    Application.Run()
                                End Sub)

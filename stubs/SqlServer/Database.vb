@@ -276,7 +276,8 @@ Public Class Database
         If hints IsNot Nothing AndAlso hints.Count <> n Then hints = Nothing
         res.Columns = New List(Of Column)
         For i = 0 To n - 1
-            Dim col As New Column With {.Name = r.GetName(i)}
+            ' SQLite names a repeated column of a nested join "名稱:1"; SQL Server keeps the name.
+            Dim col As New Column With {.Name = System.Text.RegularExpressions.Regex.Replace(r.GetName(i), ":\d+$", "")}
             Dim decl As String = Nothing
             Try
                 decl = r.GetDataTypeName(i)

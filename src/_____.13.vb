@@ -425,10 +425,10 @@ Partial Public Class 銷售單申請
                     客戶流水_tb.Text = ""
                     SQL_業務系統管理.SQL_銷售控制表_最後一筆資料()
                     If dr.Read Then
-                        ' Only the last four characters of the latest serial are parsed. With no
+                        ' The last eight characters of the latest serial are parsed. With no
                         ' rows it starts at 1, so the first serial issued is PO00000002. A last
                         ' serial of PO00000123 gives 124, which becomes PO00000124.
-                        EDR = Double.Parse(Strings.Right(dr.Item("流水號").ToString, 4))
+                        EDR = Double.Parse(Strings.Right(dr.Item("流水號").ToString, 8))
                     Else
                         EDR = 1
                     End If

@@ -168,11 +168,10 @@ Partial Public Class 銷售單申請
 
                 PA1 = 單號_tb.Text
                 PA2 = 料號_tb.Text
-                PA3 = 倉庫編號_tb.Text
+                PA8 = 訂製編碼_cb.Text
 
 
-                ' PA1-PA3 are set for the duplicate check first. PA3 is later overwritten with the
-                ' new line serial.
+                ' PA1, PA2 and PA8 are set for the duplicate check first.
                 SQL_銷售明細表_確認單據是否申請()
 
                 If dr.Read Then
@@ -279,7 +278,7 @@ Partial Public Class 銷售單申請
 
                 PA1 = 單號_tb.Text
                 PA2 = 料號_tb.Text
-                PA3 = 倉庫編號_tb.Text
+                PA8 = 訂製編碼_cb.Text
 
 
                 SQL_銷售明細表_確認單據是否申請()

@@ -143,13 +143,13 @@ Partial Public Class 銷售單申請
 
         For i = 0 To 銷售明細_dgv.Rows.Count - 1
             售價小計_tb.Text = Val(售價小計_tb.Text) + 銷售明細_dgv.Item("數量", i).Value * 銷售明細_dgv.Item("單價", i).Value
-            ' The first character of 料號 is compared as a number. Parts starting with 1 count as
+            ' The first character of 料號 is compared with "1". Parts starting with 1 count as
             ' other costs. All others count as material cost and add their 售價 to 現售價.
-            If Not (Strings.Left(銷售明細_dgv.Item("料號", i).Value.ToString, 1) = 1) Then
+            If Not (Strings.Left(銷售明細_dgv.Item("料號", i).Value.ToString, 1) = "1") Then
                 物料成本_tb.Text = Val(物料成本_tb.Text) + 銷售明細_dgv.Item("數量", i).Value * 銷售明細_dgv.Item("成本", i).Value
                 現售價 += 銷售明細_dgv.Item("售價", i).Value
             End If
-            If Strings.Left(銷售明細_dgv.Item("料號", i).Value.ToString, 1) = 1 Then
+            If Strings.Left(銷售明細_dgv.Item("料號", i).Value.ToString, 1) = "1" Then
                 其他成本_tb.Text = Val(其他成本_tb.Text) + 銷售明細_dgv.Item("數量", i).Value * 銷售明細_dgv.Item("成本", i).Value
             End If
             ' A tax-included line adds 5% of quantity × price, e.g. 2 × 1,000 gives 100.

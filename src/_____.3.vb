@@ -21,6 +21,7 @@ Partial Public Class 銷售單審核
 
         PA2 = 供應商編碼_cb.Text
         PA1 = 查詢_tb.Text
+        PA = PA1
 
         SQL_跨介面共用.SQL_盤盈盤損申請_物料清單()
         ' The query call prepares the shared adapter, and this Fill runs against it. The

@@ -141,11 +141,11 @@ Partial Public Class 銷售單審核
                     ESTR = "CL00000" & EDR
                 ElseIf EDR > 9999 And EDR < 100000 Then
                     ESTR = "CL0000" & EDR
-                ElseIf EDR > 99999 And EDR < 100000 Then
+                ElseIf EDR > 99999 And EDR < 1000000 Then
                     ESTR = "CL000" & EDR
-                ElseIf EDR > 999999 And EDR < 1000000 Then
+                ElseIf EDR > 999999 And EDR < 10000000 Then
                     ESTR = "CL00" & EDR
-                ElseIf EDR > 9999999 And EDR < 10000000 Then
+                ElseIf EDR > 9999999 And EDR < 100000000 Then
                     ESTR = "CL0" & EDR
                 ElseIf EDR > 99999999 Then
                     ESTR = "CL" & EDR

@@ -31,10 +31,9 @@ Partial Public Class 銷售單審核
 
         全域變數.PA1 = 單號_tb.Text
         全域變數.PA2 = 料號_tb.Text
-        全域變數.PA3 = 倉庫編號_tb.Text
+        全域變數.PA8 = 訂製編碼_cb.Text
 
-        ' PA1 to PA3 here are the lookup keys for the duplicate check. PA3 is overwritten with the
-        ' new serial further down, so this check has to run first.
+        ' PA1, PA2 and PA8 here are the lookup keys for the duplicate check.
         SQL_跨介面共用.SQL_銷售明細表_確認單據是否申請()
 
         ' A match only closes the connection and shows a message. The handler keeps going and
@@ -92,6 +91,7 @@ Partial Public Class 銷售單審核
         全域變數.PA7 = 儲態編號_cb.Text
         全域變數.PA8 = 訂製編碼_cb.Text
         全域變數.BL2 = 含稅_ch.Checked
+        全域變數.PA10 = 倉庫編號_tb.Text
         全域變數.PA9 = "未有貨"
         Dim ICNU As Integer 'Data列進累加使用
 

@@ -13,6 +13,7 @@ Partial Public Class 銷售單審核
         司機運費_tb.Text = "0"
         管銷費用_tb.Text = "0"
         其他成本_tb.Text = "0"
+        刷卡總和_tb.Text = "0"
         ' Only rows with 真項次 "0" that are not the 未收餘額 row count as card payments. The sum gives
         ' 5% card tax and 2% card commission below. For example, 10,000 gives 500 and 200.
         For EI = 0 To 收款事項_dgv.Rows.Count - 1
@@ -26,12 +27,12 @@ Partial Public Class 銷售單審核
             售價小計_tb.Text = Val(售價小計_tb.Text) + (銷售明細_dgv.Item("數量", EI).Value * 銷售明細_dgv.Item("單價", EI).Value)
             ' Part numbers not starting with "1" count as material cost, and their 售價 adds to 和金額,
             ' which drives the driver fee.
-            If Strings.Left(銷售明細_dgv.Item("料號", EI).Value.ToString, 1) <> 1 Then
+            If Strings.Left(銷售明細_dgv.Item("料號", EI).Value.ToString, 1) <> "1" Then
                 物料成本_tb.Text = Val(物料成本_tb.Text) + (銷售明細_dgv.Item("數量", EI).Value * 銷售明細_dgv.Item("成本", EI).Value)
                 和金額 = 和金額 + 銷售明細_dgv.Item("售價", EI).Value
             End If
             ' Part numbers starting with "1" count as other cost.
-            If Strings.Left(銷售明細_dgv.Item("料號", EI).Value.ToString, 1) = 1 Then
+            If Strings.Left(銷售明細_dgv.Item("料號", EI).Value.ToString, 1) = "1" Then
                 其他成本_tb.Text = Val(其他成本_tb.Text) + (銷售明細_dgv.Item("數量", EI).Value * 銷售明細_dgv.Item("成本", EI).Value)
             End If
             ' A taxed row adds 5% of quantity times unit price. For example, 2 × 500 adds 50.

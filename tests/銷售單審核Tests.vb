@@ -3,7 +3,7 @@ Imports YD_ERP_SYS.My
 Public Class 銷售單審核Tests
     ' An order entered and saved through 銷售單申請 (customer, one line 3 × 200, a remark), waiting for approval.
     Private Shared Function 申請單() As String
-        登入()
+        業務登入()
         Dim 申請 = CType(開啟("銷售單申請"), 銷售單申請)
         Dim 號 = 建單(申請)
         申請.銷售備註_bt.PerformClick()

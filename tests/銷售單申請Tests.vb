@@ -7,12 +7,19 @@ Friend Module 銷售單測試
     Private 序 As Integer = New Random().Next(100000, 800000)
     Private 已建 As Boolean
 
-    Sub 登入(Optional 級別 As String = "3")
-        gUserName = "業務甲" : 登入人職稱 = "業務" : 登入人級別 = 級別 : 業務號碼 = "1"
-        For i = 1 To 37 : CC(i) = True : Next
-        CC(37) = False
-        If 已建 Then Exit Sub
-        For Each 句 In {"INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名) VALUES (N'A', N'SW1', N'銷一倉')",
+    ' Salesperson 1 (level 3, CC37 off: orders wait for approval) logs in through LoginForm1.
+    Sub 業務登入()
+        If Not 已建 Then 建資料()
+        MyProject.Forms.LoginForm1.使用者帳號_cb.Text = "" '登入 sets the account text, which must change to be taken
+        登入("1", "s1")
+    End Sub
+
+    Private Sub 建資料()
+        ' Mono sends the pointer's moves to a closed MDI child under it, and the exception ends the application:
+        ' the pointer is kept on the main window's menu line.
+        Cursor.Position = New Drawing.Point(1200, 2)
+        For Each 句 In {"INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 職稱, 級別, CC01, CC02, CC03, CC04, CC05, CC06, CC07, CC08, CC09, CC10, CC11, CC12, CC13, CC14, CC15, CC16, CC17, CC18, CC19, CC20, CC21, CC22, CC23, CC24, CC25, CC26, CC27, CC28, CC29, CC30, CC31, CC32, CC33, CC34, CC35, CC36, CC37, ID卡號) VALUES (N'業務甲', N'1', N's1', N'業務', N'3', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, N'')",
+                        "INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名) VALUES (N'A', N'SW1', N'銷一倉')",
                         "INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名) VALUES (N'A', N'SW2', N'銷二倉')",
                         "INSERT INTO 倉儲狀態 (狀態, 編碼) VALUES (N'銷庫存品', N'SS1')",
                         "INSERT INTO 倉儲狀態 (狀態, 編碼) VALUES (N'銷備品', N'SS2')",
@@ -50,7 +57,9 @@ Friend Module 銷售單測試
     Function 開啟(名稱 As String) As Form
         MyProject.Forms.YD_ERP_SYS.Show()
         MyProject.Forms.YD_ERP_SYS.銷售_tsmi.DropDownItems.Cast(Of ToolStripItem).First(Function(項) 項.Text = 名稱).PerformClick()
-        Return CType(CallByName(MyProject.Forms, 名稱, CallType.Get), Form)
+        Dim 表 = CType(CallByName(MyProject.Forms, 名稱, CallType.Get), Form)
+        表.Activate()
+        Return 表
     End Function
 
     ' Raises a control's event as the framework does (OnCellClick, OnCellEndEdit, OnKeyPress ...).
@@ -99,7 +108,7 @@ Public Class 銷售單申請Tests
     <Fact>
     Public Sub 畫面_opens_from_the_menu_as_MDI_child_with_materials_and_own_orders()
         執行(Sub()
-               登入()
+               業務登入()
                Dim 表 = CType(開啟("銷售單申請"), 銷售單申請)
                Dim 號 = 建單(表, False)
                表.Close()
@@ -119,7 +128,7 @@ Public Class 銷售單申請Tests
     <Fact>
     Public Sub 開立_asks_for_a_new_7_digit_number_and_writes_the_order_and_its_balance_row()
         執行(Sub()
-               登入()
+               業務登入()
                Dim 表 = CType(開啟("銷售單申請"), 銷售單申請)
                Dim 舊 = 建單(表, False)
                Dim 號 = 新單號("1")
@@ -146,7 +155,7 @@ Public Class 銷售單申請Tests
     <Fact>
     Public Sub 客戶_created_found_and_picked_through_客戶資料表()
         執行(Sub()
-               登入()
+               業務登入()
                Dim 表 = CType(開啟("銷售單申請"), 銷售單申請)
                Dim 號 = 新單號("1")
                回答.Enqueue(號)
@@ -186,7 +195,7 @@ Public Class 銷售單申請Tests
     <Fact>
     Public Sub 明細_added_from_the_material_list_edited_in_the_grid_and_deleted()
         執行(Sub()
-               登入()
+               業務登入()
                Dim 表 = CType(開啟("銷售單申請"), 銷售單申請)
                Dim 號 = 建單(表)
                Assert.Contains("存檔完成。", 訊息)
@@ -216,7 +225,7 @@ Public Class 銷售單申請Tests
     <Fact>
     Public Sub 備註_and_收款_added_edited_deleted_with_card_payment_and_totals()
         執行(Sub()
-               登入()
+               業務登入()
                Dim 表 = CType(開啟("銷售單申請"), 銷售單申請)
                Dim 號 = 建單(表)
                表.銷售備註_bt.PerformClick()
@@ -259,7 +268,7 @@ Public Class 銷售單申請Tests
     <Fact>
     Public Sub 存檔_Reset_and_freight_Enter_write_the_order_which_comes_back_when_clicked()
         執行(Sub()
-               登入()
+               業務登入()
                Dim 表 = CType(開啟("銷售單申請"), 銷售單申請)
                Dim 號 = 建單(表)
                表.交貨日期_dtp.Value = New Date(2031, 5, 6)
@@ -289,7 +298,7 @@ Public Class 銷售單申請Tests
     <Fact>
     Public Sub 刪除_only_own_orders_or_level_1_and_an_unsaved_new_order_goes_on_close()
         執行(Sub()
-               登入()
+               業務登入()
                Dim 表 = CType(開啟("銷售單申請"), 銷售單申請)
                Dim 數 = Function(號 As String) {"銷售控制表", "銷售明細表", "銷售收款事項"}.Sum(Function(t) 查("SELECT 單號 FROM " & t & " WHERE 單號 = '" & 號 & "'").Rows.Count)
                Dim 己 = 建單(表)
@@ -302,7 +311,7 @@ Public Class 銷售單申請Tests
                表.刪除_bt.PerformClick()
                Assert.Equal("只能刪除屬於自己的單據。", 訊息.Last())
                Assert.Equal(3, 數(他))
-               登入人級別 = "1"
+               以管理員登入()
                回答.Enqueue("OK")
                表.刪除_bt.PerformClick()
                Assert.Equal(0, 數(他))

@@ -12,6 +12,7 @@ Friend Module 銷售單測試
         If Not 已建 Then 建資料()
         MyProject.Forms.LoginForm1.使用者帳號_cb.Text = "" '登入 sets the account text, which must change to be taken
         登入("1", "s1")
+        Assert.Equal({"業務甲", "1"}, {gUserName, 業務號碼})
     End Sub
 
     Private Sub 建資料()

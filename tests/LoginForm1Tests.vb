@@ -16,11 +16,12 @@ Public Class LoginForm1Tests
     <Fact>
     Public Sub 密碼登入_opens_YD_ERP_SYS_with_the_users_flags_and_refuses_a_wrong_password()
         執行(Sub()
+               MyProject.Forms.YD_ERP_SYS.Hide()
                登入("x00001", "wrong")
                Assert.Equal("帳號或密碼錯誤，請重新輸入!", 訊息.Last())
                Assert.False(MyProject.Forms.YD_ERP_SYS.Visible)
                以管理員登入()
-               Assert.True(MyProject.Forms.YD_ERP_SYS.Visible)
+               Assert.True(MyProject.Forms.YD_ERP_SYS.Visible, String.Join("|", 訊息))
                Assert.Equal("管理員", gUserName)
                Assert.True(CC(1) And CC(37))
            End Sub)

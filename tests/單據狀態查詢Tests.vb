@@ -9,7 +9,7 @@ Public Class 單據狀態查詢Tests
                PA = "8" & 號2 : PA1 = "S" & 號2
                SQL_業務系統管理.SQL_銷售控制表_新增()
                conn.Close()
-               Dim 畫面 = CType(從選單開啟("單據狀態查詢"), 單據狀態查詢)
+               Dim 畫面 = CType(由選單開啟("單據狀態查詢"), 單據狀態查詢)
                畫面.業務_cb.SelectedItem = "8"
                Dim 已出貨 = 找列(畫面.銷售單據_dgv, "單號", 單號), 已開 = 找列(畫面.銷售單據_dgv, "單號", "8" & 號2)
                Assert.Equal({"物料已出貨", "銷售單已開"}, {已出貨.Cells("單據狀態").Value, 已開.Cells("單據狀態").Value})

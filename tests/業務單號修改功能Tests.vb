@@ -7,7 +7,7 @@ Public Class 業務單號修改功能Tests
                管理員登入()
                If 取值("SELECT 帳號 FROM 使用者權限管理表 WHERE 帳號 = N'8'") Is Nothing Then 下SQL("INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 職稱, 級別) VALUES (N'業務八', N'8', N'8', N'業務', N'05')")
                Dim 號 = 新號(), 單號 = 加銷售單(號), 已有 = 加銷售單(新號()), 新單號 = "8" & 新號()
-               Dim 畫面 = CType(從選單開啟("業務單號修改功能"), 業務單號修改功能)
+               Dim 畫面 = CType(由選單開啟("業務單號修改功能"), 業務單號修改功能)
                畫面.業務_cb.SelectedItem = "8"
                點列(畫面.銷售單據_dgv, 找列(畫面.銷售單據_dgv, "單號", 單號).Index)
                Assert.Equal(單號, 畫面.舊單號_tb.Text)

@@ -21,6 +21,11 @@ Public Module 測試環境
             If 介面 Is Nothing Then 啟動()
         End SyncLock
         訊息.Clear()
+        介面.Invoke(Sub() '前一個測試留下的畫面先關掉 (Mono 在已有子畫面時設定 MdiParent 會停住)
+                      For Each 表 In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f IsNot YD_ERP_SYS.YD_ERP_SYS AndAlso TypeOf f IsNot LoginForm1).ToList()
+                          表.Close()
+                      Next
+                  End Sub)
         介面.Invoke(動作)
     End Sub
 
@@ -31,6 +36,7 @@ Public Module 測試環境
         表.執行檔版本號_lb.Text = "執行檔版本號 : " & 版本
         表.伺服器區域_ch.Text = "總部"
         表.使用者帳號_cb.Text = 帳號
+        表.帳號_tb.Text = 表.使用者帳號_cb.Text '同 使用者帳號_cb 的 TextChanged (Mono 的 ComboBox 在文字未變時不引發)
         表.密碼_tb.Text = 密碼
         '隱藏的表單上 PerformClick 不會觸發, 直接引發 Click
         GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表.確認_bt, {EventArgs.Empty})
@@ -61,6 +67,7 @@ Public Module 測試環境
                                    介面.CreateControl()
                                    Dim 計時 As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
                                    AddHandler 計時.Tick, AddressOf 關閉對話框
+                                   AddHandler Application.ThreadException, Sub(s, e) 訊息.Add("例外: " & e.Exception.Message)
                                    就緒.Set()
                                    Application.Run()
                                End Sub)

@@ -74,7 +74,7 @@ Public Module 系統畫面測試共用
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表格, {New DataGridViewCellEventArgs(欄, 列)})
     End Sub
     ''' <summary>Opens a screen as the user does, by its item in YD_ERP_SYS's menu.</summary>
-    Public Function 從選單開啟(名稱 As String) As Form
+    Public Function 由選單開啟(名稱 As String) As Form
         Dim 主畫面 = MyProject.Forms.YD_ERP_SYS
         主畫面.Show()
         主畫面.選單_ms.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(區) 區.DropDownItems.Cast(Of ToolStripItem)).First(Function(項) 項.Text = 名稱).PerformClick()

@@ -59,8 +59,8 @@ Public Class 業務單號修改功能
         ' A RowIndex of -1 is the header row and is ignored.
         If e.RowIndex = -1 Then
         Else
-            業務_cb.Text = Strings.Left(CStr(銷售單據_dgv.Rows(e.RowIndex).Cells("單號").Value), 1)
             舊單號_tb.Text = CStr(銷售單據_dgv.Rows(e.RowIndex).Cells("單號").Value)
+            業務_cb.Text = Strings.Left(CStr(銷售單據_dgv.Rows(e.RowIndex).Cells("單號").Value), 1)
         End If
     End Sub
 

@@ -7,10 +7,13 @@ Public Class 業務單號修改功能Tests
                管理員登入()
                If 取值("SELECT 帳號 FROM 使用者權限管理表 WHERE 帳號 = N'8'") Is Nothing Then 下SQL("INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 職稱, 級別) VALUES (N'業務八', N'8', N'8', N'業務', N'05')")
                Dim 號 = 新號(), 單號 = 加銷售單(號), 已有 = 加銷售單(新號()), 新單號 = "8" & 新號()
+               PA = "9" & 號 : PA1 = "S9" & 號
+               SQL_業務系統管理.SQL_銷售控制表_新增()
+               conn.Close()
+               業務號碼 = "" '管理員沒有業務號碼 (前一個業務登入留下的不算)
                Dim 畫面 = CType(由選單開啟("業務單號修改功能"), 業務單號修改功能)
-               畫面.業務_cb.SelectedItem = "8"
-               點列(畫面.銷售單據_dgv, 找列(畫面.銷售單據_dgv, "單號", 單號).Index)
-               Assert.Equal(單號, 畫面.舊單號_tb.Text)
+               點列(畫面.銷售單據_dgv, 找列(畫面.銷售單據_dgv, "單號", 單號).Index) '全部業務的單, 點了之後只列業務 8 的
+               Assert.Equal({單號, "8"}, {畫面.舊單號_tb.Text, 畫面.業務_cb.Text})
                For Each 錯 In {已有, "8A12345", "812345"}
                    畫面.新單號_tb.Text = 錯
                    畫面.存檔_bt.PerformClick()

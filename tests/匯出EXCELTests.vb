@@ -23,6 +23,11 @@ Public Class 匯出EXCELTests
                畫面.匯出EXCEL_bt.PerformClick()
                Assert.Equal("選擇範圍年分順序顛倒，請從新選擇", 訊息.Last())
                畫面.Close()
+               畫面 = CType(由選單開啟("匯出EXCEL"), 匯出EXCEL)
+               選月份(畫面, "2018", "1", "2028", "1")
+               畫面.匯出EXCEL_bt.PerformClick()
+               Assert.Equal("選擇範圍超過10年，請從新選擇", 訊息.Last())
+               畫面.Close()
 
                畫面 = CType(由選單開啟("匯出EXCEL"), 匯出EXCEL)
                選月份(畫面, "2029", "11", "2029", "12")

@@ -2,7 +2,7 @@ Imports YD_ERP_SYS.My
 
 Public Class 系統執行檔版本管理Tests
     <Fact>
-    Public Sub 資料庫版本號_is_shown_and_changed_and_the_login_compares_against_it()
+    Public Sub 資料庫版本號_is_shown_and_changed()
         執行(Sub()
                管理員登入()
                回答.Enqueue("Cancel")

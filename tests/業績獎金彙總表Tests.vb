@@ -10,19 +10,20 @@ Public Class 業績獎金彙總表Tests
         財務_收支單一覽表Tests.登入()
         Dim 執行SQL As Action(Of String, Object()) = Sub(s, v) 財務_收支單一覽表Tests.執行SQL(s, v)
         執行SQL("INSERT INTO 人事資料表 (舊編, 姓名) VALUES (@p0, @p1)", {代號, "業務" & 代號})
-        執行SQL("INSERT INTO 客戶資料表 (舊編, 名稱, 地址) VALUES (@p0, N'甲客戶', N'台中市')", {"C" & 代號})
+        執行SQL("INSERT INTO 客戶資料表 (流水號, 舊編, 名稱, 地址) VALUES (@p1, @p0, N'甲客戶', N'台中市')", {"C" & 代號, "CL" & 代號.Substring(1).PadLeft(9, "0"c)})
         PA = "T" & 代號 : PA1 = "10000" : PA11 = "5" : PA2 = "0" : PA12 = "10"
         PA3 = "0" : PA4 = "0" : PA5 = "0" : PA6 = "0" : PA7 = "0" : PA8 = "0" : PA9 = "0" : PA10 = "0"
         PA13 = "0" : PA14 = "0" : PA15 = "0" : PA16 = "0" : PA17 = "0" : PA18 = "0" : PA19 = "0" : PA20 = "0"
         SQL_業績計算系統.SQL_獎金計算基礎_新增()
         conn.Close()
         For Each 單 In {({"1", "30000", "500", "1000", "0", "750", "300", "10", "100"}), ({"2", "10000", "0", "0", "500", "0", "0", "20", "40"})}
-            PA = 代號 & "000" & 單(0) : PA1 = "S" & PA : DTP = 月 & "/01" : DTP2 = DTP
+            PA = 代號 & "000" & 單(0) : PA1 = "PO" & (代號.Substring(1) & "000" & 單(0)).PadLeft(8, "0"c) : DTP = 月 & "/01" : DTP2 = DTP
             SQL_業務系統管理.SQL_銷售控制表_新增()
             conn.Close()
+            PA1 = "ST" & (代號.Substring(1) & "000" & 單(0)).PadLeft(9, "0"c)
             SQL_業務系統管理.SQL_銷售收款事項_新增()
             conn.Close()
-            PA3 = "L" & PA : PA4 = PA : PA2 = "2001-0" & 單(0) : PA7 = "" : PA8 = "" : NU1 = 100 : NU2 = 單(8) : NU3 = 單(8) * 2 : PA9 = "" : BL2 = False : PA10 = "" : PA11 = "1"
+            PA3 = "SA" & (代號.Substring(1) & "000" & 單(0)).PadLeft(9, "0"c) : PA4 = PA : PA2 = "2001-0" & 單(0) : PA7 = "" : PA8 = "" : NU1 = 100 : NU2 = 單(8) : NU3 = 單(8) * 2 : PA9 = "" : BL2 = False : PA10 = "" : PA11 = "1"
             SQL_跨介面共用.SQL_銷售單申請_銷售明細表_新增()
             conn.Close()
             執行SQL("UPDATE 銷售控制表 SET 客戶編號 = @p1, 銷貨總額 = @p2, 運費 = @p3, 管銷費用 = @p4, 稅金 = @p5, 稅金另扣 = @p6, 刷卡費用 = @p7, 已出貨 = 1, 轉業績日期 = @p8, 獎金基礎 = @p9 WHERE 單號 = @p0",

@@ -21,9 +21,10 @@ Public Module 測試環境
             If 介面 Is Nothing Then 啟動()
         End SyncLock
         訊息.Clear()
-        介面.Invoke(Sub() '前一個測試留下的畫面先關掉 (Mono 在已有子畫面時設定 MdiParent 會停住)
-                      For Each 表 In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f IsNot YD_ERP_SYS.YD_ERP_SYS AndAlso TypeOf f IsNot LoginForm1).ToList()
-                          表.Close()
+        介面.Invoke(Sub() '前一個測試用過的畫面 (預設執行個體) 先釋放, 每個測試從新的畫面開始
+                      Dim 畫面們 = YD_ERP_SYS.My.MyProject.Forms
+                      For Each 欄 In 畫面們.GetType().GetFields().Where(Function(f) f.Name.StartsWith("m_") AndAlso f.Name <> "m_YD_ERP_SYS" AndAlso f.Name <> "m_LoginForm1")
+                          If 欄.GetValue(畫面們) IsNot Nothing Then CType(欄.GetValue(畫面們), Form).Dispose() : 欄.SetValue(畫面們, Nothing)
                       Next
                   End Sub)
         介面.Invoke(動作)
@@ -45,6 +46,27 @@ Public Module 測試環境
     Public Sub 以管理員登入()
         登入("x00001", "admin")
     End Sub
+
+    ' Opens a screen from the main window's menu, as a user does.
+    Public Function 開啟(名稱 As String) As Form
+        Dim 主畫面 = YD_ERP_SYS.My.MyProject.Forms.YD_ERP_SYS
+        主畫面.Show()
+        主畫面.選單_ms.Items.OfType(Of ToolStripMenuItem).SelectMany(Function(區) 區.DropDownItems.Cast(Of ToolStripItem)).First(Function(項) 項.Text = 名稱).PerformClick()
+        Dim 表 = CType(CallByName(YD_ERP_SYS.My.MyProject.Forms, 名稱, CallType.Get), Form)
+        表.Activate()
+        Return 表
+    End Function
+
+    ' Shows a screen as the menu does: the main window its MDI parent first.
+    Public Sub 開啟(表 As Form)
+        表.MdiParent = YD_ERP_SYS.My.MyProject.Forms.YD_ERP_SYS
+        YD_ERP_SYS.My.MyProject.Forms.YD_ERP_SYS.Show()
+        表.Show()
+    End Sub
+
+    Public Function 列(表 As DataGridView, 欄 As String, 值 As String) As Integer
+        Return 表.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(欄).Value.ToString = 值).Index
+    End Function
 
     Private Sub 啟動()
         Dim 埠 = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)

@@ -18,7 +18,7 @@ Public Class 營運成本收支單申請Tests
                表.ComboBox2.Text = "9801" : 表.ComboBox4.Text = "9801001" : 表.ComboBox6.Text = "9801001001"
                表.幣別_cb.Text = "台幣現金"
                表.新增項次_bt.PerformClick()
-               表.關鍵字查詢會計科目_tb.Text = "文具"
+               表.關鍵字查詢會計科目_tb.Text = "測文具"
                表.ComboBox6.Text = ""
                表.科目查詢_bt.PerformClick()
                表.幣別_cb.Text = "人民幣現金"

@@ -19,25 +19,13 @@ Public Module 財務與報表測試資料
         End Using
     End Function
 
-    ' As the main window's menu opens a screen: its MDI parent set before Show (Mono stops when a second child sets it
-    ' in its Load).
-    Public Sub 開啟(表 As Form)
-        表.MdiParent = MyProject.Forms.YD_ERP_SYS
-        MyProject.Forms.YD_ERP_SYS.Show()
-        表.Show()
-    End Sub
-
-    Public Function 列(表 As DataGridView, 欄 As String, 值 As String) As Integer
-        Return 表.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(欄).Value.ToString = 值).Index
-    End Function
-
     ''' <summary>An order as 銷售單申請 writes it (header, one line), shipped, and credited on 轉業績 when given.</summary>
     Public Sub 新增訂單(單號 As String, 開單 As String, 交貨 As String, 料號 As String, 倉儲狀態 As String, 成本 As Double, 運費 As Double, 稅金 As Double, 轉業績 As String)
-        PA1 = "PO" & 單號 : PA = 單號 : DTP = 開單 : DTP2 = 交貨
+        PA1 = "PO" & 單號.PadLeft(8, "0"c) : PA = 單號 : DTP = 開單 : DTP2 = 交貨
         SQL_業務系統管理.SQL_銷售控制表_新增() : conn.Close()
         PA2 = 單號 : PA3 = "" : DTP1 = 交貨 : BL1 = False : PA5 = "台中" : NU1 = 運費 : NU2 = 0 : NU3 = 稅金 : NU4 = 0
         SQL_跨介面共用.SQL_銷售控制表_修改() : conn.Close()
-        PA3 = "D" & 單號 : PA4 = 單號 : PA2 = 料號 : PA7 = "" : PA8 = "" : NU1 = 2 : NU2 = 成本 : NU3 = 成本 * 2 : PA9 = "" : BL2 = False : PA10 = 倉儲狀態 : PA11 = "1"
+        PA3 = "SA" & 單號.PadLeft(9, "0"c) : PA4 = 單號 : PA2 = 料號 : PA7 = "" : PA8 = "" : NU1 = 2 : NU2 = 成本 : NU3 = 成本 * 2 : PA9 = "" : BL2 = False : PA10 = 倉儲狀態 : PA11 = "1"
         SQL_跨介面共用.SQL_銷售單申請_銷售明細表_新增() : conn.Close()
         PA = 單號
         SQL_倉儲系統管理.SQL_倉儲入庫_銷售控制表修改() : conn.Close()

@@ -55,14 +55,6 @@ Friend Module 銷售單測試
         Return 業務 & 序
     End Function
 
-    Function 開啟(名稱 As String) As Form
-        MyProject.Forms.YD_ERP_SYS.Show()
-        MyProject.Forms.YD_ERP_SYS.銷售_tsmi.DropDownItems.Cast(Of ToolStripItem).First(Function(項) 項.Text = 名稱).PerformClick()
-        Dim 表 = CType(CallByName(MyProject.Forms, 名稱, CallType.Get), Form)
-        表.Activate()
-        Return 表
-    End Function
-
     ' Raises a control's event as the framework does (OnCellClick, OnCellEndEdit, OnKeyPress ...).
     Sub 引發(控制項 As Control, 方法 As String, 參數 As EventArgs)
         控制項.GetType().GetMethod(方法, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(控制項, {參數})
@@ -78,10 +70,6 @@ Friend Module 銷售單測試
         Next
         引發(格, "OnCellEndEdit", New DataGridViewCellEventArgs(格.Item(欄值(0), 列).ColumnIndex, 列))
     End Sub
-
-    Function 列(格 As DataGridView, 欄 As String, 值 As String) As Integer
-        Return 格.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(欄).Value.ToString = 值).Index
-    End Function
 
     ' New order through 開立庫存調整單_bt with a new customer through 客戶資料驗證_bt; with a line it is saved
     ' by the first add (存檔2), else by 存檔_bt.

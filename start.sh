@@ -10,6 +10,6 @@ dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll 1433 "$data/yderpsys.db" 
 python3 -m pyftpdlib -i 127.0.0.1 -p 2121 -u yderp -P yderp -d "$ftp" -w >"$data/ftp.log" 2>&1 & ftpd=$!
 trap 'kill $sql $ftpd 2>/dev/null' EXIT
 sleep 2
-export MONO_IOMAP=all
+export MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf"
 if [ -n "${DISPLAY:-}" ]; then mono src/bin/Debug/net48/YDERPSYS.exe
 else xvfb-run -a -s "-screen 0 1280x1024x24" mono src/bin/Debug/net48/YDERPSYS.exe; fi

@@ -6,9 +6,7 @@ Public Class 單據狀態查詢Tests
         執行(Sub()
                管理員登入()
                Dim 號 = 新號(), 單號 = 加銷售單(號), 號2 = 新號()
-               PA = "8" & 號2 : PA1 = "S" & 號2
-               SQL_業務系統管理.SQL_銷售控制表_新增()
-               conn.Close()
+               開單("8" & 號2, 號2)
                Dim 畫面 = CType(由選單開啟("單據狀態查詢"), 單據狀態查詢)
                畫面.業務_cb.SelectedItem = "8"
                Dim 已出貨 = 找列(畫面.銷售單據_dgv, "單號", 單號), 已開 = 找列(畫面.銷售單據_dgv, "單號", "8" & 號2)
@@ -19,7 +17,7 @@ Public Class 單據狀態查詢Tests
                Assert.Equal(單號, 畫面.單號_tb.Text)
                Assert.Equal("品" & 號, 畫面.銷售明細_dgv.Rows(0).Cells("品名").Value)
                Assert.Equal(1, 畫面.銷售明細_dgv.Rows.Count)
-               Assert.Equal("供" & 號, 找列(畫面.採購清單_dgv, "資料流水號", "B" & 號).Cells("供應商").Value)
+               Assert.Equal("供" & 號, 找列(畫面.採購清單_dgv, "資料流水號", "PU000" & 號).Cells("供應商").Value)
                Assert.Equal("盤盈", 找列(畫面.明細表_dgv, "執行號", "E" & 號).Cells("倉儲狀態").Value)
                畫面.Close()
            End Sub)

@@ -22,9 +22,7 @@ Public Class 業務獎金計算基礎Tests
                Assert.Equal("修改完成!!!", 訊息.Last())
                Assert.Equal(200000.0, CDbl(取值("SELECT 階級2 FROM 業績機算基礎 WHERE 獎金計算 = N'" & 基礎 & "'")))
 
-               PA = "8" & 號 : PA1 = "S" & 號 : DTP = "2029/05/01" : DTP2 = DTP
-               SQL_業務系統管理.SQL_銷售控制表_新增()
-               conn.Close()
+               開單("8" & 號, 號)
                下SQL("UPDATE 銷售控制表 SET 獎金基礎 = N'" & 基礎 & "' WHERE 單號 = N'8" & 號 & "'")
                畫面.刪除_bt.PerformClick()
                Assert.Equal("該資料已經有被引用不可刪除!!!", 訊息.Last())

@@ -51,7 +51,7 @@ Public Module 系統畫面測試共用
     Public Sub 加人事(流水號 As String, 姓名 As String, 身分證 As String)
         Dim 表 = MyProject.Forms.人事資料表
         表.流水號_tb.Text = 流水號
-        表.編號_tb.Text = 流水號
+        表.編號_tb.Text = ""
         DTP = "2020/01/01"
         SQL_人事系統管理.SQL_人事資料表_新增()
         conn.Close()
@@ -87,25 +87,31 @@ Public Module 系統畫面測試共用
     ''' in stock and a warehouse row of execution document E + 號, on codes and a material made for it.
     ''' </summary>
     Public Function 加銷售單(號 As String) As String
-        PA = "8" & 號 : PA1 = "S" & 號 : DTP = "2029/05/01" : DTP2 = "2029/05/20"
-        SQL_業務系統管理.SQL_銷售控制表_新增()
-        conn.Close()
+        開單("8" & 號, 號)
+        PA1 = "ST000" & 號
         SQL_業務系統管理.SQL_銷售收款事項_新增()
         conn.Close()
-        For Each 句 In {"INSERT INTO 客戶資料表 (流水號, 舊編, 名稱, 地址) VALUES (N'C{0}', N'K{0}', N'客{0}', N'地址{0}')",
+        For Each 句 In {"INSERT INTO 客戶資料表 (流水號, 舊編, 名稱, 地址) VALUES (N'CL000{0}', N'K{0}', N'客{0}', N'地址{0}')",
                        "UPDATE 銷售控制表 SET 客戶編號 = N'K{0}', 單位主管 = N'主管', 轉採購 = 1, 已出貨 = 1 WHERE 單號 = N'8{0}'",
                        "INSERT INTO 倉儲狀態 (狀態, 編碼) VALUES (N'狀{0}', N'S{0}')",
                        "INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名) VALUES (N'1', N'W{0}', N'工廠品')",
                        "INSERT INTO 物料訂製狀態 (訂製, 編碼) VALUES (N'訂{0}', N'M0{0}')",
                        "INSERT INTO 供應商資料表 (編號, 簡稱) VALUES (N'V{0}', N'供{0}')",
                        "INSERT INTO 物料資料庫 (料號, 供應商編號, 品名, 是否有圖, 成本) VALUES (N'P{0}', N'V{0}', N'品{0}', 0, 60)",
-                       "INSERT INTO 銷售明細表 (資料流水號, 單號, 料號, 物料狀態, 訂製狀態, 倉儲狀態, 數量, 成本, 售價, 含稅, 排序, 已出貨) VALUES (N'L{0}', N'8{0}', N'P{0}', N'S{0}', N'M0{0}', N'W{0}', 2, 60, 100, 0, 1, 1)",
-                       "INSERT INTO 採購控制表 (資料流水號, 銷售單號, 供商編號, 料號, 物料狀態, 訂製狀態, 倉儲狀態, 數量, 成本, 採購總價, 已審核, 已入庫, 銷售流水) VALUES (N'B{0}', N'8{0}', N'V{0}', N'P{0}', N'S{0}', N'M0{0}', N'W{0}', 2, 60, 120, 1, 1, N'L{0}')",
-                       "INSERT INTO 倉儲明細表 (資料流水號, 執行單號, 倉名編號, 料號, 入庫, 出庫, 狀態, 採購單號, 申請人, 申請日期, 物料狀態, 訂製狀態, 採購流水) VALUES (N'D{0}', N'E{0}', N'W{0}', N'P{0}', 2, 0, N'盤盈', N'8{0}', N'管理員', N'2029/05/02', N'S{0}', N'M0{0}', N'B{0}')"}
+                       "INSERT INTO 銷售明細表 (資料流水號, 單號, 料號, 物料狀態, 訂製狀態, 倉儲狀態, 數量, 成本, 售價, 含稅, 排序, 已出貨) VALUES (N'SA000{0}', N'8{0}', N'P{0}', N'S{0}', N'M0{0}', N'W{0}', 2, 60, 100, 0, 1, 1)",
+                       "INSERT INTO 採購控制表 (資料流水號, 銷售單號, 供商編號, 料號, 物料狀態, 訂製狀態, 倉儲狀態, 數量, 成本, 採購總價, 已審核, 已入庫, 銷售流水) VALUES (N'PU000{0}', N'8{0}', N'V{0}', N'P{0}', N'S{0}', N'M0{0}', N'W{0}', 2, 60, 120, 1, 1, N'SA000{0}')",
+                       "INSERT INTO 倉儲明細表 (資料流水號, 執行單號, 倉名編號, 料號, 入庫, 出庫, 狀態, 採購單號, 申請人, 申請日期, 物料狀態, 訂製狀態, 採購流水) VALUES (N'WH000{0}', N'E{0}', N'W{0}', N'P{0}', 2, 0, N'盤盈', N'8{0}', N'管理員', N'2029/05/02', N'S{0}', N'M0{0}', N'PU000{0}')"}
             下SQL(String.Format(句, 號))
         Next
         Return "8" & 號
     End Function
+
+    ''' <summary>Order 單號 entered through SQL_業務系統管理.SQL_銷售控制表_新增, its serial in the program's format (PO + 8 digits).</summary>
+    Public Sub 開單(單號 As String, 號 As String)
+        PA = 單號 : PA1 = "PO00" & 號 : DTP = "2029/05/01" : DTP2 = "2029/05/20"
+        SQL_業務系統管理.SQL_銷售控制表_新增()
+        conn.Close()
+    End Sub
 
     ''' <summary>The grid row whose column 欄 holds 值.</summary>
     Public Function 找列(表格 As DataGridView, 欄 As String, 值 As String) As DataGridViewRow

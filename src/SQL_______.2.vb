@@ -1,4 +1,4 @@
-﻿Module SQL_業務系統管理
+Module SQL_業務系統管理
     ''' <summary>
     ''' Doubles each single quote so a value cannot close the quoted SQL literal it is placed in;
     ''' O'Neil becomes O''Neil. LIKE wildcards % and _ in the value are left as they are.

@@ -1,4 +1,4 @@
-﻿Imports System.Data.SqlClient
+Imports System.Data.SqlClient
 Module SQL_財務系統管理
 
     ''字串值內的單引號加倍

@@ -215,7 +215,7 @@ Public Class 採購應付帳款Tests
               "INSERT INTO 會計科目 (編號, 會計科目, 第一階, 第二階, 層級, 統制科目, 停用) VALUES (N'0901-01', N'應付帳款', N'應付測試', N'應付帳款', N'2', 1, 0)",
               "INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名) VALUES (N'1', N'TW1', N'測試倉')",
               "INSERT INTO 倉儲狀態 (狀態, 編碼) VALUES (N'測試', N'T1')",
-              "INSERT INTO 物料訂製狀態 (訂製, 編碼) VALUES (N'測試', N'T1')")
+              "INSERT INTO 物料訂製狀態 (訂製, 編碼) VALUES (N'測試', N'MA0901')")
             For i = 1 To 6
                 寫("INSERT INTO 會計科目 (編號, 會計科目, 第一階, 第二階, 層級, 統制科目, 停用) VALUES (N'0901-01-0" & i & "', N'應付帳款" & i & "', N'應付測試', N'應付帳款', N'3', 0, 0)")
             Next
@@ -224,7 +224,7 @@ Public Class 採購應付帳款Tests
           "INSERT INTO 物料資料庫 (料號, 品名, 是否有圖) VALUES (N'" & 代號 & "-01', N'品" & 代號 & "', 0)")
         Dim 數量 = {2.0, 3.0}, 成本 = {100.0, 50.0}
         For i = 0 To 1
-            PA1 = 代號 & "-" & i : PA2 = "S" & 代號 : PA3 = 代號 : PA4 = 代號 & "-01" : PA5 = "T1" : PA6 = "T1" : PA7 = "TW1" : PA8 = ""
+            PA1 = 代號 & "-" & i : PA2 = "S" & 代號 : PA3 = 代號 : PA4 = 代號 & "-01" : PA5 = "T1" : PA6 = "MA0901" : PA7 = "TW1" : PA8 = ""
             NU1 = 數量(i) : NU2 = 成本(i) : NU3 = NU1 * NU2 : BL1 = True : PA13 = ""
             PA9 = gUserName : PA10 = Format(月, "yyyy/MM/01") : PA11 = PA10 : PA12 = Format(月, "yyyy/MM/10")
             SQL_採購控制表_新增()

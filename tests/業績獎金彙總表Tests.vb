@@ -30,7 +30,7 @@ Public Class 業績獎金彙總表Tests
                     {PA4, "C" & 代號, CDec(單(1)), CDec(單(2)), CDec(單(3)), CDec(單(4)), CDec(單(5)), CDec(單(6)), 月 & "/" & 單(7), "T" & 代號})
         Next
         執行SQL("INSERT INTO 銷售衍生運費 (單號, 支出) VALUES (@p0, 200)", {代號 & "0001"})
-        執行SQL("INSERT INTO 銷售備註表 (單號, 備註, 收入, 支出) VALUES (@p0, N'外車運費', 0, 400)", {代號 & "0001"})
+        執行SQL("INSERT INTO 銷售備註表 (資料流水號, 單號, 備註, 收入, 支出) VALUES (@p1, @p0, N'外車運費', 0, 400)", {代號 & "0001", "SR" & 代號.Substring(1).PadLeft(9, "0"c)})
     End Sub
 
     Private Shared Function 開啟(中間日 As Date) As 業績獎金彙總表

@@ -102,7 +102,7 @@ Public Class 銷售單審核Tests
     Public Sub 作廢_marks_the_order_and_voids_its_warehouse_rows()
         執行(Sub()
                Dim 號 = 申請單()
-               寫("INSERT INTO 倉儲明細表 (資料流水號, 執行單號, 倉名編號, 料號, 入庫, 出庫, 審核人, 倉庫作業, 作業日期, 物料狀態, 訂製狀態, 採購單號) VALUES (N'SWV" & 號 & "', N'SXV" & 號 & "', N'SW1', N'S1001', 0, 0, N'', N'出庫', N'2026/01/03', N'SS1', N'SM1', N'" & 號 & "')")
+               寫("INSERT INTO 倉儲明細表 (資料流水號, 執行單號, 倉名編號, 料號, 入庫, 出庫, 審核人, 倉庫作業, 作業日期, 物料狀態, 訂製狀態, 採購單號) VALUES (N'SWV" & 號 & "', N'SXV" & 號 & "', N'SW1', N'S1001', 0, 0, N'', N'出庫', N'2026/01/03', N'SS1', N'MA0801', N'" & 號 & "')")
                Dim 表 = 開啟審核(號)
                Assert.Equal("SXV" & 號, 表.調庫單號_tb.Text)
                表.單據作廢_bt.PerformClick()

@@ -24,12 +24,12 @@ Friend Module 銷售單測試
                         "INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名) VALUES (N'A', N'SW2', N'銷二倉')",
                         "INSERT INTO 倉儲狀態 (狀態, 編碼) VALUES (N'銷庫存品', N'SS1')",
                         "INSERT INTO 倉儲狀態 (狀態, 編碼) VALUES (N'銷備品', N'SS2')",
-                        "INSERT INTO 物料訂製狀態 (訂製, 編碼) VALUES (N'銷標準', N'SM1')",
-                        "INSERT INTO 物料訂製狀態 (訂製, 編碼) VALUES (N'銷訂製', N'SM2')",
+                        "INSERT INTO 物料訂製狀態 (訂製, 編碼) VALUES (N'銷標準', N'MA0801')",
+                        "INSERT INTO 物料訂製狀態 (訂製, 編碼) VALUES (N'銷訂製', N'MA0802')",
                         "INSERT INTO 送貨起車參數 (地區, 起車, 最低售額) VALUES (N'銷台北', 500, 30000)",
                         "INSERT INTO 供應商資料表 (編號, 簡稱, 停用) VALUES (N'2901', N'銷北一', 0)",
                         "INSERT INTO 物料資料庫 (料號, 供應商編號, 成本, 品名, 停用, 是否有圖, 最低庫存量) VALUES (N'S1001', N'2901', 100, N'銷測板材', 0, 0, 5)",
-                        "INSERT INTO 倉儲明細表 (資料流水號, 執行單號, 倉級, 倉名編號, 料號, 入庫, 出庫, 審核人, 審核日期, 倉庫作業, 作業日期, 物料狀態, 訂製狀態, 採購單號) VALUES (N'SWH000001', N'SX0001', N'A', N'SW1', N'S1001', 20, 0, N'倉管', N'2026/01/02', N'入庫', N'2026/01/02', N'SS1', N'SM1', N'')"}
+                        "INSERT INTO 倉儲明細表 (資料流水號, 執行單號, 倉級, 倉名編號, 料號, 入庫, 出庫, 審核人, 審核日期, 倉庫作業, 作業日期, 物料狀態, 訂製狀態, 採購單號) VALUES (N'SWH000001', N'SX0001', N'A', N'SW1', N'S1001', 20, 0, N'倉管', N'2026/01/02', N'入庫', N'2026/01/02', N'SS1', N'MA0801', N'')"}
             寫(句)
         Next
         已建 = True
@@ -190,7 +190,7 @@ Public Class 銷售單申請Tests
                Assert.Contains("存檔完成。", 訊息)
                Assert.Equal({"銷一倉", "20"}, {表.區域庫存_dgv.Item("倉名", 0).Value.ToString, 表.區域庫存_dgv.Item("可用", 0).Value.ToString})
                Dim 行 = 查("SELECT 料號, 數量, 售價, 成本, 狀態, 倉儲狀態, 物料狀態, 訂製狀態 FROM 銷售明細表 WHERE 單號 = '" & 號 & "'")
-               Assert.Equal({"S1001", "3", "200", "100", "未有貨", "SW1", "SS1", "SM1"}, 行.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is String, v, CDbl(v).ToString)).ToArray())
+               Assert.Equal({"S1001", "3", "200", "100", "未有貨", "SW1", "SS1", "MA0801"}, 行.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is String, v, CDbl(v).ToString)).ToArray())
                Assert.Equal(600.0, CDbl(表.銷售明細_dgv.Item("售價", 0).Value))
                加一行(表, 1, 50)
                Assert.StartsWith("該料號已經在本單據中申請過了", 訊息.Last())
@@ -200,7 +200,7 @@ Public Class 銷售單申請Tests
                Assert.Equal(90.0, CDbl(表.銷售明細_dgv.Item("單價", 0).Value))
                表.存檔_bt.PerformClick()
                行 = 查("SELECT 售價, 倉儲狀態, 訂製狀態, 物料狀態 FROM 銷售明細表 WHERE 資料流水號 = '" & 甲 & "'")
-               Assert.Equal({"90", "SW2", "SM2", "SS2"}, 行.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is String, v, CDbl(v).ToString)).ToArray())
+               Assert.Equal({"90", "SW2", "MA0802", "SS2"}, 行.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is String, v, CDbl(v).ToString)).ToArray())
                點(表.銷售明細_dgv, "料號", 列(表.銷售明細_dgv, "資料流水號", 甲))
                回答.Enqueue("OK")
                表.刪除單據上點選的資料_bt.PerformClick()

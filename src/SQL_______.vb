@@ -362,7 +362,7 @@ Module SQL_倉儲系統管理
                                  FROM            銷售明細表 AS 銷售明細表_1 RIGHT OUTER JOIN 採購控制表 AS 採購控制表_2 ON 
                                                  銷售明細表_1.資料流水號 = 採購控制表_2.銷售流水 RIGHT OUTER JOIN
                                                  倉儲明細表 AS 倉儲明細表_2 ON 採購控制表_2.資料流水號 = 倉儲明細表_2.採購流水
-                                  WHERE         (倉儲明細表_2.倉庫作業 NOT LIKE '作廢%') OR (倉儲明細表_2.倉庫作業 NOT LIKE '')
+                                  WHERE         (倉儲明細表_2.倉庫作業 NOT LIKE '作廢%') AND (倉儲明細表_2.倉庫作業 NOT LIKE '')
                                   GROUP BY       倉儲明細表_2.料號, 倉儲明細表_2.倉名編號, 倉儲明細表_2.物料狀態, 倉儲明細表_2.訂製狀態) AS 
                             WWW ON 銷售明細表.料號 = WWW.料號 AND
                             銷售明細表.訂製狀態 = WWW.訂製狀態 AND 銷售明細表.物料狀態 = WWW.物料狀態 AND 
@@ -373,7 +373,7 @@ Module SQL_倉儲系統管理
                                  FROM            銷售明細表 AS 銷售明細表_1 RIGHT OUTER JOIN 採購控制表 AS 採購控制表_2 ON 
                                                  銷售明細表_1.資料流水號 = 採購控制表_2.銷售流水 RIGHT OUTER JOIN
                                                  倉儲明細表 AS 倉儲明細表_2 ON 採購控制表_2.資料流水號 = 倉儲明細表_2.採購流水
-                                  WHERE         (倉儲明細表_2.倉庫作業 NOT LIKE '作廢%') OR (倉儲明細表_2.倉庫作業 NOT LIKE '')
+                                  WHERE         (倉儲明細表_2.倉庫作業 NOT LIKE '作廢%') AND (倉儲明細表_2.倉庫作業 NOT LIKE '')
                                   GROUP BY       倉儲明細表_2.料號, 倉儲明細表_2.倉名編號, 倉儲明細表_2.物料狀態, 倉儲明細表_2.訂製狀態, 
                                                  銷售明細表_1.資料流水號, 倉儲明細表_2.採購流水) AS QQQ ON 
                             銷售明細表.資料流水號 = QQQ.資料流水號 LEFT OUTER JOIN

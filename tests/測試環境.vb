@@ -11,7 +11,7 @@ Public Module 測試環境
 
     Public ReadOnly Property 根目錄 As String
         Get
-            Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+            Return IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(測試環境).Assembly.Location), "..", "..", "..", ".."))
         End Get
     End Property
 
@@ -21,7 +21,29 @@ Public Module 測試環境
             If 介面 Is Nothing Then 啟動()
         End SyncLock
         訊息.Clear()
+        介面.Invoke(Sub() '前一個測試留下的畫面先關掉 (Mono 在已有子畫面時設定 MdiParent 會停住)
+                      For Each 表 In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f IsNot YD_ERP_SYS.YD_ERP_SYS AndAlso TypeOf f IsNot LoginForm1).ToList()
+                          表.Close()
+                      Next
+                  End Sub)
         介面.Invoke(動作)
+    End Sub
+
+    ' Logs in through LoginForm1 behind its registration check (which its Load ends in here): Load's version label,
+    ' 網段's choice 總部, then the account, the password and 確認_bt.
+    Public Sub 登入(帳號 As String, 密碼 As String)
+        Dim 表 = YD_ERP_SYS.My.MyProject.Forms.LoginForm1
+        表.執行檔版本號_lb.Text = "執行檔版本號 : " & 版本
+        表.伺服器區域_ch.Text = "總部"
+        表.使用者帳號_cb.Text = 帳號
+        表.帳號_tb.Text = 表.使用者帳號_cb.Text '同 使用者帳號_cb 的 TextChanged (Mono 的 ComboBox 在文字未變時不引發)
+        表.密碼_tb.Text = 密碼
+        '隱藏的表單上 PerformClick 不會觸發, 直接引發 Click
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表.確認_bt, {EventArgs.Empty})
+    End Sub
+
+    Public Sub 以管理員登入()
+        登入("x00001", "admin")
     End Sub
 
     Private Sub 啟動()
@@ -32,7 +54,7 @@ Public Module 測試環境
         Dim 資料庫 = IO.Path.Combine(IO.Path.GetTempPath(), "yderpsys-test-" & 號 & ".db")
         IO.File.Delete(資料庫)
         Dim 程式 = IO.Path.Combine(根目錄, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")
-        伺服器 = Process.Start(New ProcessStartInfo("dotnet", String.Format("""{0}"" {1} ""{2}"" ""{3}""", 程式, 號, 資料庫, IO.Path.Combine(根目錄, "src", "Database", "schema.sql"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        伺服器 = Process.Start(New ProcessStartInfo("dotnet", String.Format("""{0}"" {1} ""{2}"" ""{3}""", 程式, 號, 資料庫, IO.Path.Combine(根目錄, "src", "Database", "schema.sql"))) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .RedirectStandardInput = True})
         伺服器.StandardOutput.ReadLine()
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() 伺服器.Kill()
         YD_ERP_SYS.My.MySettings.Default.總部伺服器 = "127.0.0.1," & 號
@@ -45,6 +67,7 @@ Public Module 測試環境
                                    介面.CreateControl()
                                    Dim 計時 As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
                                    AddHandler 計時.Tick, AddressOf 關閉對話框
+                                   AddHandler Application.ThreadException, Sub(s, e) 訊息.Add("例外: " & e.Exception.Message)
                                    就緒.Set()
                                    Application.Run()
                                End Sub)

@@ -173,11 +173,12 @@ Public Class 倉儲出庫Tests
            End Sub)
     End Sub
 
-    ' The logged-in user as LoginForm1.登入程序 sets it (CC35/CC36 allow and preset 自動盤盈), the warehouse, stock state,
-    ' custom state and delivery area the lines use (code tables of 系統編碼規則, once a run), and a new customer name.
+    ' The administrator logged in, with or without the rights CC35/CC36 (allow and preset 自動盤盈) and with no
+    ' salesperson number left by an earlier login; the warehouse, stock state, custom state and delivery area the
+    ' lines use (code tables of 系統編碼規則, once a run); and a new customer name.
     Private Shared Function 準備(Optional 自動盤盈 As Boolean = False) As String
-        gUserName = "倉管測試" : 登入人職稱 = "倉管" : 登入人級別 = "05" : 業務號碼 = ""
-        CC(35) = 自動盤盈 : CC(36) = 自動盤盈
+        重新以管理員登入()
+        業務號碼 = "" : CC(35) = 自動盤盈 : CC(36) = 自動盤盈
         If CInt(查("SELECT COUNT(*) FROM 倉儲分區控制表 WHERE 倉名編號 = @p0", 倉碼)) = 0 Then
             查("INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名) VALUES (N'A', @p0, N'出庫測試倉')", 倉碼)
             查("INSERT INTO 倉儲狀態 (狀態, 編碼) VALUES (N'良品', @p0)", 狀態碼)
@@ -223,7 +224,7 @@ Public Class 倉儲出庫Tests
     ' Stock of a material in the test warehouse; an empty 倉庫作業 is a row not (or no longer) in effect.
     Private Shared Sub 入庫(料號 As String, 數量 As Double, 倉庫作業 As String)
         Dim 末 = 查("SELECT TOP (1) 資料流水號 FROM 倉儲明細表 ORDER BY 資料流水號 DESC")
-        Dim 序 = If(末 Is Nothing, 0, CInt(Right(CStr(末), 9))) + 1
+        Dim 序 = CInt(Val(Right(CStr(末), 9))) + 1
         查("INSERT INTO 倉儲明細表 (資料流水號, 執行單號, 倉級, 倉名編號, 料號, 入庫, 出庫, 狀態, 倉庫作業, 物料狀態, 訂製狀態) VALUES (@p0, N'WH-TEST', N'A', @p1, @p2, @p3, 0, N'盤盈入庫', @p4, @p5, @p6)",
           "WH" & 序.ToString("000000000"), 倉碼, 料號, 數量, 倉庫作業, 狀態碼, 訂製碼)
     End Sub

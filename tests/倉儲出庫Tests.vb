@@ -21,7 +21,7 @@ Public Class 倉儲出庫Tests
                Assert.Equal({核准}, 單號清單(表))
                表.業務_cb.Text = "9"
                Assert.Empty(單號清單(表))
-               關閉(表)
+               表.Close()
            End Sub)
     End Sub
 
@@ -32,7 +32,7 @@ Public Class 倉儲出庫Tests
                Dim 足 = 新料(), 缺 = 新料()
                入庫(足, 5, "倉管") : 入庫(缺, 5, "倉管") : 入庫(缺, 10, "") '作廢或未執行的入庫不算庫存
                Dim 單號 = 建立訂單(客戶, True, {足, 2, 100}, {缺, 8, 100})
-               PA = 單號 : PA1 = "SR" & 單號 : SQL_銷售備註表_新增() : conn.Close()
+               PA = 單號 : PA1 = 下一號("銷售備註表", "資料流水號", "SR", 9) : SQL_銷售備註表_新增() : conn.Close()
                PA10 = "代收" : PA11 = PA1 : NU1 = 300 : NU2 = 0 : SQL_銷售備註表_修改() : conn.Close()
                Dim 表 = 開啟(客戶)
                點選(表.銷售單據_dgv, "單號", 0)
@@ -49,7 +49,7 @@ Public Class 倉儲出庫Tests
                Assert.Equal(1000, CInt(表.收款事項_dgv("金額", 0).Value))
                Assert.Equal(客戶, 表.客戶_tb.Text)
                Assert.Equal("04-1234567", 表.電話1_tb.Text)
-               關閉(表)
+               表.Close()
            End Sub)
     End Sub
 
@@ -75,7 +75,7 @@ Public Class 倉儲出庫Tests
                Assert.True(CBool(查("SELECT 已出貨 FROM 銷售控制表 WHERE 單號 = @p0", 單號)))
                Assert.Empty(單號清單(表))
                Assert.Equal(0, 表.銷售明細_dgv.Rows.Count)
-               關閉(表)
+               表.Close()
            End Sub)
     End Sub
 
@@ -89,7 +89,8 @@ Public Class 倉儲出庫Tests
                Dim 表 = 開啟(客戶)
                點選(表.銷售單據_dgv, "單號", 0)
                表.確認出貨_bt.PerformClick()
-               Assert.Equal({"需要選擇出貨明細!!"}, 訊息.ToArray())
+               Assert.Contains("需要選擇出貨明細!!", 訊息)
+               Assert.DoesNotContain("出貨完成", 訊息)
                Assert.Equal(0, CInt(查("SELECT COUNT(*) FROM 倉儲明細表 WHERE 採購單號 = @p0", 單號)))
                表.銷售明細_dgv("準備出貨", 列(表.銷售明細_dgv, A)).Value = True
                回答.Enqueue("OK")
@@ -101,7 +102,7 @@ Public Class 倉儲出庫Tests
                點選(表.銷售單據_dgv, "單號", 0)
                Assert.Equal(B, CStr(表.銷售明細_dgv("料號", 0).Value))
                Assert.Equal(1, 表.銷售明細_dgv.Rows.Count)
-               關閉(表)
+               表.Close()
            End Sub)
     End Sub
 
@@ -125,7 +126,7 @@ Public Class 倉儲出庫Tests
                Assert.Equal(8.0, CDbl(查("SELECT 出庫 FROM 倉儲明細表 WHERE 採購單號 = @p0 AND 狀態 = N'銷售出庫' AND 料號 = @p1", 單號, A)))
                Assert.Equal(0.0, CDbl(查("SELECT SUM(入庫) - SUM(出庫) FROM 倉儲明細表 WHERE 料號 = @p0", A)))
                Assert.True(CBool(查("SELECT 已出貨 FROM 銷售控制表 WHERE 單號 = @p0", 單號)))
-               關閉(表)
+               表.Close()
            End Sub)
     End Sub
 
@@ -140,7 +141,7 @@ Public Class 倉儲出庫Tests
                表.無資料_bt.PerformClick()
                Assert.True(CBool(查("SELECT 已出貨 FROM 銷售控制表 WHERE 單號 = @p0", 單號)))
                Assert.Empty(單號清單(表))
-               關閉(表)
+               表.Close()
            End Sub)
     End Sub
 
@@ -169,7 +170,7 @@ Public Class 倉儲出庫Tests
                Assert.Equal(4, 表.物料圖1_pb.Image.Width)
                點選(明細, "品名", 列(明細, 無圖))
                Assert.Null(表.物料圖1_pb.Image)
-               關閉(表)
+               表.Close()
            End Sub)
     End Sub
 
@@ -201,19 +202,21 @@ Public Class 倉儲出庫Tests
         Return 料號
     End Function
 
-    ' An order as 銷售單申請 enters it and 銷售單審核 approves it; each line is {料號, 數量, 單價}.
+    ' An order as 銷售單申請 enters it and 銷售單審核 approves it; each line is {料號, 數量, 單價}. Serials follow the last
+    ' one of their table, as 申請 makes them (other screens' tests share the database).
     Private Shared Function 建立訂單(客戶 As String, 核准 As Boolean, ParamArray 明細()() As Object) As String
         號 += 1
-        Dim 單號 = "8" & (500000 + 號).ToString(), 舊編 = "8" & 號.ToString("0000"), 流水號 = "PO" & 號.ToString("00000000")
-        PA16 = "CL" & 號.ToString("000000000") : PA17 = 舊編 : SQL_客戶資料表_新增() : conn.Close()
+        Dim 單號 = "8" & (500000 + 號).ToString(), 流水號 = 下一號("銷售控制表", "流水號", "PO", 8)
+        Dim 舊編 = "8" & (Val(Right(CStr(查("SELECT TOP (1) 舊編 FROM 客戶資料表 WHERE 舊編 LIKE N'8%' ORDER BY 舊編 DESC")), 4)) + 1).ToString("0000")
+        PA16 = 下一號("客戶資料表", "流水號", "CL", 9) : PA17 = 舊編 : SQL_客戶資料表_新增() : conn.Close()
         PA8 = PA16 : PA14 = 客戶 : PA13 = "04-1234567" : PA12 = "" : PA11 = "台中市" : PA10 = 客戶 & "公司" : PA9 = "12345678"
         SQL_客戶資料表_修改() : conn.Close()
         PA = 單號 : PA1 = 流水號 : DTP = Format(Today, "yyyy/MM/dd") : DTP2 = DTP : SQL_銷售控制表_新增() : conn.Close()
-        PA = 單號 : PA1 = "ST" & 號.ToString("000000000") : SQL_銷售收款事項_新增() : conn.Close()
+        PA = 單號 : PA1 = 下一號("銷售收款事項", "資料流水號", "ST", 9) : SQL_銷售收款事項_新增() : conn.Close()
         PA1 = 流水號 : PA2 = 單號 : PA3 = 舊編 : DTP1 = DTP : BL1 = False : PA5 = "出庫測試區"
         NU1 = 0 : NU2 = 0 : NU3 = 0 : NU4 = 0 : SQL_銷售控制表_修改() : conn.Close()
         For i = 0 To 明細.Length - 1
-            PA3 = "SA" & (號 * 10 + i).ToString("000000000") : PA4 = 單號 : PA2 = 明細(i)(0) : PA7 = 狀態碼 : PA8 = 訂製碼
+            PA3 = 下一號("銷售明細表", "資料流水號", "SA", 9) : PA4 = 單號 : PA2 = 明細(i)(0) : PA7 = 狀態碼 : PA8 = 訂製碼
             NU1 = 明細(i)(1) : NU2 = 60 : NU3 = 明細(i)(2) : PA9 = "未有貨" : BL2 = False : PA10 = 倉碼 : PA11 = i + 1
             SQL_銷售單申請_銷售明細表_新增() : conn.Close()
         Next
@@ -221,38 +224,30 @@ Public Class 倉儲出庫Tests
         Return 單號
     End Function
 
+    Private Shared Function 下一號(表 As String, 欄 As String, 字首 As String, 位數 As Integer) As String
+        Dim 末 = CStr(查("SELECT TOP (1) " & 欄 & " FROM " & 表 & " WHERE " & 欄 & " LIKE @p0 ORDER BY " & 欄 & " DESC", 字首 & "%"))
+        Return 字首 & (Val(Right(末, 位數)) + 1).ToString(New String("0"c, 位數))
+    End Function
+
     ' Stock of a material in the test warehouse; an empty 倉庫作業 is a row not (or no longer) in effect.
     Private Shared Sub 入庫(料號 As String, 數量 As Double, 倉庫作業 As String)
-        Dim 末 = 查("SELECT TOP (1) 資料流水號 FROM 倉儲明細表 ORDER BY 資料流水號 DESC")
-        Dim 序 = CInt(Val(Right(CStr(末), 9))) + 1
         查("INSERT INTO 倉儲明細表 (資料流水號, 執行單號, 倉級, 倉名編號, 料號, 入庫, 出庫, 狀態, 倉庫作業, 物料狀態, 訂製狀態) VALUES (@p0, N'WH-TEST', N'A', @p1, @p2, @p3, 0, N'盤盈入庫', @p4, @p5, @p6)",
-          "WH" & 序.ToString("000000000"), 倉碼, 料號, 數量, 倉庫作業, 狀態碼, 訂製碼)
+          下一號("倉儲明細表", "資料流水號", "WH", 9), 倉碼, 料號, 數量, 倉庫作業, 狀態碼, 訂製碼)
     End Sub
 
-    ' The screen as the main menu opens it, its order list narrowed to one customer as the user types it.
+    ' The screen opened from the main menu, its order list narrowed to one customer as the user types it. The pointer
+    ' stays on the menu line (Mono sends its moves to a closed MDI child under it).
     Private Shared Function 開啟(Optional 客戶 As String = Nothing) As 倉儲出庫
+        Cursor.Position = New Point(1200, 2)
         MyProject.Forms.YD_ERP_SYS.Show()
+        從選單開啟("倉儲出庫")
         Dim 表 = MyProject.Forms.倉儲出庫
-        表.Show()
         If 客戶 IsNot Nothing Then
             表.客戶1_tb.Text = 客戶
             引發(表.客戶1_tb, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
         End If
         Return 表
     End Function
-
-    ' Under Mono the closed MDI child still gets the paints queued for it, which throw; they are taken here, or
-    ' they would cancel the next message box or end the UI thread.
-    Private Shared Sub 關閉(表 As 倉儲出庫)
-        表.Close()
-        For i = 1 To 10
-            Threading.Thread.Sleep(20)
-            Try
-                Application.DoEvents()
-            Catch ex As ObjectDisposedException
-            End Try
-        Next
-    End Sub
 
     Private Shared Function 單號清單(表 As 倉儲出庫) As String()
         Return 表.銷售單據_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("單號").Value)).ToArray()

@@ -15,7 +15,7 @@ Public Class 倉儲出庫Tests
                Dim 客戶 = 準備()
                Dim 核准 = 建立訂單(客戶, True, {新料(), 1, 100})
                建立訂單(客戶, False, {新料(), 1, 100})
-               Dim 表 = 開啟()
+               Dim 表 = 開畫面()
                表.客戶1_tb.Text = 客戶
                引發(表.客戶1_tb, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
                Assert.Equal({核准}, 單號清單(表))
@@ -34,13 +34,13 @@ Public Class 倉儲出庫Tests
                Dim 單號 = 建立訂單(客戶, True, {足, 2, 100}, {缺, 8, 100})
                PA = 單號 : PA1 = 下一號("銷售備註表", "資料流水號", "SR", 9) : SQL_銷售備註表_新增() : conn.Close()
                PA10 = "代收" : PA11 = PA1 : NU1 = 300 : NU2 = 0 : SQL_銷售備註表_修改() : conn.Close()
-               Dim 表 = 開啟(客戶)
+               Dim 表 = 開畫面(客戶)
                點選(表.銷售單據_dgv, "單號", 0)
                Dim 明細 = 表.銷售明細_dgv
                Assert.Equal(2, 明細.Rows.Count)
-               Assert.Equal(5.0, CDbl(明細("庫存", 列(明細, 缺)).Value))
-               Assert.Equal(Color.LightPink, 明細.Rows(列(明細, 缺)).DefaultCellStyle.BackColor)
-               Assert.NotEqual(Color.LightPink, 明細.Rows(列(明細, 足)).DefaultCellStyle.BackColor)
+               Assert.Equal(5.0, CDbl(明細("庫存", 列(明細, "料號", 缺)).Value))
+               Assert.Equal(Color.LightPink, 明細.Rows(列(明細, "料號", 缺)).DefaultCellStyle.BackColor)
+               Assert.NotEqual(Color.LightPink, 明細.Rows(列(明細, "料號", 足)).DefaultCellStyle.BackColor)
                Assert.Equal("產品未備齊", 表.齊套_lb.Text)
                Assert.False(表.確認出貨_bt.Enabled)
                Assert.Equal(1, 表.銷售備註_dgv.Rows.Count)
@@ -60,7 +60,7 @@ Public Class 倉儲出庫Tests
                Dim A = 新料(), B = 新料()
                入庫(A, 5, "倉管") : 入庫(B, 5, "倉管")
                Dim 單號 = 建立訂單(客戶, True, {A, 2, 100}, {B, 3, 100})
-               Dim 表 = 開啟(客戶)
+               Dim 表 = 開畫面(客戶)
                點選(表.銷售單據_dgv, "單號", 0)
                Assert.True(表.確認出貨_bt.Enabled)
                表.全部選擇_bt.PerformClick()
@@ -86,13 +86,13 @@ Public Class 倉儲出庫Tests
                Dim A = 新料(), B = 新料()
                入庫(A, 5, "倉管") : 入庫(B, 5, "倉管")
                Dim 單號 = 建立訂單(客戶, True, {A, 2, 100}, {B, 3, 100})
-               Dim 表 = 開啟(客戶)
+               Dim 表 = 開畫面(客戶)
                點選(表.銷售單據_dgv, "單號", 0)
                表.確認出貨_bt.PerformClick()
                Assert.Contains("需要選擇出貨明細!!", 訊息)
                Assert.DoesNotContain("出貨完成", 訊息)
                Assert.Equal(0, CInt(查("SELECT COUNT(*) FROM 倉儲明細表 WHERE 採購單號 = @p0", 單號)))
-               表.銷售明細_dgv("準備出貨", 列(表.銷售明細_dgv, A)).Value = True
+               表.銷售明細_dgv("準備出貨", 列(表.銷售明細_dgv, "料號", A)).Value = True
                回答.Enqueue("OK")
                表.確認出貨_bt.PerformClick()
                Assert.Contains("出貨完成", 訊息)
@@ -113,7 +113,7 @@ Public Class 倉儲出庫Tests
                Dim A = 新料()
                入庫(A, 5, "倉管")
                Dim 單號 = 建立訂單(客戶, True, {A, 8, 100})
-               Dim 表 = 開啟(客戶)
+               Dim 表 = 開畫面(客戶)
                Assert.True(表.自動盤盈_cb.Enabled And 表.自動盤盈_cb.Checked)
                點選(表.銷售單據_dgv, "單號", 0)
                Assert.Equal("產品未備齊", 表.齊套_lb.Text)
@@ -135,7 +135,7 @@ Public Class 倉儲出庫Tests
         執行(Sub()
                Dim 客戶 = 準備()
                Dim 單號 = 建立訂單(客戶, True)
-               Dim 表 = 開啟(客戶)
+               Dim 表 = 開畫面(客戶)
                點選(表.銷售單據_dgv, "單號", 0)
                Assert.True(表.無資料_bt.Enabled)
                表.無資料_bt.PerformClick()
@@ -151,7 +151,7 @@ Public Class 倉儲出庫Tests
                Dim 客戶 = 準備()
                Dim 有圖 = 新料(圖:=True), 無圖 = 新料()
                建立訂單(客戶, True, {有圖, 1, 100}, {無圖, 1, 100})
-               Dim 表 = 開啟(客戶)
+               Dim 表 = 開畫面(客戶)
                點選(表.銷售單據_dgv, "單號", 0)
                Dim 明細 = 表.銷售明細_dgv
                表.全部選擇_bt.PerformClick()
@@ -166,9 +166,9 @@ Public Class 倉儲出庫Tests
                Assert.Equal(95, 明細.Rows(0).Height)
                引發(表.小間距_ch, "OnClick", EventArgs.Empty)
                Assert.Equal(25, 明細.Rows(0).Height)
-               點選(明細, "品名", 列(明細, 有圖))
+               點選(明細, "品名", 列(明細, "料號", 有圖))
                Assert.Equal(4, 表.物料圖1_pb.Image.Width)
-               點選(明細, "品名", 列(明細, 無圖))
+               點選(明細, "品名", 列(明細, "料號", 無圖))
                Assert.Null(表.物料圖1_pb.Image)
                表.Close()
            End Sub)
@@ -237,11 +237,9 @@ Public Class 倉儲出庫Tests
 
     ' The screen opened from the main menu, its order list narrowed to one customer as the user types it. The pointer
     ' stays on the menu line (Mono sends its moves to a closed MDI child under it).
-    Private Shared Function 開啟(Optional 客戶 As String = Nothing) As 倉儲出庫
+    Private Shared Function 開畫面(Optional 客戶 As String = Nothing) As 倉儲出庫
         Cursor.Position = New Point(1200, 2)
-        MyProject.Forms.YD_ERP_SYS.Show()
-        從選單開啟("倉儲出庫")
-        Dim 表 = MyProject.Forms.倉儲出庫
+        Dim 表 = CType(開啟("倉儲出庫"), 倉儲出庫)
         If 客戶 IsNot Nothing Then
             表.客戶1_tb.Text = 客戶
             引發(表.客戶1_tb, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
@@ -251,10 +249,6 @@ Public Class 倉儲出庫Tests
 
     Private Shared Function 單號清單(表 As 倉儲出庫) As String()
         Return 表.銷售單據_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("單號").Value)).ToArray()
-    End Function
-
-    Private Shared Function 列(明細 As DataGridView, 料號 As String) As Integer
-        Return 明細.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("料號").Value) = 料號).Index
     End Function
 
     ' A click or key press as the user makes it: the control's own protected On... method raises the event.

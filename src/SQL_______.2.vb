@@ -281,11 +281,38 @@ Module SQL_業務系統管理
                 ORDER BY    銷售控制表.單號 DESC"
         CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_銷售明細表_轉採購_一般用() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''' <summary>
+    ''' The sales lines of a salesperson (PA2 = 單號 prefix) not yet turned into a purchase line (採購控制表.銷售流水),
+    ''' with the columns of SQL_銷售明細表_轉採購 and 單號 first.
+    ''' </summary>
+    Friend Sub SQL_銷售明細表_轉採購_一般用()
+        ConnOpen()
+        SQL1 = "SELECT      銷售明細表.單號, 銷售明細表.資料流水號, 銷售明細表.資料流水號 AS 項次, 銷售明細表.料號, 物料資料庫.品名, 倉儲分區控制表.倉名, 
+                            物料訂製狀態.訂製, 倉儲狀態.狀態, 銷售明細表.備註, 銷售明細表.數量, 銷售明細表.成本, 銷售明細表.售價 AS 單價, 
+                            銷售明細表.含稅, 銷售明細表.售價 AS 金額, 銷售明細表.狀態 AS 倉儲情況, 銷售明細表.資料流水號 AS 倉儲流水號, 
+                            銷售明細表.倉儲狀態, 銷售明細表.訂製狀態, 銷售明細表.物料狀態
+                FROM        銷售明細表 INNER JOIN
+                            倉儲狀態 ON 銷售明細表.物料狀態 = 倉儲狀態.編碼 INNER JOIN
+                            倉儲分區控制表 ON 銷售明細表.倉儲狀態 = 倉儲分區控制表.倉名編號 LEFT OUTER JOIN
+                            物料訂製狀態 ON 銷售明細表.訂製狀態 = 物料訂製狀態.編碼 LEFT OUTER JOIN
+                            物料資料庫 ON 銷售明細表.料號 = 物料資料庫.料號
+                WHERE      (銷售明細表.單號 LIKE @pa2 + N'%') AND (銷售明細表.料號 NOT LIKE N'1%') AND 
+                           NOT EXISTS (SELECT 採購控制表.資料流水號 FROM 採購控制表 WHERE 採購控制表.銷售流水 = 銷售明細表.資料流水號)
+                ORDER BY   銷售明細表.單號 DESC, 銷售明細表.料號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa2", If(PA2, ""))
+        CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_業務編號_下拉清單() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''' <summary> 業務號: the accounts of the users whose 職稱 is 業務, 經理 or 董事 (LoginForm1 takes 業務號碼 from them) </summary>
+    Friend Sub SQL_業務編號_下拉清單()
+        ConnOpen()
+        SQL1 = "SELECT 帳號 AS 業務號 FROM 使用者權限管理表 WHERE 職稱 IN (@title1, @title2, @title3) ORDER BY 帳號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@title1", "業務")
+        cmd.Parameters.AddWithValue("@title2", "經理")
+        cmd.Parameters.AddWithValue("@title3", "董事")
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
     Friend Sub SQL_銷售控制表1() '待補: 畫面的工作補上
         Throw New NotImplementedException()

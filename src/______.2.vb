@@ -242,10 +242,42 @@ Module SQL_採購系統管理
     Friend Sub SQL_採購對帳單_存檔() '待補: 畫面的工作補上
         Throw New NotImplementedException()
     End Sub
-    Friend Sub SQL_採購控制表_一般採購_未出庫() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''' <summary> 採購控制表 - 未核准 (已審核 not set) and not yet 入庫: PA supplier code, name or keyword, PA20 銷售單號 prefix </summary>
+    Friend Sub SQL_採購控制表_一般採購_未出庫()
+        ConnOpen()
+        SQL1 = "SELECT      採購控制表.資料流水號, 採購控制表.銷售單號, 採購控制表.供商編號, 供應商資料表.簡稱 AS 供應商, 採購控制表.料號, 物料資料庫.品名, 採購控制表.倉儲狀態, 
+                            倉儲分區控制表.倉名 AS 倉名, 採購控制表.訂製狀態, 物料訂製狀態.訂製, 採購控制表.物料狀態, 倉儲狀態.狀態 AS 狀態, 採購控制表.備註, 
+                            採購控制表.訂製圖號, 採購控制表.數量, 採購控制表.成本, 採購控制表.採購總價 AS 金額, 採購控制表.申請人, 採購控制表.申請日期, 採購控制表.採購日期, 採購控制表.預計進廠日, 
+                            採購控制表.實際進廠日, 採購控制表.已入庫, 採購控制表.已審核
+                FROM        採購控制表 LEFT OUTER JOIN 供應商資料表 ON 採購控制表.供商編號 = 供應商資料表.編號 LEFT OUTER JOIN 物料資料庫 ON 採購控制表.料號 = 物料資料庫.料號 LEFT OUTER JOIN 倉儲狀態 ON 
+                            採購控制表.物料狀態 = 倉儲狀態.編碼 LEFT OUTER JOIN 物料訂製狀態 ON 採購控制表.訂製狀態 = 物料訂製狀態.編碼 LEFT OUTER JOIN 倉儲分區控制表 ON 採購控制表.倉儲狀態 = 
+                            倉儲分區控制表.倉名編號
+                WHERE      ((採購控制表.已審核 IS NULL) OR (採購控制表.已審核 = 0)) AND ((採購控制表.已入庫 IS NULL) OR (採購控制表.已入庫 = 0)) AND 
+                           (採購控制表.供商編號 LIKE N'%' + @pa + N'%' OR 供應商資料表.簡稱 LIKE N'%' + @pa + N'%' OR 採購控制表.料號 LIKE N'%' + @pa + N'%' OR 物料資料庫.品名 LIKE N'%' + @pa + N'%') AND 
+                           (採購控制表.銷售單號 LIKE @pa20 + N'%')
+                ORDER BY    採購控制表.供商編號, 採購控制表.料號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa", If(PA, ""))
+        cmd.Parameters.AddWithValue("@pa20", If(PA20, ""))
+        CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_採購控制表_一般採購_已出庫() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''' <summary> 採購控制表 - 已核准 (已審核 = 1) and not yet 入庫: PA supplier code, name or keyword, PA20 銷售單號 prefix </summary>
+    Friend Sub SQL_採購控制表_一般採購_已出庫()
+        ConnOpen()
+        SQL1 = "SELECT      採購控制表.資料流水號, 採購控制表.銷售單號, 採購控制表.供商編號, 供應商資料表.簡稱 AS 供應商, 採購控制表.料號, 物料資料庫.品名, 採購控制表.倉儲狀態, 
+                            倉儲分區控制表.倉名 AS 倉名, 採購控制表.訂製狀態, 物料訂製狀態.訂製, 採購控制表.物料狀態, 倉儲狀態.狀態 AS 狀態, 採購控制表.備註, 
+                            採購控制表.訂製圖號, 採購控制表.數量, 採購控制表.成本, 採購控制表.採購總價 AS 金額, 採購控制表.申請人, 採購控制表.申請日期, 採購控制表.採購日期, 採購控制表.預計進廠日, 
+                            採購控制表.實際進廠日, 採購控制表.已入庫, 採購控制表.已審核
+                FROM        採購控制表 LEFT OUTER JOIN 供應商資料表 ON 採購控制表.供商編號 = 供應商資料表.編號 LEFT OUTER JOIN 物料資料庫 ON 採購控制表.料號 = 物料資料庫.料號 LEFT OUTER JOIN 倉儲狀態 ON 
+                            採購控制表.物料狀態 = 倉儲狀態.編碼 LEFT OUTER JOIN 物料訂製狀態 ON 採購控制表.訂製狀態 = 物料訂製狀態.編碼 LEFT OUTER JOIN 倉儲分區控制表 ON 採購控制表.倉儲狀態 = 
+                            倉儲分區控制表.倉名編號
+                WHERE      (採購控制表.已審核 = 1) AND ((採購控制表.已入庫 IS NULL) OR (採購控制表.已入庫 = 0)) AND 
+                           (採購控制表.供商編號 LIKE N'%' + @pa + N'%' OR 供應商資料表.簡稱 LIKE N'%' + @pa + N'%' OR 採購控制表.料號 LIKE N'%' + @pa + N'%' OR 物料資料庫.品名 LIKE N'%' + @pa + N'%') AND 
+                           (採購控制表.銷售單號 LIKE @pa20 + N'%')
+                ORDER BY    採購控制表.供商編號, 採購控制表.料號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa", If(PA, ""))
+        cmd.Parameters.AddWithValue("@pa20", If(PA20, ""))
+        CmdSet_For_DGV()
     End Sub
 End Module

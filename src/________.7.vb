@@ -26,14 +26,13 @@ Partial Public Class 一般申請_採購單
 
     ''' <summary>
     ''' ReadOnly lets these DataSet references be assigned only in their declaration or in a
-    ''' constructor. Their tables and rows can still be filled, cleared or replaced at any time. A
-    ''' field with no assignment in either place stays Nothing, and any member call on it throws.
+    ''' constructor. Their tables and rows can still be filled, cleared or replaced at any time.
     ''' </summary>
-    Private ReadOnly ds As DataSet    '建立記憶體資料庫
-    Private ReadOnly ds1 As DataSet    '建立記憶體資料庫
-    Private ReadOnly ds2 As DataSet    '建立記憶體資料庫
-    Private ReadOnly ds3 As DataSet    '建立記憶體資料庫
-    Private ReadOnly ds4 As DataSet    '建立記憶體資料庫
+    Private ReadOnly ds As New DataSet    '建立記憶體資料庫
+    Private ReadOnly ds1 As New DataSet    '建立記憶體資料庫
+    Private ReadOnly ds2 As New DataSet    '建立記憶體資料庫
+    Private ReadOnly ds3 As New DataSet    '建立記憶體資料庫
+    Private ReadOnly ds4 As New DataSet    '建立記憶體資料庫
     ''' <summary>
     ''' A Dim at class level declares a Private field. NUM1 and EDR start at 0 until they are
     ''' assigned.

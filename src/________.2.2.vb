@@ -65,6 +65,7 @@ Partial Public Class 一般申請_採購單
 
     Private Sub Set_清單1()
         採購清單_dgv.DataSource = Nothing
+        採購清單_dgv.Columns.Clear() '上次插入的下拉欄位不隨資料來源移除
         ' Cleared before Fill for the same reason as ds in Set_清單, otherwise the rows would pile
         ' up.
         ds1.Clear()

@@ -476,6 +476,7 @@ Partial Public Class 一般申請_採購單
                 End If
                 conn.Close()
                 指定倉庫_cb_下拉表單資料載入()
+                Set_清單3()
                 訂製狀態_cb_下拉表單資料載入()
                 倉儲狀態_cb_下拉表單資料載入()
 

@@ -173,6 +173,7 @@ Partial Public Class 一般申請_採購單
         PA10 = Format(Today, "yyyy/MM/dd")
         PA11 = ""
         PA12 = ""
+        PA13 = "" '一般申請沒有銷售流水
         ' New requests are inserted with BL1 = 0 and an empty order number. 轉採購 inserts with BL1 =
         ' 1 and the chosen order number.
         BL1 = 0

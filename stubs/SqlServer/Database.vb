@@ -276,7 +276,7 @@ Public Class Database
         If hints IsNot Nothing AndAlso hints.Count <> n Then hints = Nothing
         res.Columns = New List(Of Column)
         For i = 0 To n - 1
-            Dim col As New Column With {.Name = r.GetName(i)}
+            Dim col As New Column With {.Name = Text.RegularExpressions.Regex.Replace(r.GetName(i), ":\d+$", "")} 'SQLite numbers a repeated name (料號:1); SQL Server keeps the name
             Dim decl As String = Nothing
             Try
                 decl = r.GetDataTypeName(i)

@@ -1475,6 +1475,8 @@ Partial Class 一般申請_採購單
         '
         '日期1_dtp
         '
+        日期1_dtp.CustomFormat = "yyyy/MM/dd"
+        日期1_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         日期1_dtp.Visible = False
         日期1_dtp.Location = New System.Drawing.Point(990, 798)
         日期1_dtp.Name = "日期1_dtp"
@@ -1483,6 +1485,8 @@ Partial Class 一般申請_採購單
         '
         '日期2_dtp
         '
+        日期2_dtp.CustomFormat = "yyyy/MM/dd"
+        日期2_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         日期2_dtp.Visible = False
         日期2_dtp.Location = New System.Drawing.Point(1046, 798)
         日期2_dtp.Name = "日期2_dtp"

@@ -63,7 +63,7 @@ Public Class 一般申請_採購單Tests
 
     Private Shared Function 開啟() As 一般申請_採購單
         If 過濾 Is Nothing Then 過濾 = New 已關閉視窗 : System.Windows.Forms.Application.AddMessageFilter(過濾)
-        以管理員登入()
+        If gUserName <> "管理員" OrElse Not MyProject.Forms.YD_ERP_SYS.Visible Then 以管理員登入()
         MyProject.Forms.YD_ERP_SYS.選單_ms.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)).
             First(Function(i) i.Text = "一般申請_採購單").PerformClick()
         Return MyProject.Forms.一般申請_採購單

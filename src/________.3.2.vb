@@ -542,6 +542,7 @@ Partial Public Class 一般申請_採購單
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then '取出屬性為 FileDrop 
             Dim files() As String = e.Data.GetData(DataFormats.FileDrop)
             檔案名稱_tb.Text = files(files.Length - 1)
+            e.Effect = DragDropEffects.Copy '允許放下
 
         End If
         i = 0
@@ -577,17 +578,6 @@ Partial Public Class 一般申請_採購單
 
             Next
         End If
-    End Sub
-    ''' <summary>
-    ''' Appends each dropped path on its own line.
-    ''' </summary>
-    Private Sub 檔案名稱_tb_DragDrop(sender As Object, e As DragEventArgs) Handles 檔案名稱_tb.DragDrop
-        Dim a As Array = e.Data.GetData(DataFormats.FileDrop)
-        Dim temp As String
-
-        For Each temp In a
-            檔案名稱_tb.AppendText(temp & Environment.NewLine)
-        Next
     End Sub
 
     Private Sub 業務1_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 業務1_cb.SelectedIndexChanged

@@ -403,7 +403,7 @@ Partial Public Class 一般申請_採購單
 
     Private Sub 下載圖檔_bt_Click(sender As Object, e As EventArgs) Handles 下載圖檔_bt.Click
 
-        If 物料圖1_pb.Image Is Nothing Then
+        If 物料圖2_pb.Image Is Nothing Then
             MsgBox("所選擇的資料沒有圖片檔案，無法下載。")
             Exit Sub
         End If
@@ -427,8 +427,8 @@ Partial Public Class 一般申請_採購單
         PA15 = 項次_tb.Text
         PA16 = 版次_tb.Text
 
-        ' The DataSet is cleared so Fill does not add this download to rows from an earlier one.
-        ds3.Clear()
+        ' A DataSet of its own, so the download neither adds to an earlier one nor touches 區域庫存's ds3.
+        Dim ds3 As New DataSet
 
 
         SQL_採購控制表_訂製圖片下載()
@@ -454,6 +454,8 @@ Partial Public Class 一般申請_採購單
         If 項次_tb.Text = "" Or 版次_tb.Text = "" Then
             MsgBox("沒有訂製圖或是沒有決哲訂製圖")
         Else
+            PA15 = 項次_tb.Text
+            PA16 = 版次_tb.Text
             採購訂製大圖.ShowDialog()
         End If
     End Sub

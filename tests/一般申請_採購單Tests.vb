@@ -13,6 +13,7 @@ Public Class 一般申請_採購單Tests
     ' A 北部 supplier (code 2nnn) with one material (cost 120), a warehouse and a storage state of its own, the
     ' custom state MA0001, and 30 of the material put into stock.
     Private Shared Function 準備() As 資料
+        If gUserName <> "管理員" OrElse Not MyProject.Forms.YD_ERP_SYS.Visible Then 以管理員登入()
         序 += 1
         Dim d As New 資料 With {.碼 = "2" & 序, .簡稱 = "供" & 序, .料號 = "2" & 序 & "-A" & 序, .品名 = "螺絲" & 序,
             .倉名 = "倉" & 序, .倉號 = "W" & 序, .狀態 = "良品" & 序, .狀態碼 = "S" & 序}
@@ -63,7 +64,6 @@ Public Class 一般申請_採購單Tests
 
     Private Shared Function 開啟() As 一般申請_採購單
         If 過濾 Is Nothing Then 過濾 = New 已關閉視窗 : System.Windows.Forms.Application.AddMessageFilter(過濾)
-        If gUserName <> "管理員" OrElse Not MyProject.Forms.YD_ERP_SYS.Visible Then 以管理員登入()
         MyProject.Forms.YD_ERP_SYS.選單_ms.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)).
             First(Function(i) i.Text = "一般申請_採購單").PerformClick()
         Return MyProject.Forms.一般申請_採購單
@@ -85,6 +85,44 @@ Public Class 一般申請_採購單Tests
 
     Private Shared Function 欄(表格 As DataGridView, 欄名 As String) As List(Of String)
         Return 表格.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(欄名).Value.ToString).ToList()
+    End Function
+
+
+    ' A real FTP server (pyftpdlib) on a free port serving a temp folder that holds the pictures folder AA(1); the
+    ' program's FTP globals point at it as LoginForm1 sets them from FTP資料庫管理.
+    Private Shared Function 啟動FTP(ByRef 目錄 As String) As Process
+        Dim 聽 = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        聽.Start()
+        Dim 埠 = CType(聽.LocalEndpoint, Net.IPEndPoint).Port
+        聽.Stop()
+        目錄 = IO.Path.Combine(IO.Path.GetTempPath(), "yderp-ftp-" & 埠)
+        IO.Directory.CreateDirectory(IO.Path.Combine(目錄, AA(1)))
+        Dim 程序 = Process.Start(New ProcessStartInfo(If(IO.File.Exists("/usr/bin/python3"), "/usr/bin/python3", "python3"), String.Format("-m pyftpdlib -i 127.0.0.1 -p {0} -u yderp -P yderp -d ""{1}"" -w", 埠, 目錄)) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+        程序.BeginErrorReadLine() : 程序.BeginOutputReadLine()
+        For i = 1 To 100
+            Try
+                Using 試 As New Net.Sockets.TcpClient("127.0.0.1", 埠)
+                End Using
+                Exit For
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Target = "ftp://127.0.0.1:" & 埠 & "/" : FTP帳號 = "yderp" : FTP密碼 = "yderp" : FTP物理位置 = 目錄 & "/"
+        Return 程序
+    End Function
+
+    Private Shared Sub 上傳(名稱 As String, 內容 As Byte())
+        Using 用戶 As New Net.WebClient With {.Credentials = New Net.NetworkCredential(FTP帳號, FTP密碼)}
+            用戶.UploadData(New Uri(Target & AA(1) & "/" & 名稱), 內容)
+        End Using
+    End Sub
+
+    Private Shared Function 圖檔() As Byte()
+        Using 圖 As New Drawing.Bitmap(40, 20), 流 As New IO.MemoryStream()
+            圖.Save(流, Drawing.Imaging.ImageFormat.Png)
+            Return 流.ToArray()
+        End Using
     End Function
 
     <Fact>
@@ -239,6 +277,94 @@ Public Class 一般申請_採購單Tests
                    表.字體_NUD.Value = 12.5D
                    Assert.Equal(12.5F, 表.採購清單_dgv.RowsDefaultCellStyle.Font.Size)
                    Assert.Equal(12.5F, 表.物料清單_dgv.RowsDefaultCellStyle.Font.Size)
+               Finally
+                   表.Close()
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 圖檔入系統_stores_the_FTP_drawing_as_V01_removes_the_file_and_refuses_a_wrong_type()
+        執行(Sub()
+               Dim 目錄 As String = Nothing
+               Dim d = 準備()
+               Dim 線 = 採購(d, "", False)
+               Dim 伺服器 = 啟動FTP(目錄)
+               Dim 表 = 開啟()
+               Try
+                   Dim 圖 = 圖檔(), 名 = "d" & 序 & ".png"
+                   上傳(名, 圖)
+                   上傳("d" & 序 & ".txt", {1, 2, 3})
+                   Assert.True(IO.File.Exists(IO.Path.Combine(目錄, AA(1), 名)))
+                   點格(表.採購清單_dgv, "資料流水號", 線, "料號")
+                   表.TabControl1.SelectedTab = 表.TabPage2
+
+                   表.檔案名稱_tb.Text = "d" & 序 & ".txt"
+                   表.圖檔入系統_bt.PerformClick()
+                   Assert.StartsWith("上傳文件並非常用圖片格式", 訊息.Last())
+                   Assert.False(IO.File.Exists(IO.Path.Combine(目錄, AA(1), "d" & 序 & ".txt")))
+                   Assert.Equal(0, 查詢("SELECT 版次 FROM 採購訂製圖庫 WHERE 資料流水號 = @p0", 線).Rows.Count)
+
+                   Dim 拖 As New DragEventArgs(New DataObject(DataFormats.FileDrop, {"C:\訂製圖\" & 名}), 0, 0, 0, DragDropEffects.Copy Or DragDropEffects.Move, DragDropEffects.None)
+                   引發(表.檔案名稱_tb, "OnDragEnter", 拖)
+                   Assert.Equal(DragDropEffects.Copy, 拖.Effect)
+                   Assert.Equal(名, 表.檔案名稱_tb.Text)
+                   表.圖檔入系統_bt.PerformClick()
+                   Dim 存 = 查詢("SELECT 版次, 圖片 FROM 採購訂製圖庫 WHERE 資料流水號 = @p0", 線).Rows
+                   Assert.Equal(1, 存.Count)
+                   Assert.Equal("V01", 存(0)("版次"))
+                   Assert.Equal(圖, CType(存(0)("圖片"), Byte()))
+                   Assert.Equal("V01", 查詢("SELECT 訂製圖號 FROM 採購控制表 WHERE 資料流水號 = @p0", 線).Rows(0)(0))
+                   Assert.False(IO.File.Exists(IO.Path.Combine(目錄, AA(1), 名)))
+                   Assert.Equal(New Drawing.Size(40, 20), 表.物料圖2_pb.Image.Size)
+                   Assert.Equal({"V01"}, 欄(表.訂製圖檔_dgv, "版次"))
+               Finally
+                   表.Close()
+                   If Not 伺服器.HasExited Then 伺服器.Kill()
+                   伺服器.WaitForExit()
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 訂製圖_is_viewed_downloaded_and_shown_large_with_rotate_and_flip()
+        執行(Sub()
+               Dim d = 準備()
+               Dim 線 = 採購(d, "", False)
+               Dim 目錄 = IO.Path.Combine(IO.Path.GetTempPath(), "yderp-pic-" & 序)
+               IO.Directory.CreateDirectory(IO.Path.Combine(目錄, AA(1)))
+               Dim 圖 = 圖檔()
+               IO.File.WriteAllBytes(IO.Path.Combine(目錄, AA(1), "v.png"), 圖)
+               FTP物理位置 = 目錄 & "/"
+               PA1 = 線 : PA2 = "" : PA3 = "V01" : PA4 = "v.png"
+               SQL_採購控制表_圖片新增() : conn.Close()
+               SQL_採購控制表_修改() : conn.Close()
+               Dim 表 = 開啟()
+               Try
+                   點格(表.採購清單_dgv, "資料流水號", 線, "料號")
+                   表.TabControl1.SelectedTab = 表.TabPage2
+                   Assert.Equal("V01", 表.版次_tb.Text)
+                   點格(表.訂製圖檔_dgv, "版次", "V01")
+                   Assert.Equal(New Drawing.Size(40, 20), 表.物料圖2_pb.Image.Size)
+
+                   表.下載圖檔_bt.PerformClick()
+                   Assert.Equal("下載完成", 訊息.Last())
+                   Assert.Equal(圖, IO.File.ReadAllBytes(表.下載檔名_tb.Text))
+                   IO.File.Delete(表.下載檔名_tb.Text)
+
+                   PA16 = "V99"
+                   Dim 大圖 = MyProject.Forms.採購訂製大圖
+                   Dim 尺寸 As New List(Of Drawing.Size)
+                   AddHandler 大圖.Shown, Sub()
+                                            尺寸.Add(大圖.訂製圖_pb.Image.Size)
+                                            大圖.順時鐘90_bt.PerformClick()
+                                            尺寸.Add(大圖.訂製圖_pb.Image.Size)
+                                            大圖.水平翻轉_bt.PerformClick()
+                                            尺寸.Add(大圖.訂製圖_pb.Image.Size)
+                                            大圖.Close()
+                                        End Sub
+                   表.大圖預覽_bt.PerformClick()
+                   Assert.Equal({New Drawing.Size(40, 20), New Drawing.Size(20, 40), New Drawing.Size(20, 40)}, 尺寸)
                Finally
                    表.Close()
                End Try

@@ -479,7 +479,7 @@ Module SQL_財務系統管理
                 FROM        公帳控制表 RIGHT OUTER JOIN
                             公帳流水帳 ON 公帳控制表.支付單號 = 公帳流水帳.支付單號 RIGHT OUTER JOIN
                             會計科目 ON 公帳流水帳.類別 = 會計科目.編號
-                WHERE      (公帳控制表.審核日期 BETWEEN '" & Format(財務_收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(財務_收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd") & "')
+                WHERE      (公帳控制表.審核日期 BETWEEN '" & Format(財務_收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd") & "' AND '" & Format(財務_收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd") & "')" & SQL2 & "
                 GROUP BY    會計科目.第一階, 會計科目.第二階, 會計科目.會計科目, LEFT(會計科目.編號, 7), 
                             LEFT(公帳控制表.審核日期, 7), 公帳流水帳.銀行, 公帳流水帳.匯率
                 ORDER BY    幣別, LEFT(公帳控制表.審核日期, 7), LEFT(會計科目.編號, 7)"
@@ -494,7 +494,7 @@ Module SQL_財務系統管理
                             Cast(公帳流水帳.支出 AS money) AS 支出, 公帳流水帳.備註 AS 票期, 公帳流水帳.匯率, 公帳流水帳.銀行 AS 幣別, 公帳流水帳.類別, 公帳流水帳.流水號
                 FROM        公帳流水帳 INNER JOIN
                             會計科目 ON 公帳流水帳.類別 = 會計科目.編號
-                WHERE      (公帳流水帳.支付單號 LIKE '" & SQL字串(財務_收支單一覽表.收支單號_tb.Text) & "')
+                WHERE      (公帳流水帳.支付單號 LIKE '" & SQL字串(財務_收支單一覽表.收支單號_tb.Text) & "')" & SQL2 & "
                 ORDER BY    公帳流水帳.項次"
         CmdSet_For_DGV()
     End Sub
@@ -1032,46 +1032,179 @@ Module SQL_財務系統管理
     End Sub
 #End Region
 
-    Friend Sub 薪資轉帳表_匯出EXCEL_月份清單(str01 As String) '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+#Region "薪資轉帳表"
+    ''一個月份的薪轉資料 (匯出EXCEL 依欄位位置讀取)
+    Friend Sub 薪資轉帳表_匯出EXCEL_月份清單(str01 As String)
+        ConnOpen()
+        SQL1 = "SELECT 流水號, 編號, 帳號, 身份證字號, 獎金, 薪資, 領現, 薪資合計, 姓名, 結算日期, 給付方式, 人事資料流水號
+                FROM 薪資轉帳表 WHERE (結算日期 = @結算日期) ORDER BY 流水號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@結算日期", str01)
+        CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_薪資轉帳表_流水號_最後一筆資料() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''最後一筆流水號
+    Friend Sub SQL_薪資轉帳表_流水號_最後一筆資料()
+        ConnOpen()
+        SQL1 = "SELECT TOP (1) 流水號 FROM 薪資轉帳表 ORDER BY 流水號 DESC"
+        CmdSet_For_dr()
     End Sub
-    Friend Sub SQL_薪資轉帳表_匯入EXCEL_新增(NoColumns As Integer) '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''匯入EXCEL 表格一列寫入, 帳號與身份證字號空白時用人事資料的
+    Friend Sub SQL_薪資轉帳表_匯入EXCEL_新增(NoColumns As Integer)
+        Dim 列 = 匯入EXCEL.薪資匯入EXCEL_dgv.Rows(NoColumns)
+        ConnOpen()
+        SQL1 = "INSERT INTO 薪資轉帳表 (流水號, 人事資料流水號, 結算日期, 編號, 帳號, 身份證字號, 獎金, 薪資, 領現, 薪資合計, 姓名, 給付方式)
+                VALUES (@流水號, @人事資料流水號, @結算日期, @編號, @帳號, @身份證字號, @獎金, @薪資, @領現, @薪資合計, @姓名, @給付方式)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@流水號", 匯入EXCEL.流水號_tb.Text)
+        cmd.Parameters.AddWithValue("@人事資料流水號", 匯入EXCEL.人事流水號_tb.Text)
+        cmd.Parameters.AddWithValue("@結算日期", 列.Cells("結算日期").Value)
+        cmd.Parameters.AddWithValue("@編號", 列.Cells("編號").Value)
+        cmd.Parameters.AddWithValue("@帳號", If(IsDBNull(列.Cells("帳號").Value), 匯入EXCEL.薪資帳號_tb.Text, 列.Cells("帳號").Value))
+        cmd.Parameters.AddWithValue("@身份證字號", If(IsDBNull(列.Cells("身份證字號").Value), 匯入EXCEL.身分證_tb.Text, 列.Cells("身份證字號").Value))
+        cmd.Parameters.AddWithValue("@獎金", 列.Cells("獎金").Value)
+        cmd.Parameters.AddWithValue("@薪資", 列.Cells("薪資").Value)
+        cmd.Parameters.AddWithValue("@領現", 列.Cells("領現").Value)
+        cmd.Parameters.AddWithValue("@薪資合計", 列.Cells("合計").Value)
+        cmd.Parameters.AddWithValue("@姓名", 列.Cells("姓名").Value)
+        cmd.Parameters.AddWithValue("@給付方式", 列.Cells("給付方式").Value)
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+#End Region
+    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料()
+        ConnOpen()
+        ' One expense line (支出) of the payables voucher for the company share of supplier PA1: amount PA2, 票期 PA3 in 備註.
+        SQL1 = "INSERT INTO 公帳流水帳 (流水號, 銀行, 日期, 類別, 收入, 支出, 明細, 人員, 支付單號, 項次, 會計, 出納, 現金, 備用金, 公帳, 支票, 
+                            出納日期, 零用金, 支票數, 匯率, 備註) VALUES (@pa19, @bank, @date, @kind, 0, @pa2, @pa1, @user, @no, @pa15, 0, 0, 0, 0, 0, 0, @dtp, 0, 0, @pa16, @pa3)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa19", If(PA19, ""))
+        cmd.Parameters.AddWithValue("@bank", If(採購應付帳款.幣別_cb.Text, ""))
+        cmd.Parameters.AddWithValue("@date", If(DTP4, ""))
+        cmd.Parameters.AddWithValue("@kind", If(採購應付帳款.子會科編號_cb.Text, ""))
+        cmd.Parameters.AddWithValue("@pa2", Val(PA2))
+        cmd.Parameters.AddWithValue("@pa1", If(PA1, ""))
+        cmd.Parameters.AddWithValue("@user", If(gUserName, ""))
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        cmd.Parameters.AddWithValue("@pa15", If(PA15, ""))
+        cmd.Parameters.AddWithValue("@dtp", If(DTP, ""))
+        cmd.Parameters.AddWithValue("@pa16", Val(PA16))
+        cmd.Parameters.AddWithValue("@pa3", If(PA3, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料1() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_採購應負帳款_新增公帳流水帳資料1()
+        ConnOpen()
+        ' The same for the personal share; 明細 marks it 個人 so the two lines of one supplier can be told apart.
+        SQL1 = "INSERT INTO 公帳流水帳 (流水號, 銀行, 日期, 類別, 收入, 支出, 明細, 人員, 支付單號, 項次, 會計, 出納, 現金, 備用金, 公帳, 支票, 
+                            出納日期, 零用金, 支票數, 匯率, 備註) VALUES (@pa19, @bank, @date, @kind, 0, @pa2, @pa1, @user, @no, @pa15, 0, 0, 0, 0, 0, 0, @dtp, 0, 0, @pa16, @pa3)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa19", If(PA19, ""))
+        cmd.Parameters.AddWithValue("@bank", If(採購應付帳款.幣別_cb.Text, ""))
+        cmd.Parameters.AddWithValue("@date", If(DTP4, ""))
+        cmd.Parameters.AddWithValue("@kind", If(採購應付帳款.子會科編號_cb.Text, ""))
+        cmd.Parameters.AddWithValue("@pa2", Val(PA2))
+        cmd.Parameters.AddWithValue("@pa1", If(PA1, "") & " 個人")
+        cmd.Parameters.AddWithValue("@user", If(gUserName, ""))
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        cmd.Parameters.AddWithValue("@pa15", If(PA15, ""))
+        cmd.Parameters.AddWithValue("@dtp", If(DTP, ""))
+        cmd.Parameters.AddWithValue("@pa16", Val(PA16))
+        cmd.Parameters.AddWithValue("@pa3", If(PA3, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL採購應負帳款_查詢審核狀態() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL採購應負帳款_查詢審核狀態()
+        ConnOpen()
+        SQL1 = "SELECT 審核人, 審核日期, 核准圖檔, 簽名編碼, 出納, 出納日期 FROM 公帳控制表 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL採購轉財務_刪除控制表() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL採購轉財務_刪除控制表()
+        ConnOpen()
+        SQL1 = "DELETE FROM 公帳控制表 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL採購轉財務_刪除流水帳() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL採購轉財務_刪除流水帳()
+        ConnOpen()
+        SQL1 = "DELETE FROM 公帳流水帳 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_營運成本收支單審核_修改公帳控制表_應負帳款用() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_營運成本收支單審核_修改公帳控制表_應負帳款用()
+        ConnOpen()
+        ' Writes back the approval saved in PA31 to PA36 before the voucher was rebuilt.
+        SQL1 = "UPDATE 公帳控制表 SET 審核人 = @pa31, 審核日期 = @pa32, 核准圖檔 = @pa33, 簽名編碼 = @pa34, 出納 = @pa35, 出納日期 = @pa36 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa31", If(PA31, ""))
+        cmd.Parameters.AddWithValue("@pa32", If(PA32, ""))
+        cmd.Parameters.AddWithValue("@pa33", If(PA33, ""))
+        cmd.Parameters.AddWithValue("@pa34", If(PA34, ""))
+        cmd.Parameters.AddWithValue("@pa35", If(PA35, ""))
+        cmd.Parameters.AddWithValue("@pa36", If(PA36, ""))
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳_應付帳款用() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳_應付帳款用()
+        ConnOpen()
+        SQL1 = "UPDATE 公帳流水帳 SET 出納 = 1, 出納日期 = @pa36 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pa36", If(PA36, ""))
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳支出_應付帳款用() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL_營運成本收支單審核_修改公帳流水帳支出_應付帳款用()
+        ConnOpen()
+        ' Every line of the voucher (支出 lines are paid from the company account).
+        SQL1 = "UPDATE 公帳流水帳 SET 公帳 = 1 WHERE (支付單號 = @no)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@no", If(採購應付帳款.營運成本收支單號_tb.Text, ""))
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL採購應負帳款_查詢明細() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    Friend Sub SQL採購應負帳款_查詢明細()
+        ConnOpen()
+        ' A payables voucher already made for this date: its number is OE-yyyyMMdd-nnn of 日期_dtp.
+        SQL1 = "SELECT TOP (1) 支付單號 FROM 公帳控制表 WHERE (支付單號 LIKE @pattern) ORDER BY 支付單號"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@pattern", "OE-" & Format(採購應付帳款.日期_dtp.Value, "yyyyMMdd") & "-%")
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
-    Friend Sub SQL_營運成本收支單一覽表_查詢清單3() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''查詢清單3 (查詢清單2 for the one day 申請日期_dtp, with the tax filter SQL2)
+    Friend Sub SQL_營運成本收支單一覽表_查詢清單3()
+        ConnOpen()
+        SQL1 = "SELECT      公帳控制表.審核日期 AS 日期, 會計科目.第一階 AS 主項, 會計科目.第二階 AS 子項, 
+                            會計科目.會計科目 AS 子細項, SUM(公帳流水帳.零用金) AS 零用金, SUM(公帳流水帳.支票數) 
+                            AS 支票, SUM(Cast(公帳流水帳.收入 AS money)) AS 現金, SUM(Cast(公帳流水帳.支出 AS money)) AS 支出, 公帳流水帳.銀行 AS 幣別, 公帳流水帳.匯率
+                FROM        公帳控制表 INNER JOIN
+                            公帳流水帳 ON 公帳控制表.支付單號 = 公帳流水帳.支付單號 INNER JOIN
+                            會計科目 ON 公帳流水帳.類別 = 會計科目.編號
+                WHERE      (公帳控制表.審核人 NOT LIKE '') AND (公帳控制表.審核人 NOT LIKE '作廢%') AND (公帳控制表.審核日期 = @day)" & SQL2 & "
+                GROUP BY    會計科目.第一階, 會計科目.第二階, 會計科目.會計科目, LEFT(會計科目.編號, 7), 
+                            公帳控制表.審核日期, 公帳流水帳.銀行, 公帳流水帳.匯率
+                ORDER BY    幣別, LEFT(會計科目.編號, 7)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@day", Format(財務_收支單一覽表.申請日期_dtp.Value, "yyyy/MM/dd"))
+        CmdSet_For_DGV()
     End Sub
-    Friend Sub SQL_營運成本收支單一覽表_查詢清單純日期() '待補: 畫面的工作補上
-        Throw New NotImplementedException()
+    ''查詢清單純日期 (the days of the range that have approved vouchers)
+    Friend Sub SQL_營運成本收支單一覽表_查詢清單純日期()
+        ConnOpen()
+        SQL1 = "SELECT DISTINCT 審核日期 AS 日期 FROM 公帳控制表 
+                WHERE (審核人 NOT LIKE '') AND (審核人 NOT LIKE '作廢%') AND 審核日期 BETWEEN @start AND @end
+                ORDER BY 審核日期"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@start", Format(財務_收支單一覽表.開始日期_dtp.Value, "yyyy/MM/dd"))
+        cmd.Parameters.AddWithValue("@end", Format(財務_收支單一覽表.結束日期_dtp.Value, "yyyy/MM/dd"))
+        CmdSet_For_DGV()
     End Sub
 End Module

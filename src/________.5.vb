@@ -59,8 +59,8 @@ Public Class 業務單號修改功能
         ' A RowIndex of -1 is the header row and is ignored.
         If e.RowIndex = -1 Then
         Else
-            業務_cb.Text = Strings.Left(CStr(銷售單據_dgv.Rows(e.RowIndex).Cells("單號").Value), 1)
             舊單號_tb.Text = CStr(銷售單據_dgv.Rows(e.RowIndex).Cells("單號").Value)
+            業務_cb.Text = Strings.Left(CStr(銷售單據_dgv.Rows(e.RowIndex).Cells("單號").Value), 1)
         End If
     End Sub
 
@@ -69,9 +69,9 @@ Public Class 業務單號修改功能
     End Sub
 
     Private Sub 存檔_bt_Click(sender As Object, e As EventArgs) Handles 存檔_bt.Click
-        PA = 舊單號_tb.Text
+        PA = 新單號_tb.Text
 
-        If 舊單號_tb.Text = "" Then
+        If 舊單號_tb.Text = "" Or 新單號_tb.Text = "" Then
             MsgBox("修改單號資料不可空白!!")
             Exit Sub
         End If

@@ -53,20 +53,8 @@ Public Class 一般申請_採購單Tests
         End Using
     End Function
 
-    ' Mono still sends the closed window a mouse move, which throws on the disposed form in the UI thread's loop.
-    Private Class 已關閉視窗 : Implements IMessageFilter
-        Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
-            Dim c = Control.FromHandle(m.HWnd)
-            Return c IsNot Nothing AndAlso c.IsDisposed
-        End Function
-    End Class
-    Private Shared 過濾 As 已關閉視窗
-
     Private Shared Function 開啟() As 一般申請_採購單
-        If 過濾 Is Nothing Then 過濾 = New 已關閉視窗 : System.Windows.Forms.Application.AddMessageFilter(過濾)
-        MyProject.Forms.YD_ERP_SYS.選單_ms.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)).
-            First(Function(i) i.Text = "一般申請_採購單").PerformClick()
-        Return MyProject.Forms.一般申請_採購單
+        Return 測試環境.開啟("一般申請_採購單")
     End Function
 
     ' What a user's click, Enter key or grid click raises (the On... methods are protected).

@@ -21,6 +21,12 @@ Public Module 測試環境
             If 介面 Is Nothing Then 啟動()
         End SyncLock
         訊息.Clear()
+        介面.Invoke(Sub() '前一個測試用過的畫面 (預設執行個體) 先釋放, 每個測試從新的畫面開始
+                      Dim 畫面們 = YD_ERP_SYS.My.MyProject.Forms
+                      For Each 欄 In 畫面們.GetType().GetFields().Where(Function(f) f.Name.StartsWith("m_") AndAlso f.Name <> "m_YD_ERP_SYS" AndAlso f.Name <> "m_LoginForm1")
+                          If 欄.GetValue(畫面們) IsNot Nothing Then CType(欄.GetValue(畫面們), Form).Dispose() : 欄.SetValue(畫面們, Nothing)
+                      Next
+                  End Sub)
         介面.Invoke(動作)
     End Sub
 
@@ -31,6 +37,7 @@ Public Module 測試環境
         表.執行檔版本號_lb.Text = "執行檔版本號 : " & 版本
         表.伺服器區域_ch.Text = "總部"
         表.使用者帳號_cb.Text = 帳號
+        表.帳號_tb.Text = 表.使用者帳號_cb.Text '同 使用者帳號_cb 的 TextChanged (Mono 的 ComboBox 在文字未變時不引發)
         表.密碼_tb.Text = 密碼
         '隱藏的表單上 PerformClick 不會觸發, 直接引發 Click
         GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表.確認_bt, {EventArgs.Empty})
@@ -39,6 +46,27 @@ Public Module 測試環境
     Public Sub 以管理員登入()
         登入("x00001", "admin")
     End Sub
+
+    ' Opens a screen from the main window's menu, as a user does.
+    Public Function 開啟(名稱 As String) As Form
+        Dim 主畫面 = YD_ERP_SYS.My.MyProject.Forms.YD_ERP_SYS
+        主畫面.Show()
+        主畫面.選單_ms.Items.OfType(Of ToolStripMenuItem).SelectMany(Function(區) 區.DropDownItems.Cast(Of ToolStripItem)).First(Function(項) 項.Text = 名稱).PerformClick()
+        Dim 表 = CType(CallByName(YD_ERP_SYS.My.MyProject.Forms, 名稱, CallType.Get), Form)
+        表.Activate()
+        Return 表
+    End Function
+
+    ' Shows a screen as the menu does: the main window its MDI parent first.
+    Public Sub 開啟(表 As Form)
+        表.MdiParent = YD_ERP_SYS.My.MyProject.Forms.YD_ERP_SYS
+        YD_ERP_SYS.My.MyProject.Forms.YD_ERP_SYS.Show()
+        表.Show()
+    End Sub
+
+    Public Function 列(表 As DataGridView, 欄 As String, 值 As String) As Integer
+        Return 表.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(欄).Value.ToString = 值).Index
+    End Function
 
     Private Sub 啟動()
         Dim 埠 = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
@@ -61,6 +89,7 @@ Public Module 測試環境
                                    介面.CreateControl()
                                    Dim 計時 As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
                                    AddHandler 計時.Tick, AddressOf 關閉對話框
+                                   AddHandler Application.ThreadException, Sub(s, e) 訊息.Add("例外: " & e.Exception.Message)
                                    就緒.Set()
                                    Application.Run()
                                End Sub)

@@ -146,7 +146,7 @@ Partial Public Class 一般申請_採購單
         End If
     End Sub
 
-    Private Sub 一般性申請採購單_Load(sender As Object, e As EventArgs)
+    Private Sub 一般性申請採購單_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = YD_ERP_SYS '顯示在MDI父視窗裡面
         Me.WindowState = FormWindowState.Maximized
         Me.AutoScroll = True
@@ -205,7 +205,7 @@ Partial Public Class 一般申請_採購單
 
     End Sub
 
-    Private Sub 一般性申請採購單_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub 一般性申請採購單_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         If 首次開啟 = True Then
             ' The part picture is shown only when this form is wider than 1220.
             If Me.Size.Width > 1220 Then
@@ -476,6 +476,7 @@ Partial Public Class 一般申請_採購單
                 End If
                 conn.Close()
                 指定倉庫_cb_下拉表單資料載入()
+                Set_清單3()
                 訂製狀態_cb_下拉表單資料載入()
                 倉儲狀態_cb_下拉表單資料載入()
 
@@ -541,6 +542,7 @@ Partial Public Class 一般申請_採購單
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then '取出屬性為 FileDrop 
             Dim files() As String = e.Data.GetData(DataFormats.FileDrop)
             檔案名稱_tb.Text = files(files.Length - 1)
+            e.Effect = DragDropEffects.Copy '允許放下
 
         End If
         i = 0
@@ -576,17 +578,6 @@ Partial Public Class 一般申請_採購單
 
             Next
         End If
-    End Sub
-    ''' <summary>
-    ''' Appends each dropped path on its own line.
-    ''' </summary>
-    Private Sub 檔案名稱_tb_DragDrop(sender As Object, e As DragEventArgs) Handles 檔案名稱_tb.DragDrop
-        Dim a As Array = e.Data.GetData(DataFormats.FileDrop)
-        Dim temp As String
-
-        For Each temp In a
-            檔案名稱_tb.AppendText(temp & Environment.NewLine)
-        Next
     End Sub
 
     Private Sub 業務1_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 業務1_cb.SelectedIndexChanged

@@ -350,10 +350,10 @@ Partial Class 一般申請_採購單
         '清空_bt
         '
         清空_bt.UseVisualStyleBackColor = True
-        清空_bt.Location = New System.Drawing.Point(290, 33)
+        清空_bt.Location = New System.Drawing.Point(290, 32)
         清空_bt.Name = "清空_bt"
         清空_bt.TabIndex = 8
-        清空_bt.Size = New System.Drawing.Size(60, 25)
+        清空_bt.Size = New System.Drawing.Size(60, 28)
         清空_bt.Text = "清空"
         '
         'Label4
@@ -910,10 +910,10 @@ Partial Class 一般申請_採購單
         '清空1_bt
         '
         清空1_bt.UseVisualStyleBackColor = True
-        清空1_bt.Location = New System.Drawing.Point(1194, 5)
+        清空1_bt.Location = New System.Drawing.Point(1194, 4)
         清空1_bt.Name = "清空1_bt"
         清空1_bt.TabIndex = 10
-        清空1_bt.Size = New System.Drawing.Size(60, 25)
+        清空1_bt.Size = New System.Drawing.Size(60, 28)
         清空1_bt.Text = "清空"
         '
         'Label18

@@ -24,7 +24,7 @@ Public Class 一般申請_採購單Tests
         SQL("INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名) VALUES (N'A', @p0, @p1)", d.倉號, d.倉名)
         SQL("INSERT INTO 倉儲狀態 (狀態, 編碼) VALUES (@p0, @p1)", d.狀態, d.狀態碼)
         If 查詢("SELECT 編碼 FROM 物料訂製狀態 WHERE 編碼 = N'MA0001'").Rows.Count = 0 Then SQL("INSERT INTO 物料訂製狀態 (訂製, 編碼) VALUES (N'標準品', N'MA0001')")
-        PA3 = "WH" & 序 : PA4 = "WH-" & 序 : PA5 = "A" : PA6 = d.倉號 : PA2 = d.料號 : NU1 = 30 : PA9 = "管理員" : PA7 = d.狀態碼 : PA8 = "MA0001"
+        PA3 = "WH" & Format(序, "000000000") : PA4 = "WH-19990101-" & Format(序 Mod 1000, "000") : PA5 = "A" : PA6 = d.倉號 : PA2 = d.料號 : NU1 = 30 : PA9 = "管理員" : PA7 = d.狀態碼 : PA8 = "MA0001"
         SQL_盤盈盤損申請_倉儲明細表_盤盈入庫新增() : conn.Close()
         Return d
     End Function
@@ -218,26 +218,26 @@ Public Class 一般申請_採購單Tests
                    SQL("INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 職稱, 級別) VALUES (N'業務五', N'5', N'5', N'業務', N'05')")
                End If
                Dim 單號 = "5" & 序 & "77"
-               PA1 = "PO" & 序 : PA = 單號 : DTP2 = DTP
+               PA1 = "PO" & Format(序, "00000000") : PA = 單號 : DTP2 = DTP
                SQL_銷售控制表_新增() : conn.Close()
-               PA3 = "SL" & 序 : PA4 = 單號 : PA2 = d.料號 : PA7 = d.狀態碼 : PA8 = "MA0001" : NU1 = 6 : NU2 = 110 : NU3 = 150
+               PA3 = "SA" & Format(序, "000000000") : PA4 = 單號 : PA2 = d.料號 : PA7 = d.狀態碼 : PA8 = "MA0001" : NU1 = 6 : NU2 = 110 : NU3 = 150
                PA9 = "" : BL2 = False : PA10 = d.倉號 : PA11 = "1"
                SQL_銷售單申請_銷售明細表_新增() : conn.Close()
                Dim 表 = 開啟()
                Try
                    表.TabControl2.SelectedTab = 表.TabPage4
                    表.業務_cb.SelectedItem = "5"
-                   點格(表.銷售明細_dgv, "資料流水號", "SL" & 序, "料號")
+                   點格(表.銷售明細_dgv, "資料流水號", "SA" & Format(序, "000000000"), "料號")
                    Assert.Equal(單號, 表.單號_tb.Text)
                    Assert.Equal(6D, 表.採購數量1_nud.Value)
                    表.轉採購_bt.PerformClick()
 
-                   Dim 列 = 查詢("SELECT 資料流水號, 銷售單號, 供商編號, 數量, 成本, 採購總價, 已審核, 申請日期 FROM 採購控制表 WHERE 銷售流水 = @p0", "SL" & 序).Rows
+                   Dim 列 = 查詢("SELECT 資料流水號, 銷售單號, 供商編號, 數量, 成本, 採購總價, 已審核, 申請日期 FROM 採購控制表 WHERE 銷售流水 = @p0", "SA" & Format(序, "000000000")).Rows
                    Assert.Equal(1, 列.Count)
                    Assert.Equal({單號, d.碼, "6", "110", "660", "True", DTP}, {列(0)("銷售單號"), 列(0)("供商編號"), CDbl(列(0)("數量")), CDbl(列(0)("成本")), CDbl(列(0)("採購總價")), 列(0)("已審核"), 列(0)("申請日期")}.Select(Function(o) o.ToString))
                    Assert.True(表.已核准_ch.Checked)
                    Assert.Contains(列(0)("資料流水號").ToString, 欄(表.採購清單_dgv, "資料流水號"))
-                   Assert.DoesNotContain("SL" & 序, 欄(表.銷售明細_dgv, "資料流水號"))
+                   Assert.DoesNotContain("SA" & Format(序, "000000000"), 欄(表.銷售明細_dgv, "資料流水號"))
                Finally
                    表.Close()
                End Try

@@ -3,6 +3,8 @@
 set -uo pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/YDERPSYS.Tests.vbproj -nologo -v q -clp:ErrorsOnly || exit 1
-export MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf"
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+# A home of its own, so that the file dialogs start from no folder remembered by earlier runs (~/.mono).
+export MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf" HOME="$(mktemp -d)"
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" \
   tests/bin/Debug/net48/YDERPSYS.Tests.dll -parallel none -noappdomain -xml tests/bin/results.xml "$@"

@@ -5,7 +5,7 @@ Public Class FTP資料夾管理Tests
     Public Sub 資料夾_is_listed_added_edited_and_deleted_after_the_confirmation()
         執行(Sub()
                管理員登入()
-               Dim 表 = CType(由選單開啟("FTP資料夾管理"), FTP資料夾管理)
+               Dim 表 = CType(開啟("FTP資料夾管理"), FTP資料夾管理)
                Assert.Contains("執行檔", 表.資料夾清單_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("資料夾名稱").Value)))
                Dim 名 = "測試" & 新號()
                表.資料夾名稱_tb.Text = 名 : 表.指定頁面_tb.Text = "匯出EXCEL" : 表.備註_tb.Text = "備" : 表.指定_tb.Text = "AA09"

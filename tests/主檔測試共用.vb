@@ -9,12 +9,6 @@ Public Module 主檔測試共用
         表.帳號_tb.Text = 表.使用者帳號_cb.Text
     End Sub
 
-    ''' <summary>Opens a screen from the main window's menu, as a user does.</summary>
-    Public Sub 從選單開啟(名稱 As String)
-        Dim 項 = YD_ERP_SYS.My.MyProject.Forms.YD_ERP_SYS.選單_ms.Items.OfType(Of ToolStripMenuItem)().SelectMany(Function(區) 區.DropDownItems.Cast(Of ToolStripItem)()).First(Function(i) i.Text = 名稱)
-        項.PerformClick()
-    End Sub
-
     ''' <summary>First column of the first row of a query on the test database (Nothing when no row).</summary>
     Public Function 查值(sql As String) As Object
         Using 連線 As New SqlClient.SqlConnection(ConString)

@@ -8,7 +8,7 @@ Public Class 人事資料表Tests
                Dim 名 = "員" & 唯一()
                Dim 職稱 = "職" & 唯一()
                執行SQL("INSERT INTO 職稱清單 (職稱, 級別) VALUES (N'" & 職稱 & "', N'05')")
-               從選單開啟("人事資料表")
+               開啟("人事資料表")
                Dim 表 = MyProject.Forms.人事資料表
                表.姓名_tb.Text = ""
                表.新增_bt.PerformClick()

@@ -9,7 +9,7 @@ Public Class 人員ID卡系統配置設定Tests
                Dim 帳號 = "c" & 號
                Dim 卡號 = "8" & 號
                執行SQL("INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 職稱, 級別, ID卡號) VALUES (N'卡" & 號 & "', N'" & 帳號 & "', N'pw" & 號 & "', N'業務', N'05', N'')")
-               從選單開啟("人員ID卡系統配置設定")
+               開啟("人員ID卡系統配置設定")
                Dim 表 = MyProject.Forms.人員ID卡系統配置設定
 
                ' A user above level 02 does not see levels 00 to 02; the refused click reloads the list.

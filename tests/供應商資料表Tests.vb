@@ -5,7 +5,7 @@ Public Class 供應商資料表Tests
     Public Sub 供應商_新增下一個地區編號_查詢_修改_刪除()
         執行(Sub()
                重新以管理員登入()
-               從選單開啟("供應商資料表")
+               開啟("供應商資料表")
                Dim 表 = MyProject.Forms.供應商資料表
                Dim 名 = "供" & 唯一()
                表.查詢_tb.Text = ""

@@ -6,7 +6,7 @@ Public Class 倉儲分區控制表Tests
         執行(Sub()
                重新以管理員登入()
                Dim 名 = "倉" & 唯一()
-               從選單開啟("倉儲分區控制表")
+               開啟("倉儲分區控制表")
                Dim 表 = MyProject.Forms.倉儲分區控制表
                Dim 前 = 查值("SELECT TOP(1) 倉名編號 FROM 倉儲分區控制表 ORDER BY 倉名編號 DESC")
                Dim 編號 = "N" & Format(If(前 Is Nothing, 0, Val(Mid(前.ToString, 2))) + 1, "00")

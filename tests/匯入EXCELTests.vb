@@ -26,7 +26,7 @@ Public Class 匯入EXCELTests
 
                檔名填入(檔)
                管理員登入()
-               Dim 畫面 = CType(由選單開啟("匯入EXCEL"), 匯入EXCEL)
+               Dim 畫面 = CType(開啟("匯入EXCEL"), 匯入EXCEL)
                Assert.Equal({"說明", "11701", "11702"}, 畫面.選擇_TreeView.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
                畫面.全選_bt.PerformClick()
                畫面.選擇_TreeView.Nodes(0).Checked = False

@@ -18,18 +18,18 @@ Public Class 匯出EXCELTests
                    下SQL("INSERT INTO 薪資轉帳表 (流水號, 結算日期, 編號, 帳號, 身份證字號, 獎金, 薪資, 領現, 薪資合計, 姓名, 給付方式) VALUES (" & 值列 & ")")
                Next
                管理員登入()
-               Dim 畫面 = CType(由選單開啟("匯出EXCEL"), 匯出EXCEL)
+               Dim 畫面 = CType(開啟("匯出EXCEL"), 匯出EXCEL)
                選月份(畫面, "2030", "1", "2029", "12")
                畫面.匯出EXCEL_bt.PerformClick()
                Assert.Equal("選擇範圍年分順序顛倒，請從新選擇", 訊息.Last())
                畫面.Close()
-               畫面 = CType(由選單開啟("匯出EXCEL"), 匯出EXCEL)
+               畫面 = CType(開啟("匯出EXCEL"), 匯出EXCEL)
                選月份(畫面, "2018", "1", "2028", "1")
                畫面.匯出EXCEL_bt.PerformClick()
                Assert.Equal("選擇範圍超過10年，請從新選擇", 訊息.Last())
                畫面.Close()
 
-               畫面 = CType(由選單開啟("匯出EXCEL"), 匯出EXCEL)
+               畫面 = CType(開啟("匯出EXCEL"), 匯出EXCEL)
                選月份(畫面, "2029", "11", "2029", "12")
                畫面.薪轉Ex存檔名_tb.Text = 號
                畫面.匯出EXCEL_bt.PerformClick()

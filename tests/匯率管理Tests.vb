@@ -9,7 +9,7 @@ Public Class 匯率管理Tests
                下SQL("INSERT INTO 歷史匯率表 (年, 月, 買進匯率, 賣出匯率, 中心匯率, 美金匯率) VALUES (N'2089', N'01', 1, 1, 1, 11)")
                下SQL("INSERT INTO 歷史匯率表 (年, 月, 買進匯率, 賣出匯率, 中心匯率, 美金匯率) VALUES (N'" & 年 & "', N'" & 月 & "', 4.3, 4.5, 4.4, 33)")
                管理員登入()
-               Dim 表 = CType(由選單開啟("匯率管理"), 匯率管理)
+               Dim 表 = CType(開啟("匯率管理"), 匯率管理)
                Assert.Equal({"4.3", "4.5", "33"}, {表.買進匯率_tb.Text, 表.賣出匯率_tb.Text, 表.美金匯率_tb.Text})
                Assert.True(表.歷史匯率_dgv.Rows.Count >= 2)
 

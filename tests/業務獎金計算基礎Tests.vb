@@ -6,7 +6,7 @@ Public Class 業務獎金計算基礎Tests
         執行(Sub()
                管理員登入()
                Dim 號 = 新號(), 基礎 = "基" & 號
-               Dim 畫面 = CType(由選單開啟("業務獎金計算基礎"), 業務獎金計算基礎)
+               Dim 畫面 = CType(開啟("業務獎金計算基礎"), 業務獎金計算基礎)
                畫面.基礎_tb.Text = 基礎 : 畫面.階級1_nud.Value = 100000 : 畫面.比例1_nud.Value = 3 : 畫面.階級10_nud.Value = 900000 : 畫面.比例10_nud.Value = 12
                畫面.新增_bt.PerformClick()
                畫面.新增_bt.PerformClick()

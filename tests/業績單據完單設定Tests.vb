@@ -7,7 +7,7 @@ Public Class 業績單據完單設定Tests
                管理員登入()
                Dim 號 = 新號(), 單號 = 加銷售單(號)
                下SQL("INSERT INTO 業績機算基礎 (獎金計算, 階級1, 比例1) VALUES (N'完" & 號 & "', 0, 5)")
-               Dim 畫面 = CType(由選單開啟("業績單據完單設定"), 業績單據完單設定)
+               Dim 畫面 = CType(開啟("業績單據完單設定"), 業績單據完單設定)
                畫面.查詢單號_tb.Text = 單號
                畫面.查詢_bt.PerformClick()
                Assert.Equal(1, 畫面.彙總1_dgv.Rows.Count)

@@ -7,7 +7,7 @@ Public Class 物料檔案Tests
                重新以管理員登入()
                Dim 供應商 = "3" & 唯一().Substring(6)
                執行SQL("DELETE FROM 物料資料庫 WHERE 料號 LIKE N'" & 供應商 & "%'")
-               從選單開啟("物料檔案")
+               開啟("物料檔案")
                Dim 表 = MyProject.Forms.物料檔案
                表.查詢_tb.Text = ""
                表.供應商編碼_cb.Text = ""

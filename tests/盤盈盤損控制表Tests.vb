@@ -17,7 +17,7 @@ Public Class 盤盈盤損控制表Tests
                    連線.Open()
                    命令.ExecuteNonQuery()
                End Using
-               Dim 畫面 = CType(由選單開啟("盤盈盤損控制表"), 盤盈盤損控制表)
+               Dim 畫面 = CType(開啟("盤盈盤損控制表"), 盤盈盤損控制表)
                點列(畫面.調庫單據_dgv, 找列(畫面.調庫單據_dgv, "執行單號", "E" & 號).Index)
                Assert.Equal({"E" & 號, "管理員"}, {畫面.調庫單號_tb.Text, 畫面.申請人_tb.Text})
                Assert.Equal(New Date(2029, 5, 2), 畫面.申請日期_dtp.Value.Date)

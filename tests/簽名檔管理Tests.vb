@@ -7,7 +7,7 @@ Public Class 簽名檔管理Tests
                重新以管理員登入()
                Dim 號 = 唯一()
                Dim 圖檔 = 放入FTP圖檔("簽" & 號 & ".png")
-               從選單開啟("簽名檔管理")
+               開啟("簽名檔管理")
                Dim 表 = MyProject.Forms.簽名檔管理
                Assert.Contains("管理員", 表.簽名檔持有人_cb.Items.Cast(Of Object).Select(Function(o) CStr(o)))
                表.簽名檔持有人_cb.Text = "管理員"

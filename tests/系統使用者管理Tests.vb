@@ -8,7 +8,7 @@ Public Class 系統使用者管理Tests
                Dim 號 = 唯一()
                Dim 帳號 = "u" & 號, 職稱 = "管" & 號
                執行SQL("INSERT INTO 職稱清單 (職稱, 級別) VALUES (N'" & 職稱 & "', N'04')")
-               從選單開啟("系統使用者管理")
+               開啟("系統使用者管理")
                Dim 表 = MyProject.Forms.系統使用者管理
                表.姓名_tb.Text = "用" & 號
                表.帳號_tb.Text = ""

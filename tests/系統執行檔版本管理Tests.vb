@@ -6,7 +6,7 @@ Public Class 系統執行檔版本管理Tests
         執行(Sub()
                管理員登入()
                回答.Enqueue("Cancel")
-               Dim 表 = CType(由選單開啟("系統執行檔版本管理"), 系統執行檔版本管理)
+               Dim 表 = CType(開啟("系統執行檔版本管理"), 系統執行檔版本管理)
                Assert.Equal("資料庫版本號 : " & 版本, 表.資料庫版本號_lb.Text)
                Try
                    表.版本號_tb.Text = "2099010101"

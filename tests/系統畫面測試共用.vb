@@ -74,13 +74,6 @@ Public Module 系統畫面測試共用
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(表格, {New DataGridViewCellEventArgs(欄, 列)})
     End Sub
     ''' <summary>Opens a screen as the user does, by its item in YD_ERP_SYS's menu.</summary>
-    Public Function 由選單開啟(名稱 As String) As Form
-        Dim 主畫面 = MyProject.Forms.YD_ERP_SYS
-        主畫面.Show()
-        主畫面.選單_ms.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(區) 區.DropDownItems.Cast(Of ToolStripItem)).First(Function(項) 項.Text = 名稱).PerformClick()
-        Return CType(CallByName(MyProject.Forms, 名稱, CallType.Get), Form)
-    End Function
-
     ''' <summary>
     ''' Sales order 8 + 號, entered through SQL_業務系統管理 (the order and its 未收餘額 row of 0), then approved, turned
     ''' into purchase and shipped (plain UPDATE), with its customer, one line (2 x 100, cost 60), a purchase row that is

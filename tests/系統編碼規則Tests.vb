@@ -4,7 +4,7 @@ Public Class 系統編碼規則Tests
     Private Function 表() As 系統編碼規則
         管理員登入()
         If MyProject.Forms.系統編碼規則.Visible Then Return MyProject.Forms.系統編碼規則
-        Return CType(由選單開啟("系統編碼規則"), 系統編碼規則)
+        Return CType(開啟("系統編碼規則"), 系統編碼規則)
     End Function
 
     <Fact>

@@ -233,7 +233,7 @@ Public Class 銷售單申請Tests
                表.存檔_bt.PerformClick()
                Assert.Equal("安裝 500", 查("SELECT 備註, 收入 FROM 銷售備註表 WHERE 單號 = '" & 號 & "'").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CInt(r(1))).Single())
                Dim 款 = Function() 查("SELECT 內容, 金額 FROM 銷售收款事項 WHERE 單號 = '" & 號 & "' ORDER BY 內容").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CInt(r(1))).ToArray()
-               Assert.Equal({"刷卡 300", "未收餘額 400", "訂金 200"}, 款())
+               Assert.Equal({"未收餘額 100", "刷卡 300", "訂金 200"}, 款()) '刷卡 is listed above 未收餘額 (strokes) and comes off it
                點(表.收款事項_dgv, "內容", 列(表.收款事項_dgv, "內容", "未收餘額"))
                表.刪除收款事項上點選的資料_bt.PerformClick()
                Assert.Equal("不能刪除 [未收餘額] 或 [刷卡] 選項!!", 訊息.Last())
@@ -244,7 +244,7 @@ Public Class 銷售單申請Tests
                表.刷卡可刪除_ch.Checked = True
                回答.Enqueue("OK")
                表.刪除收款事項上點選的資料_bt.PerformClick()
-               Assert.Equal({"未收餘額 400"}, 款())
+               Assert.Equal({"未收餘額 100"}, 款())
                Assert.False(表.刷卡可刪除_ch.Checked)
                點(表.銷售備註_dgv, "備註", 0)
                回答.Enqueue("OK")

@@ -132,6 +132,9 @@ Public Class Database
         Conn.CreateFunction(Of Object, String, Object)("tsql_cast", Function(v, t) If(IsNull(v), Nothing, Convert(v, KindOf(t))), True)
         Conn.CreateFunction(Of String, Byte())("tsql_file", AddressOf ReadBulkFile, False)
         Conn.CreateFunction("tsql_getdate", Function() Date.Now.ToString("yyyy-MM-dd HH:mm:ss.fff"), False)
+        ' nvarchar text compares as SQL Server's Chinese_Taiwan_Stroke_CI_AS: by the zh-TW culture (strokes), any case.
+        Dim 中文 = CultureInfo.GetCultureInfo("zh-TW").CompareInfo
+        Conn.CreateCollation("ZH_TW", Function(a, b) 中文.Compare(a, b, CompareOptions.IgnoreCase))
     End Sub
 
     Private Shared Function IsNull(v As Object) As Boolean

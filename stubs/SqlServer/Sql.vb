@@ -552,7 +552,7 @@ Public Module Sql
             Dim k = KindOf(typeName)
             Dim decl = typeName & size
             If k = Kind.Bin Then decl = typeName & " blob"
-            If k = Kind.Text Then decl &= " COLLATE NOCASE"
+            If k = Kind.Text Then decl &= " COLLATE ZH_TW"
             defs.Add("""" & def(0).Name & """ " & decl & " " & Render(def.Skip(rest).ToList))
         Next
         Return sb.Append(String.Join(", ", defs)).Append(")").ToString

@@ -7,7 +7,7 @@ dotnet build src/YDERPSYS.vbproj -nologo -v q && dotnet build stubs/SqlServer/Sq
 data="$HOME/.yderpsys"; ftp=/var/tmp/yderpsys-ftp
 mkdir -p "$data" "$ftp/執行檔" "$ftp/圖檔"
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll 1433 "$data/yderpsys.db" src/Database/schema.sql & sql=$!
-/usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 2121 -u yderp -P yderp -d "$ftp" -w >"$data/ftp.log" 2>&1 & ftpd=$!
+./ftp.sh 2121 "$ftp" >"$data/ftp.log" 2>&1 & ftpd=$!
 trap 'kill $sql $ftpd 2>/dev/null' EXIT
 sleep 2
 export MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf"

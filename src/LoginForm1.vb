@@ -197,9 +197,10 @@ Public Class LoginForm1
             SaveFileDialog1.FileName = "QUATAFEN-ERP-SYS - " & 版本號 & ".exe"
             SaveFileDialog1.ShowDialog()
 
-            If Strings.Right(SaveFileDialog1.FileName, 27) = "QUATAFEN-ERP-SYS - " & 版本號 & ".exe" Then
+            If Strings.Right(SaveFileDialog1.FileName, 33) = "QUATAFEN-ERP-SYS - " & 版本號 & ".exe" Then
+                'No progress dialog (showUI False): Mono's breaks off, its controls are never made.
                 My.Computer.Network.DownloadFile(Target & AA(0) & "/" & "QUATAFEN-ERP-SYS - " & 版本號 & ".exe",
-                                                 SaveFileDialog1.FileName, "", "", True, 10000, True)
+                                                 SaveFileDialog1.FileName, "", "", False, 10000, True)
                 MsgBox("下載完成，請手動刪除就的執行檔，並且用新的執行檔開啟。")
                 Me.Close()
             Else

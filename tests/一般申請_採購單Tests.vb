@@ -76,16 +76,16 @@ Public Class 一般申請_採購單Tests
     End Function
 
 
-    ' A real FTP server (pyftpdlib) on a free port serving a temp folder that holds the pictures folder AA(1); the
+    ' The FTP server of start.sh (ftp.sh, pyftpdlib) on a free port serving a temp folder that holds the pictures folder AA(1); the
     ' program's FTP globals point at it as LoginForm1 sets them from FTP資料庫管理.
-    Private Shared Function 啟動FTP(ByRef 目錄 As String) As Process
+    Friend Shared Function 啟動FTP(ByRef 目錄 As String) As Process
         Dim 聽 = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         聽.Start()
         Dim 埠 = CType(聽.LocalEndpoint, Net.IPEndPoint).Port
         聽.Stop()
         目錄 = IO.Path.Combine(IO.Path.GetTempPath(), "yderp-ftp-" & 埠)
         IO.Directory.CreateDirectory(IO.Path.Combine(目錄, AA(1)))
-        Dim 程序 = Process.Start(New ProcessStartInfo(If(IO.File.Exists("/usr/bin/python3"), "/usr/bin/python3", "python3"), String.Format("-m pyftpdlib -i 127.0.0.1 -p {0} -u yderp -P yderp -d ""{1}"" -w", 埠, 目錄)) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+        Dim 程序 = Process.Start(New ProcessStartInfo("bash", String.Format("""{0}"" {1} ""{2}""", IO.Path.Combine(根目錄, "ftp.sh"), 埠, 目錄)) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
         程序.BeginErrorReadLine() : 程序.BeginOutputReadLine()
         For i = 1 To 100
             Try

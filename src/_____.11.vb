@@ -67,6 +67,7 @@ Partial Public Class 銷售單申請
     End Sub
     Private Sub Set_清單4()
         銷售明細_dgv.DataSource = Nothing : ds4.Clear() : 銷售明細_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing : 銷售明細_dgv.ColumnHeadersHeight = 40 : 銷售明細_dgv.AllowUserToAddRows = False
+        銷售明細_dgv.Columns.Clear() '上次插入的下拉欄位不隨資料來源移除
         ' The row height changes only when exactly one spacing box is ticked. With none or several
         ' ticked, RowTemplate keeps whatever height it had before.
         If 小間距_ch.Checked = False And 中間距_ch.Checked = False And 大間距_ch.Checked = True Then

@@ -188,6 +188,7 @@ Partial Public Class 銷售單審核
     ''' </summary>
     Private Sub Set_清單4()
         銷售明細_dgv.DataSource() = Nothing
+        銷售明細_dgv.Columns.Clear() '上次插入的下拉欄位不隨資料來源移除
         ds4.Clear()
         銷售明細_dgv.ColumnHeadersHeightSizeMode() = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
         銷售明細_dgv.ColumnHeadersHeight() = 40

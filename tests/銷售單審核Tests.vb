@@ -43,8 +43,13 @@ Public Class 銷售單審核Tests
     <Fact>
     Public Sub 開啟_shows_header_customer_lines_remarks_payments_and_totals()
         執行(Sub()
+               Dim 另 = 申請單()
                Dim 號 = 申請單()
                Dim 表 = 開啟審核(號)
+               For Each 選 In {另, 號}
+                   點(表.銷售單據_dgv, "單號", 列(表.銷售單據_dgv, "單號", 選))
+               Next
+               明細欄位(表.銷售明細_dgv)
                Assert.Equal({號, "客" & 號, "02-" & 號}, {表.單號_tb.Text, 表.客戶_tb.Text, 表.電話1_tb.Text})
                Assert.Equal("S1001", 表.銷售明細_dgv.Item("料號", 0).Value)
                Assert.Equal(600.0, CDbl(表.銷售明細_dgv.Item("售價", 0).Value))

@@ -84,6 +84,12 @@ Friend Module 銷售單測試
         Return 號
     End Function
 
+    ' The line grid after reloads: its bound columns and the three dropdowns once, in the places the index-based settings give.
+    Sub 明細欄位(格 As DataGridView)
+        Assert.Equal(21, 格.Columns.Count)
+        Assert.Equal({"項次", "料號", "品名", "倉名", "訂製", "狀態", "備註", "數量", "成本", "單價", "含稅", "售價"}, 格.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.Name))
+    End Sub
+
     Sub 加一行(表 As 銷售單申請, 數量 As Integer, 售價 As Integer)
         表.查詢_tb.Text = "S1001"
         引發(表.查詢_tb, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
@@ -259,6 +265,7 @@ Public Class 銷售單申請Tests
         執行(Sub()
                業務登入()
                Dim 表 = CType(開啟("銷售單申請"), 銷售單申請)
+               Dim 另 = 建單(表, False)
                Dim 號 = 建單(表)
                表.交貨日期_dtp.Value = New Date(2031, 5, 6)
                表.送貨地點_cb.Text = "銷台北"
@@ -275,7 +282,10 @@ Public Class 銷售單申請Tests
                Assert.Equal({"630", "600", "30"}, {表.銷售合計_tb.Text, 表.售價小計_tb.Text, 表.稅金_tb.Text})
                表.Close()
                表 = CType(開啟("銷售單申請"), 銷售單申請)
-               點(表.銷售單據_dgv, "單號", 列(表.銷售單據_dgv, "單號", 號))
+               For Each 選 In {號, 另, 號}
+                   點(表.銷售單據_dgv, "單號", 列(表.銷售單據_dgv, "單號", 選))
+               Next
+               明細欄位(表.銷售明細_dgv)
                Assert.Equal({"客" & 號, "銷台北", "2031/05/06", "500"}, {表.客戶_tb.Text, 表.送貨地點_cb.Text, Format(表.交貨日期_dtp.Value, "yyyy/MM/dd"), 表.司機運費_tb.Text})
                Assert.True(表.含稅_ch.Checked)
                Assert.Equal(630.0, CDbl(表.銷售明細_dgv.Item("售價", 0).Value))

@@ -592,7 +592,6 @@ Partial Class 銷售單審核
         物料清單_dgv.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle3
         物料清單_dgv.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        物料清單_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         物料清單_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         物料清單_dgv.Location = New System.Drawing.Point(6, 80)
         物料清單_dgv.Name = "物料清單_dgv"
@@ -836,7 +835,6 @@ Partial Class 銷售單審核
         '
         DataGridViewCellStyle5.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         銷售單據_dgv.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle5
-        銷售單據_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         銷售單據_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         銷售單據_dgv.Location = New System.Drawing.Point(612, 29)
         銷售單據_dgv.Name = "銷售單據_dgv"

@@ -172,7 +172,6 @@ Partial Class 倉儲出庫
         銷售單據_dgv.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
         銷售單據_dgv.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        銷售單據_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         銷售單據_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         銷售單據_dgv.ContextMenuStrip = ContextMenuStrip1
         銷售單據_dgv.Location = New System.Drawing.Point(3, 58)

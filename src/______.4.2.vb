@@ -243,8 +243,9 @@ Partial Public Class 採購應付帳款
         當月貨款_tb.Text = "0"
         採購金額1_tb.Text = "0"
         ' The totals stay unformatted until the loop ends, because Val stops at the first comma
-        ' and would misread "1,234" as 1. 金額 is recomputed here and overwrites the queried value,
-        ' e.g. 數量 3 × 成本 250 = 750.
+        ' and would misread "1,234" as 1; the six boxes after the loop keep the commas of an earlier
+        ' run, so those are dropped before Val reads them. 金額 is recomputed here and overwrites the
+        ' queried value, e.g. 數量 3 × 成本 250 = 750.
         For i = 0 To 採購清單_dgv.Rows.Count - 1
             採購清單_dgv.Item("金額", i).Value = 採購清單_dgv.Item("數量", i).Value * 採購清單_dgv.Item("成本", i).Value
             當月貨款_tb.Text = Val(當月貨款_tb.Text) + 採購清單_dgv.Item("金額", i).Value
@@ -255,12 +256,12 @@ Partial Public Class 採購應付帳款
         Next
         當月貨款_tb.Text = Format(Val(當月貨款_tb.Text), "#,##0")
         採購金額1_tb.Text = Format(Val(採購金額1_tb.Text), "#,##0")
-        稅金_tb.Text = Format(Val(稅金_tb.Text), "#,##0")
-        廣告費_tb.Text = Format(Val(廣告費_tb.Text), "#,##0")
-        其他扣款_tb.Text = Format(Val(其他扣款_tb.Text), "#,##0")
-        實付金額_tb.Text = Format(Val(實付金額_tb.Text), "#,##0")
-        公司實付_tb.Text = Format(Val(公司實付_tb.Text), "#,##0")
-        個人實付_tb.Text = Format(Val(個人實付_tb.Text), "#,##0")
+        稅金_tb.Text = Format(Val(Replace(稅金_tb.Text, ",", "")), "#,##0")
+        廣告費_tb.Text = Format(Val(Replace(廣告費_tb.Text, ",", "")), "#,##0")
+        其他扣款_tb.Text = Format(Val(Replace(其他扣款_tb.Text, ",", "")), "#,##0")
+        實付金額_tb.Text = Format(Val(Replace(實付金額_tb.Text, ",", "")), "#,##0")
+        公司實付_tb.Text = Format(Val(Replace(公司實付_tb.Text, ",", "")), "#,##0")
+        個人實付_tb.Text = Format(Val(Replace(個人實付_tb.Text, ",", "")), "#,##0")
     End Sub
 
     ''' <summary>

@@ -41,16 +41,20 @@ Public Class 採購應付帳款Tests
     Public Sub 編輯_recomputes_the_shares_and_totals_and_normalises_票期()
         執行(Sub()
                Dim 月 = #2031/02/15#
-               準備("PA21", 月)
+               準備("PA21", 月, 10)
                Dim 表 = 開啟(月)
                Try
                    Dim 甲 = 列(表.供應商1_dgv, "PA21")
                    編輯(表.供應商1_dgv, "公司%", 甲.Index, "60")
                    編輯(表.供應商1_dgv, "其他扣款", 甲.Index, "50")
-                   Assert.Equal(300.0, CDbl(甲.Cells("實付金額").Value))
-                   Assert.Equal(180.0, CDbl(甲.Cells("公司").Value))
-                   Assert.Equal("180", 表.公司實付_tb.Text)
-                   Assert.Equal("120", 表.個人實付_tb.Text)
+                   Assert.Equal(3450.0, CDbl(甲.Cells("實付金額").Value))
+                   Assert.Equal(2070.0, CDbl(甲.Cells("公司").Value))
+                   Assert.Equal("2,070", 表.公司實付_tb.Text)
+                   Assert.Equal("1,380", 表.個人實付_tb.Text)
+                   ' A detail quantity edit runs Set_合記計算 again over the formatted totals.
+                   表.採購明細_bt.PerformClick()
+                   編輯(表.採購清單_dgv, "數量", 0, "2")
+                   Assert.Equal({"3,450", "2,070", "1,380"}, {表.實付金額_tb.Text, 表.公司實付_tb.Text, 表.個人實付_tb.Text})
                    編輯(表.供應商1_dgv, "票期", 甲.Index, "2031/4/5")
                    Assert.Equal("2031/04/05", 甲.Cells("票期").Value)
                Finally
@@ -207,8 +211,8 @@ Public Class 採購應付帳款Tests
            End Sub)
     End Sub
 
-    ' Supplier 代號 (結算日 30) with two approved purchase lines, 2 × 100 and 3 × 50, arriving on day 10 of 月.
-    Private Shared Sub 準備(代號 As String, 月 As Date)
+    ' Supplier 代號 (結算日 30) with two approved purchase lines, 2 × 100 and 3 × 50 (costs times 倍), arriving on day 10 of 月.
+    Private Shared Sub 準備(代號 As String, 月 As Date, Optional 倍 As Double = 1)
         以管理員登入()
         If 查("SELECT 編號 FROM 會計科目 WHERE 編號 = N'0901'").Rows.Count = 0 Then
             寫("INSERT INTO 會計科目 (編號, 會計科目, 第一階, 第二階, 層級, 統制科目, 停用) VALUES (N'0901', N'應付測試', N'應付測試', N'應付測試', N'1', 1, 0)",
@@ -225,7 +229,7 @@ Public Class 採購應付帳款Tests
         Dim 數量 = {2.0, 3.0}, 成本 = {100.0, 50.0}
         For i = 0 To 1
             PA1 = 代號 & "-" & i : PA2 = "S" & 代號 : PA3 = 代號 : PA4 = 代號 & "-01" : PA5 = "T1" : PA6 = "MA0901" : PA7 = "TW1" : PA8 = ""
-            NU1 = 數量(i) : NU2 = 成本(i) : NU3 = NU1 * NU2 : BL1 = True : PA13 = ""
+            NU1 = 數量(i) : NU2 = 成本(i) * 倍 : NU3 = NU1 * NU2 : BL1 = True : PA13 = ""
             PA9 = gUserName : PA10 = Format(月, "yyyy/MM/01") : PA11 = PA10 : PA12 = Format(月, "yyyy/MM/10")
             SQL_採購控制表_新增()
             conn.Close()

@@ -257,7 +257,7 @@ Partial Public Class 採購應付帳款
         Next
         '-------------------------------------------------------------------
         實付金額_tb.Text = Format(Val(實付金額_tb.Text), "#,##0")
-        採購金額1_tb.Text = Format(Val(採購金額1_tb.Text), "#,##0")
+        採購金額1_tb.Text = Format(Val(Replace(採購金額1_tb.Text, ",", "")), "#,##0") 'formatted already by a detail click or Set_合記計算
         稅金_tb.Text = Format(Val(稅金_tb.Text), "#,##0")
         廣告費_tb.Text = Format(Val(廣告費_tb.Text), "#,##0")
         其他扣款_tb.Text = Format(Val(其他扣款_tb.Text), "#,##0")

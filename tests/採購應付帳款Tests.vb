@@ -55,8 +55,10 @@ Public Class 採購應付帳款Tests
                    表.採購明細_bt.PerformClick()
                    編輯(表.採購清單_dgv, "數量", 0, "2")
                    Assert.Equal({"3,450", "2,070", "1,380"}, {表.實付金額_tb.Text, 表.公司實付_tb.Text, 表.個人實付_tb.Text})
+                   點(表.採購清單_dgv, 0)
                    編輯(表.供應商1_dgv, "票期", 甲.Index, "2031/4/5")
                    Assert.Equal("2031/04/05", 甲.Cells("票期").Value)
+                   Assert.Equal(Format(CDbl(表.採購清單_dgv("金額", 0).Value), "#,##0"), 表.採購金額1_tb.Text) 'a supplier edit formats it again
                Finally
                    表.Close()
                End Try

@@ -22,15 +22,17 @@ Public Class 銷售分析表
     Private Sub 查詢_bt_Click(sender As Object, e As EventArgs) Handles 查詢_bt.Click
         PA19 = 業務號碼
         Set_清單(物料明細_dgv, AddressOf SQL_業務系統管理.SQL_銷售分析表_物料明細)
-        ' 售價 is 數量 × 單價, and 1.05 times that where 含稅, as the order screens compute it.
-        For i As Integer = 0 To 物料明細_dgv.Rows.Count - 1
-            If 物料明細_dgv.Item("含稅", i).Value = False Then
-                物料明細_dgv.Item("售價", i).Value = 物料明細_dgv.Item("數量", i).Value * 物料明細_dgv.Item("單價", i).Value
-            ElseIf 物料明細_dgv.Item("含稅", i).Value = True Then
-                物料明細_dgv.Item("售價", i).Value = 物料明細_dgv.Item("數量", i).Value * 物料明細_dgv.Item("單價", i).Value * 1.05
-            End If
-        Next
         Set_清單(它項明細_dgv, AddressOf SQL_業務系統管理.SQL_銷售分析表_它項明細)
+        ' 售價 is 數量 × 單價, and 1.05 times that where 含稅, as the order screens compute it.
+        For Each 明細 In {物料明細_dgv, 它項明細_dgv}
+            For i As Integer = 0 To 明細.Rows.Count - 1
+                If 明細.Item("含稅", i).Value = False Then
+                    明細.Item("售價", i).Value = 明細.Item("數量", i).Value * 明細.Item("單價", i).Value
+                ElseIf 明細.Item("含稅", i).Value = True Then
+                    明細.Item("售價", i).Value = 明細.Item("數量", i).Value * 明細.Item("單價", i).Value * 1.05
+                End If
+            Next
+        Next
         Set_清單(銷售備註_dgv, AddressOf SQL_業務系統管理.SQL_銷售分析表_銷售備註)
         Set_清單(稅金_dgv, AddressOf SQL_業務系統管理.SQL_銷售分析表_稅金)
         Set_清單(運費_dgv, AddressOf SQL_業務系統管理.SQL_銷售分析表_運費)

@@ -25,6 +25,7 @@ Public Class 銷售分析表Tests
                ' 售價 is 數量 × 單價: 2 × 200, and 2 × 600 × 1.05 where 含稅.
                Assert.Equal({1260.0, 400.0}, 表.物料明細_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CDbl(r.Cells("售價").Value)).ToArray())
                Assert.Equal({"981002"}, 單號們(表.它項明細_dgv))
+               Assert.Equal(2 * CDbl(表.它項明細_dgv.Item("單價", 0).Value), CDbl(表.它項明細_dgv.Item("售價", 0).Value))
                Assert.Equal({"981001"}, 單號們(表.銷售備註_dgv))
                Assert.Equal({"981001"}, 單號們(表.稅金_dgv))
                Assert.Equal(300.0, CDbl(表.運費_dgv.Rows(列(表.運費_dgv, "單號", "981001")).Cells("運費").Value))

@@ -471,9 +471,12 @@ Module SQL_跨介面共用
     Friend Sub SQL_銷售控制表_修改()                                                                        'SQL_銷售控制表_修改'SQL_SalesHeader_Update
         ConnOpen()
         SQL1 = "UPDATE 銷售控制表 SET 單號 = N'" & PA2 & "', 開單日期 = N'" & DTP & "', 客戶編號 = N'" & PA3 & "', 交貨日期 = '" & DTP1 & "', 含稅 = '" & BL1 & "', 送貨地點 = N'" & PA5 & "', 
-                       運費 = N'" & NU1 & "', 管銷費用 = N'" & NU2 & "' , 稅金 = N'" & NU3 & "', 刷卡費用 = N'" & NU4 & "'
+                       運費 = N'" & NU1 & "', 管銷費用 = N'" & NU2 & "' , 稅金 = N'" & NU3 & "', 刷卡費用 = N'" & NU4 & "', 銷貨總額 = @nu5
                 WHERE 流水號 LIKE '" & PA1 & "%'"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@nu5", NU5)
         CmdSet_For_dr()
+        cmd.Parameters.Clear()
     End Sub
 #End Region
 

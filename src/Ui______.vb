@@ -141,6 +141,7 @@ Partial Public Class 銷售單申請
         NU2 = 管銷費用_tb.Text
         NU3 = 稅金_tb.Text
         NU4 = 刷卡傭金_tb.Text
+        NU5 = 銷售合計_tb.Text
         Call SQL_銷售控制表_修改()
 
         ' Each row is written with its own update call, matched through its 資料流水號 cell, and the
@@ -320,6 +321,7 @@ Partial Public Class 銷售單申請
         NU2 = 管銷費用_tb.Text
         NU3 = 稅金_tb.Text
         NU4 = 刷卡傭金_tb.Text
+        NU5 = 銷售合計_tb.Text
         Call SQL_銷售控制表_修改()
 
         For i = 0 To 銷售明細_dgv.Rows.Count - 1

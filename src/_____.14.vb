@@ -44,6 +44,7 @@ Partial Public Class 銷售單申請
             NU2 = 管銷費用_tb.Text
             NU3 = 稅金_tb.Text
             NU4 = 刷卡傭金_tb.Text
+            NU5 = 銷售合計_tb.Text
 
             SQL_銷售控制表_修改()
 

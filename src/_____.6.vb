@@ -40,6 +40,7 @@ Partial Public Class 銷售單審核
         NU2 = CDbl(管銷費用_tb.Text)
         NU3 = CDbl(稅金_tb.Text)
         NU4 = CDbl(刷卡傭金_tb.Text)
+        NU5 = CDbl(銷售合計_tb.Text)
         SQL_銷售控制表_修改()
         ' 資料數 is set before each 進度條 call so the bar follows this grid's row count.
         For i = 0 To 銷售明細_dgv.Rows.Count - 1 Step 1
@@ -222,6 +223,7 @@ Partial Public Class 銷售單審核
         NU2 = CDbl(管銷費用_tb.Text)
         NU3 = CDbl(稅金_tb.Text)
         NU4 = CDbl(刷卡傭金_tb.Text)
+        NU5 = CDbl(銷售合計_tb.Text)
         SQL_銷售控制表_修改()
         For i = 0 To 銷售明細_dgv.Rows.Count - 1 Step 1
             資料數 = 銷售明細_dgv.Rows.Count
@@ -299,6 +301,7 @@ Partial Public Class 銷售單審核
         NU2 = CDbl(管銷費用_tb.Text)
         NU3 = CDbl(稅金_tb.Text)
         NU4 = CDbl(刷卡傭金_tb.Text)
+        NU5 = CDbl(銷售合計_tb.Text)
         SQL_銷售控制表_修改()
         For i = 0 To 銷售明細_dgv.Rows.Count - 1 Step 1
             資料數 = 銷售明細_dgv.Rows.Count

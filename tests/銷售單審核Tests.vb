@@ -77,6 +77,9 @@ Public Class 銷售單審核Tests
                表.選定內容加入庫存調整申請單_bt.PerformClick()
                Assert.Equal(2, 表.銷售明細_dgv.Rows.Count)
                Assert.Equal({"SW1", "SW1"}, 查("SELECT 倉儲狀態 FROM 銷售明細表 WHERE 單號 = '" & 號 & "'").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+               表.Reset_bt.PerformClick()
+               表.存檔_bt.PerformClick()
+               Assert.Equal({"1,215", "1215"}, {表.銷售合計_tb.Text, CInt(查("SELECT 銷貨總額 FROM 銷售控制表 WHERE 單號 = '" & 號 & "'").Rows(0)(0)).ToString})
                表.Close()
            End Sub)
     End Sub

@@ -265,8 +265,8 @@ Public Class 銷售單申請Tests
                表.含稅_ch.Checked = True
                Assert.Equal("500", 表.司機運費_tb.Text)
                表.存檔_bt.PerformClick()
-               Dim 頭 = Function() 查("SELECT 交貨日期, 送貨地點, 運費, 含稅, 稅金, 客戶編號 FROM 銷售控制表 WHERE 單號 = '" & 號 & "'").Rows(0)
-               Assert.Equal({"2031/05/06", "銷台北", "500", "True", "30", 表.客戶編號_tb.Text}, 頭().ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CInt(v).ToString, v.ToString)).ToArray())
+               Dim 頭 = Function() 查("SELECT 交貨日期, 送貨地點, 運費, 含稅, 稅金, 銷貨總額, 客戶編號 FROM 銷售控制表 WHERE 單號 = '" & 號 & "'").Rows(0)
+               Assert.Equal({"2031/05/06", "銷台北", "500", "True", "30", "630", 表.客戶編號_tb.Text}, 頭().ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CInt(v).ToString, v.ToString)).ToArray())
                表.司機運費_tb.Text = "800"
                引發(表.司機運費_tb, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
                Assert.Equal(800, CInt(頭()("運費")))

@@ -96,7 +96,8 @@ CREATE TABLE 客戶資料表 (流水號 nvarchar(20) NULL, 舊編 nvarchar(20) N
 
 -- 轉業績日期 is written from the .Text of a DateTimePicker (SQL_業績完單_修正), so it is wider than other dates.
 -- 運費已付 is the paid flag (shown AS 付清), 已付運費 the amount paid, 合載 the note, 運費付款 the pay date
--- (SQL_業績運費_修正). 銷貨總額 and 稅金另扣 are read by the bonus queries, and no present code writes them.
+-- (SQL_業績運費_修正). 銷貨總額 and 稅金另扣 are read by the bonus queries; 銷貨總額 is the order's 銷售合計, written by
+-- the saves of 銷售單申請 and 銷售單審核 (SQL_銷售控制表_修改), and no present code writes 稅金另扣.
 CREATE TABLE 銷售控制表 (流水號 nvarchar(20) NULL, 單號 nvarchar(20) NULL, 開單日期 nvarchar(20) NULL,
     客戶編號 nvarchar(20) NULL, 交貨日期 nvarchar(20) NULL, 含稅 bit NULL, 單位主管 nvarchar(50) NULL,
     審核日期 nvarchar(20) NULL, 業務人員 nvarchar(50) NULL, 送貨地點 nvarchar(50) NULL, 運費 money NULL,

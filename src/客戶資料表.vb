@@ -37,4 +37,24 @@ Public Class 客戶資料表
         PA15 = 客戶_dgv.CurrentRow.Cells("編號").Value.ToString
         Me.Close()
     End Sub
+
+    Private Sub 客戶_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 客戶_dgv.CellClick
+        If e.RowIndex = -1 Then Exit Sub
+        流水號_tb.Text = 客戶_dgv.Rows(e.RowIndex).Cells("流水號").Value.ToString
+    End Sub
+
+    Private Sub 刪除_bt_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
+        If 流水號_tb.Text = "" Then
+            MsgBox("沒有選擇客戶。")
+            Exit Sub
+        End If
+        Select Case MsgBox("確定要刪除該筆資料?", MsgBoxStyle.OkCancel)
+            Case MsgBoxResult.Ok
+                SQL_跨介面共用.SQL_客戶資料表_刪除()
+                conn.Close()
+                MsgBox("刪除完成")
+                流水號_tb.Text = ""
+        End Select
+        Set_清單()
+    End Sub
 End Class

@@ -182,6 +182,39 @@ Public Class 銷售單申請Tests
     End Sub
 
     <Fact>
+    Public Sub 客戶資料表_刪除_deletes_the_clicked_customer_after_OK_only()
+        執行(Sub()
+               業務登入()
+               Dim 表 = CType(開啟("銷售單申請"), 銷售單申請)
+               Dim 號 = 建單(表, False)
+               Dim 數 = Function() 查("SELECT 舊編 FROM 客戶資料表 WHERE 名稱 = N'客" & 號 & "'").Rows.Count
+               Dim 取消後 = -1
+               Dim 計時 As New Timer With {.Interval = 10}
+               AddHandler 計時.Tick, Sub()
+                                       Dim 挑 = Application.OpenForms.OfType(Of 客戶資料表).FirstOrDefault()
+                                       If 挑 Is Nothing OrElse Not 挑.Visible Then Exit Sub
+                                       計時.Stop()
+                                       挑.刪除_bt.PerformClick()
+                                       挑.查詢_tb.Text = "客" & 號
+                                       挑.查詢_bt.PerformClick()
+                                       點(挑.客戶_dgv, "客戶", 0)
+                                       For Each 答 In {"Cancel", "OK"} 'the harness answers the modal picker too (its 查詢_tb) before the message box
+                                           回答.Enqueue(挑.查詢_tb.Text) : 回答.Enqueue(答)
+                                           挑.刪除_bt.PerformClick()
+                                           If 取消後 = -1 Then 取消後 = 數()
+                                       Next
+                                       挑.Close()
+                                   End Sub
+               計時.Start()
+               表.客戶資料查詢_bt.PerformClick()
+               Assert.Contains("沒有選擇客戶。", 訊息)
+               Assert.Equal(2, 訊息.Where(Function(t) t = "確定要刪除該筆資料?").Count())
+               Assert.Equal({1, 0}, {取消後, 數()})
+               表.Close()
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub 明細_added_from_the_material_list_edited_in_the_grid_and_deleted()
         執行(Sub()
                業務登入()

@@ -58,7 +58,7 @@ Public Class LoginForm1Tests
                Finally
                    下SQL("UPDATE 版本號管理 SET 系統認證版本號 = N'" & 版本 & "'")
                    下SQL("UPDATE FTP資料庫管理 SET FTP地址 = N'ftp://127.0.0.1:2121/' WHERE 地區 = N'設計'")
-                   伺服器.Kill()
+                   伺服器.Kill() : 放入.Stop()
                End Try
            End Sub)
     End Sub

@@ -172,7 +172,8 @@ Partial Public Class 倉儲出庫
         ' because of the 1.05 tax factor.
         For i = 0 To 銷售明細_dgv.Rows.Count - 1
             ' If 含稅 is neither True nor False, 售價 keeps the value that was loaded.
-            If 銷售明細_dgv.Item("含稅", i).Value = False Then
+            If IsDBNull(銷售明細_dgv.Item("含稅", i).Value) Then
+            ElseIf 銷售明細_dgv.Item("含稅", i).Value = False Then
                 銷售明細_dgv.Item("售價", i).Value = 銷售明細_dgv.Item("數量", i).Value * 銷售明細_dgv.Item("單價", i).Value
             ElseIf 銷售明細_dgv.Item("含稅", i).Value = True Then
                 銷售明細_dgv.Item("售價", i).Value = 銷售明細_dgv.Item("數量", i).Value * 銷售明細_dgv.Item("單價", i).Value * 1.05

@@ -329,8 +329,8 @@ Module SQL_跨介面共用
 #Region "客戶資料表_修改"
     Friend Sub SQL_客戶資料表_修改()                                                                            'SQL_客戶資料表_修改
         ConnOpen()
-        SQL1 = "UPDATE 客戶資料表 SET 名稱 = N'" & PA14 & "', 電話1 = N'" & PA13 & "', 電話2 = N'" & PA12 & "', 地址 = N'" & PA11 & "', 公司名稱 = N'" & PA10 & "', 統編 = N'" & PA9 & "' 
-                WHERE (流水號 = N'" & PA8 & "')"
+        SQL1 = "UPDATE 客戶資料表 SET 名稱 = N'" & Replace(PA14, "'", "''") & "', 電話1 = N'" & Replace(PA13, "'", "''") & "', 電話2 = N'" & Replace(PA12, "'", "''") & "', 地址 = N'" & Replace(PA11, "'", "''") & "', 公司名稱 = N'" & Replace(PA10, "'", "''") & "', 統編 = N'" & Replace(PA9, "'", "''") & "' 
+                WHERE (流水號 = N'" & Replace(PA8, "'", "''") & "')"
         CmdSet_For_dr()
     End Sub
 #End Region
@@ -338,7 +338,7 @@ Module SQL_跨介面共用
 #Region "客戶資料表_刪除"
     Friend Sub SQL_客戶資料表_刪除()                                                                            'SQL_客戶資料表_刪除
         ConnOpen()
-        SQL1 = "DELETE 客戶資料表 WHERE (流水號 = N'" & 客戶資料表.流水號_tb.Text & "')"
+        SQL1 = "DELETE 客戶資料表 WHERE (流水號 = N'" & Replace(客戶資料表.流水號_tb.Text, "'", "''") & "')"
         CmdSet_For_dr()
     End Sub
 #End Region
@@ -461,7 +461,7 @@ Module SQL_跨介面共用
 
         SQL1 = "SELECT 舊編, 名稱, 電話1, 電話2, 地址, 公司名稱, 統編 " &
                "FROM 客戶資料表 " &
-               "WHERE 名稱 LIKE '%" & PA16 & "%'"
+               "WHERE 名稱 LIKE '%" & Replace(PA16, "'", "''") & "%'"
         CmdSet_For_DGV()
 
     End Sub
@@ -771,7 +771,7 @@ Module SQL_跨介面共用
                 FROM        採購控制表 INNER JOIN 供應商資料表 ON 採購控制表.供商編號 = 供應商資料表.編號 INNER JOIN 物料資料庫 ON 採購控制表.料號 = 物料資料庫.料號 INNER JOIN 倉儲狀態 ON 
                             採購控制表.物料狀態 = 倉儲狀態.編碼 INNER JOIN 物料訂製狀態 ON 採購控制表.訂製狀態 = 物料訂製狀態.編碼 INNER JOIN 倉儲分區控制表 ON 採購控制表.倉儲狀態 = 
                             倉儲分區控制表.倉名編號
-                WHERE      (採購控制表.已入庫 IS NULL) OR (採購控制表.已入庫 = 0) AND (採購控制表.供商編號 LIKE N'%" & PA & "%' OR 供應商資料表.簡稱 LIKE N'%" & PA & "%') AND 
+                WHERE      ((採購控制表.已入庫 IS NULL) OR (採購控制表.已入庫 = 0)) AND (採購控制表.供商編號 LIKE N'%" & PA & "%' OR 供應商資料表.簡稱 LIKE N'%" & PA & "%') AND 
                            (採購控制表.銷售單號 LIKE N'" & PA20 & "%')
                 ORDER BY    採購控制表.供商編號, 採購控制表.料號"
 
@@ -791,7 +791,7 @@ Module SQL_跨介面共用
                 FROM        採購控制表 INNER JOIN 供應商資料表 ON 採購控制表.供商編號 = 供應商資料表.編號 INNER JOIN 物料資料庫 ON 採購控制表.料號 = 物料資料庫.料號 INNER JOIN 倉儲狀態 ON 
                             採購控制表.物料狀態 = 倉儲狀態.編碼 INNER JOIN 物料訂製狀態 ON 採購控制表.訂製狀態 = 物料訂製狀態.編碼 INNER JOIN 倉儲分區控制表 ON 採購控制表.倉儲狀態 = 
                             倉儲分區控制表.倉名編號
-                WHERE      (採購控制表.已審核 IS NULL) OR (採購控制表.已審核 = 0) AND (採購控制表.供商編號 LIKE N'" & PA & "%' OR 供應商資料表.簡稱 LIKE N'%" & PA & "%') AND 
+                WHERE      ((採購控制表.已審核 IS NULL) OR (採購控制表.已審核 = 0)) AND (採購控制表.供商編號 LIKE N'" & PA & "%' OR 供應商資料表.簡稱 LIKE N'%" & PA & "%') AND 
                            (採購控制表.銷售單號 LIKE N'" & PA20 & "%')
                 ORDER BY    採購控制表.供商編號, 採購控制表.料號"
 
@@ -855,7 +855,7 @@ Module SQL_跨介面共用
         ConnOpen()
 
         SQL1 = "INSERT INTO 採購訂製圖庫 (資料流水號, 單號, 版次, 圖片) SELECT N'" & PA1 & "',N'" & PA2 & "',
-                N'" & PA3 & "',BULKCOLUMN FROM OPENROWSET ( BULK '" & FTP物理位置 & AA(1) & "\" & PA4 & "', SINGLE_BLOB) AS EMPLOYEEPICTURE"
+                N'" & PA3 & "',BULKCOLUMN FROM OPENROWSET ( BULK '" & FTP物理位置 & AA(1) & "\" & Replace(IO.Path.GetFileName(PA4), "'", "''") & "', SINGLE_BLOB) AS EMPLOYEEPICTURE"
 
         CmdSet_For_dr()
 

@@ -189,10 +189,10 @@ Partial Public Class 倉儲出庫
                             MyModule1.進度條()
                             If 銷售明細_dgv.Rows(i).Cells("準備出貨").Value = True Then
                                 If Val(銷售明細_dgv.Rows(i).Cells("數量").Value) > Val(銷售明細_dgv.Rows(i).Cells("庫存").Value) Then
-                                    Dim CT As Integer = 0
+                                    Dim CT As Double = 0
                                     ' The surplus is the shortfall only. Ordering 10 with 4 in
-                                    ' stock books 6. CT is an Integer, so a fractional difference
-                                    ' is rounded.
+                                    ' stock books 6. CT is a Double, so a fractional difference
+                                    ' is kept as it is.
                                     CT = Val(銷售明細_dgv.Rows(i).Cells("數量").Value) - Val(銷售明細_dgv.Rows(i).Cells("庫存").Value)
                                     SQL_倉儲明細表_最後一筆資料()
                                     If dr.Read Then

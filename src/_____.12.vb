@@ -474,7 +474,7 @@ Partial Public Class 銷售單申請
         ' reloading from the database.
         If Val(Me.銷售備註_dgv.Rows(e.RowIndex).Cells("收入").Value) <> 0 And Val(Me.銷售備註_dgv.Rows(e.RowIndex).Cells("支出").Value) <> 0 Then
             MsgBox("支出與收入不能同時有金額")
-            Set_清單5()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Set_清單5))
 
         Else
             Set_合記計算()

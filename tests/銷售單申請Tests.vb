@@ -259,6 +259,7 @@ Public Class 銷售單申請Tests
                表.銷售備註_bt.PerformClick()
                改(表.銷售備註_dgv, 0, "收入", 500, "支出", 100)
                Assert.Equal("支出與收入不能同時有金額", 訊息.Last())
+               Application.DoEvents() 'the discarded row is reloaded once the screen's message loop runs
                改(表.銷售備註_dgv, 0, "備註", "安裝", "收入", 500)
                Assert.Equal({"500", "500"}, {表.收入小計_tb.Text, 表.額外收支_tb.Text})
                表.新增一筆收款事項_bt.PerformClick()

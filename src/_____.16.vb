@@ -269,7 +269,7 @@ Partial Public Class 採購應付帳款
         Dim pen As New Pen(Color.Blue, 2)
         ' The last row has no next row to compare with, so it returns early to keep RowIndex + 1
         ' in range.
-        If e.RowIndex = 採購清單_dgv.Rows.Count - 1 Then Return
+        If e.RowIndex = 採購清單_dgv.Rows.Count - 1 Then pen.Dispose() : Return
         ' A blue divider is drawn wherever the supplier changes, so the grouping only reads
         ' correctly when rows are sorted by supplier.
         If 採購清單_dgv("供應商", e.RowIndex).Value.ToString <> 採購清單_dgv("供應商", e.RowIndex + 1).Value.ToString Then
@@ -283,6 +283,7 @@ Partial Public Class 採購應付帳款
             e.Graphics.DrawLine(pen, x1, y1, x2, y2)
         Else
         End If
+        pen.Dispose()
     End Sub
 
     Private Sub 採購清單_dgv_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles 採購清單_dgv.CellEndEdit
@@ -309,7 +310,7 @@ Partial Public Class 採購應付帳款
         Dim 日期 As String() = New String(1) {}
         日期(0) = 採購清單_dgv.Item("採購日期", e.RowIndex).Value.ToString
         If 日期(0) = "" Then
-        Else
+        ElseIf IsDate(日期(0)) Then
             日期1_dtp.Text = 日期(0)
             採購清單_dgv.Rows(e.RowIndex).Cells("採購日期").Value = Format(日期1_dtp.Value, "yyyy/MM/dd")
         End If
@@ -317,7 +318,7 @@ Partial Public Class 採購應付帳款
         日期(1) = 採購清單_dgv.Item("預計進廠日", e.RowIndex).Value.ToString
         If 日期(1) = "" Then
             Exit Sub
-        Else
+        ElseIf IsDate(日期(1)) Then
             日期2_dtp.Text = 日期(1)
             採購清單_dgv.Rows(e.RowIndex).Cells("預計進廠日").Value = Format(日期2_dtp.Value, "yyyy/MM/dd")
         End If

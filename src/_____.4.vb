@@ -567,7 +567,7 @@ Partial Public Class 銷售單審核
 
             MsgBox("支出與收入不能同時有金額")
 
-            Set_清單5()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Set_清單5))
 
         Else
 

@@ -72,6 +72,7 @@ Partial Public Class 銷售單審核
         Else
             Me.調庫單號_tb.Text = ""
         End If
+        conn.Close()
     End Sub
 #End Region
 #Region "開新資料_區域庫存"
@@ -156,7 +157,7 @@ Partial Public Class 銷售單審核
         Dim myPen As New Pen(Color.Blue, 2)
         ' The last row has no next row to compare with. Leaving here keeps e.RowIndex + 1 inside
         ' the grid.
-        If e.RowIndex = Me.物料清單_dgv.Rows.Count - 1 Then Exit Sub
+        If e.RowIndex = Me.物料清單_dgv.Rows.Count - 1 Then myPen.Dispose() : Exit Sub
         ' A blue line under a row marks the point where the supplier changes in the next row.
         If Me.物料清單_dgv.Item("供應商", e.RowIndex).Value.ToString <> Me.物料清單_dgv.Item("供應商", e.RowIndex + 1).Value.ToString Then
             Dim rowHeaderWidth As Integer = IIf(物料清單_dgv.RowHeadersVisible, 物料清單_dgv.RowHeadersWidth, 0)
@@ -179,6 +180,7 @@ Partial Public Class 銷售單審核
                 End If
             Next
         End If
+        myPen.Dispose()
     End Sub
 #End Region
 #End Region
@@ -378,6 +380,7 @@ Partial Public Class 銷售單審核
             Me.電話1_tb.Text = ""
             Me.電話2_tb.Text = ""
         End If
+        conn.Close()
     End Sub
     Private Sub 客戶資料查詢_bt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 客戶資料查詢_bt.Click
         ' A customer can only be assigned after an order is selected or created.

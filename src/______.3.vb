@@ -400,7 +400,7 @@ Public Class 單據狀態查詢
         Next
 
         ' Width 2 keeps the group line visible over the grid lines.
-        Dim p As New Pen(Color.Blue, 2)
+        Using p As New Pen(Color.Blue, 2)
 
         ' The check below reads the next row, so the last row has no successor and exits before
         ' indexing past the end.
@@ -418,6 +418,7 @@ Public Class 單據狀態查詢
             e.Graphics.DrawLine(p, borderWidth, bottom, right, bottom)
         Else
         End If
+        End Using
     End Sub
 
     ''' <summary>

@@ -38,6 +38,7 @@ Public Class 採購訂製大圖
         訂製圖_pb.Image = Nothing
 
         '把進來的img第幾個 轉成imgbyte
+        Try
         Do While SQL_Module.dr.Read
             ' Each row replaces the image, so the last row read is the one shown.
             Dim imgbyte As Byte() = New Byte(-1) {}
@@ -45,11 +46,14 @@ Public Class 採購訂製大圖
             '把byte轉成圖片，才能用
             imgbyte = SQL_Module.dr("圖片")
             Dim ms As New MemoryStream(imgbyte)
+            If 訂製圖_pb.Image IsNot Nothing Then 訂製圖_pb.Image.Dispose()
             訂製圖_pb.Image = Image.FromStream(ms)
 
         Loop
-
-        SQL_Module.conn.Close()
+        Finally
+            SQL_Module.dr.Close()
+            SQL_Module.conn.Close()
+        End Try
         訂製圖_pb.SizeMode = PictureBoxSizeMode.Zoom
 
 
@@ -90,6 +94,7 @@ Public Class 採購訂製大圖
         ' This draws on the control, not into Image, so the next repaint drops it. Each click
         ' scales the stored image again, so it never grows past 1%: 1000x800 draws as 1010x808.
         objGraphics.DrawImage(objImage, New Rectangle(0, 0, CInt(objImage.Width * 1.01), CInt(objImage.Height * 1.01)))
+        objGraphics.Dispose()
 
 
     End Sub

@@ -115,7 +115,9 @@ Public Class 盤盈盤損控制表
         If e.RowIndex = -1 Then
             Exit Sub
         End If
+        Dim 舊圖 As System.Drawing.Image = 物料圖1_pb.Image
         物料圖1_pb.Image = Nothing
+        If 舊圖 IsNot Nothing Then 舊圖.Dispose()
 
         PA1 = 調庫明細_dgv.Rows(e.RowIndex).Cells("料號").Value   '物料料號
         Call SQL_物料檔案_是否有圖()
@@ -133,7 +135,9 @@ Public Class 盤盈盤損控制表
                     ' Image.FromStream needs its stream open while the image is used, so Ms is
                     ' left open here.
                     Dim Ms As New System.IO.MemoryStream(Data)
+                    Dim 前圖 As System.Drawing.Image = 物料圖1_pb.Image
                     物料圖1_pb.Image = System.Drawing.Image.FromStream(Ms)
+                    If 前圖 IsNot Nothing Then 前圖.Dispose()
                 Loop
                 conn.Close()
                 物料圖1_pb.SizeMode = PictureBoxSizeMode.Zoom

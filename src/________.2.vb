@@ -417,6 +417,7 @@ Partial Public Class 一般性申請採購單
         ' The last row has no following row to compare with. Exiting here keeps e.RowIndex + 1 in
         ' range.
         If e.RowIndex = 採購清單_dgv.Rows.Count - 1 Then
+            p.Dispose()
             Exit Sub
         End If
 
@@ -435,6 +436,7 @@ Partial Public Class 一般性申請採購單
         Else
 
         End If
+        p.Dispose()
     End Sub
 
     Private Sub 採購清單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 採購清單_dgv.CellClick
@@ -454,7 +456,7 @@ Partial Public Class 一般性申請採購單
             ' images.
             PA15 = 採購清單_dgv.Item(0, e.RowIndex).Value.ToString
             Set_清單5()
-            物料圖1_pb.Image = Nothing '清空
+            釋放圖片(物料圖1_pb) '清空
             PA1 = 採購清單_dgv.Rows(e.RowIndex).Cells("料號").Value
             SQL_物料檔案_是否有圖() '取得是否有圖片資訊
 
@@ -468,6 +470,7 @@ Partial Public Class 一般性申請採購單
                         ArrayBytes = dr("圖片")
                         Dim stream As New System.IO.MemoryStream(ArrayBytes)
                         '一筆一筆抓並顯示圖片在物料圖1_pb
+                        釋放圖片(物料圖1_pb)
                         物料圖1_pb.Image = Image.FromStream(stream)
                     Loop
                     conn.Close()
@@ -484,7 +487,7 @@ Partial Public Class 一般性申請採購單
         If e.RowIndex = -1 Then
         Else
             版次_tb.Text = 訂製圖檔_dgv.Rows.Item(e.RowIndex).Cells("版次").Value
-            物料圖2_pb.Image = Nothing '清空
+            釋放圖片(物料圖2_pb) '清空
             ' A drawing is picked by the item number from the purchase list together with the
             ' clicked revision.
             PA15 = 項次_tb.Text
@@ -496,6 +499,7 @@ Partial Public Class 一般性申請採購單
                 ArrayBytes = dr("圖片")
                 Dim stream As New System.IO.MemoryStream(ArrayBytes)
                 '一筆一筆抓並顯示圖片在物料圖2_pb
+                釋放圖片(物料圖2_pb)
                 物料圖2_pb.Image = Image.FromStream(stream)
             Loop
             conn.Close()
@@ -514,7 +518,7 @@ Partial Public Class 一般性申請採購單
             庫存量_tb.Text = Val(物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString)
             可申請_tb.Text = Val(物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString) - Val(物料清單_dgv.Item("未出庫", e.RowIndex).Value.ToString)
 
-            物料圖_pb.Image = Nothing '清空
+            釋放圖片(物料圖_pb) '清空
             PA1 = 料號_tb.Text
             SQL_物料檔案_是否有圖() '取得是否有圖片資訊
 
@@ -527,6 +531,7 @@ Partial Public Class 一般性申請採購單
                         ArrayBytes = dr("圖片")
                         Dim stream As New System.IO.MemoryStream(ArrayBytes)
                         '一筆一筆抓並顯示圖片在物料圖_pb
+                        釋放圖片(物料圖_pb)
                         物料圖_pb.Image = Image.FromStream(stream)
                     Loop
                     conn.Close()
@@ -579,6 +584,12 @@ Partial Public Class 一般性申請採購單
 
             End If
         End If
+    End Sub
+
+    Private Sub 釋放圖片(pb As PictureBox)
+        Dim old As Image = pb.Image
+        pb.Image = Nothing
+        If old IsNot Nothing Then old.Dispose()
     End Sub
 
 End Class

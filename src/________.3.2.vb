@@ -317,7 +317,7 @@ Partial Public Class 一般申請_採購單
             End If
         Next
 
-        Dim myPen As Pen = New Pen(Drawing.Color.Blue, 2)
+        Using myPen As Pen = New Pen(Drawing.Color.Blue, 2)
 
         ' The last row has no next row to compare with, so no separator is drawn under it.
         If e.RowIndex = 採購清單_dgv.Rows.Count - 1 Then
@@ -337,6 +337,7 @@ Partial Public Class 一般申請_採購單
             Else
             End If
         End If
+        End Using
     End Sub
 
     Private Sub 採購清單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 採購清單_dgv.CellClick
@@ -515,7 +516,7 @@ Partial Public Class 一般申請_採購單
 
     Private Sub 物料清單_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 物料清單_dgv.RowPostPaint
 
-        Dim myPen As Pen = New Pen(Drawing.Color.Blue, 2)
+        Using myPen As Pen = New Pen(Drawing.Color.Blue, 2)
 
         If e.RowIndex = 物料清單_dgv.Rows.Count - 1 Then
             Return
@@ -530,6 +531,7 @@ Partial Public Class 一般申請_採購單
             Else
             End If
         End If
+        End Using
     End Sub
 
 

@@ -14,6 +14,7 @@ Partial Public Class 一般性申請採購單
     Private Sub 物料清單_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 物料清單_dgv.RowPostPaint
         Dim aPen As New Pen(Color.Blue, 2)
         If e.RowIndex = 物料清單_dgv.Rows.Count - 1 Then
+            aPen.Dispose()
             Exit Sub
         Else
             If 物料清單_dgv.Item("供應商", e.RowIndex).Value.ToString <> 物料清單_dgv.Item("供應商", e.RowIndex + 1).Value.ToString Then
@@ -40,6 +41,7 @@ Partial Public Class 一般性申請採購單
                 Next i
             End If
         End If
+        aPen.Dispose()
     End Sub
 
     Private Sub 檔案名稱_tb_DragEnter(sender As Object, e As DragEventArgs) Handles 檔案名稱_tb.DragEnter
@@ -413,9 +415,9 @@ Partial Public Class 一般性申請採購單
         Else
             PA = 項次_tb.Text
             SQL_採購控制表_刪除()
+            MsgBox("已刪除選中的資料")
         End If
         Set_清單1()
-        MsgBox("已刪除選中的資料")
     End Sub
 
     Private Sub 讀取資料夾路徑_bt_Click(sender As Object, e As EventArgs) Handles 讀取資料夾路徑_bt.Click

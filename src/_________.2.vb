@@ -69,6 +69,7 @@ Partial Public Class 財務_收支單一覽表
 
         '判断当前行是否等于 DataGridView 数据源的行数
         If e.RowIndex = 單據彙總_dgv.Rows.Count - 1 Then
+            blueBrush.Dispose() : redBrush.Dispose() : greenBrush.Dispose()
             Return
         End If
 
@@ -86,6 +87,7 @@ Partial Public Class 財務_收支單一覽表
             e.Graphics.DrawLine(blueBrush, x, y, Width, y)
         Else
         End If
+        blueBrush.Dispose() : redBrush.Dispose() : greenBrush.Dispose()
     End Sub
 
     Private Sub 財務彙總_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 財務彙總_dgv.RowPostPaint
@@ -95,6 +97,7 @@ Partial Public Class 財務_收支單一覽表
 
         '判断当前行是否等于 DataGridView 数据源的行数
         If e.RowIndex = 財務彙總_dgv.Rows.Count - 1 Then
+            blueBrush.Dispose() : redBrush.Dispose() : greenBrush.Dispose()
             Return
         End If
 
@@ -137,6 +140,7 @@ Partial Public Class 財務_收支單一覽表
                 End If
             End If
         End If
+        blueBrush.Dispose() : redBrush.Dispose() : greenBrush.Dispose()
     End Sub
 
 
@@ -391,6 +395,7 @@ Partial Public Class 財務_收支單一覽表
             ' The stream is left open because an image made by Image.FromStream needs its stream
             ' for as long as the image is in use.
             Dim mstream As New System.IO.MemoryStream(b)
+            If 簽名圖_pb.Image IsNot Nothing Then 簽名圖_pb.Image.Dispose()
             簽名圖_pb.Image = Image.FromStream(mstream)
         End While
         ' The connection is closed only after the read loop, because the reader needs it open

@@ -31,6 +31,7 @@ Partial Public Class 財務_收支單一覽表
             xlSheet.Cells(2, 9) = "票期"
 
 
+            N1 = 2
             For A = 0 To 明細_dgv.Rows.Count - 1
                 xlSheet.Cells(A + 3, 1) = 申請日期_dtp.Value
                 xlSheet.Cells(A + 3, 2) = 明細_dgv.Rows(A).Cells("會計科目").Value
@@ -52,8 +53,8 @@ Partial Public Class 財務_收支單一覽表
                 With xlApp.Selection
                     .Font.Bold = True
                 End With
-                ' N1 ends as the last data row. If the grid has no rows, N1 keeps its earlier
-                ' value, which is 0 or the value from a previous export.
+                ' N1 ends as the last data row. If the grid has no rows, N1 stays at 2, the
+                ' header row.
                 N1 = A + 3
                 N2 = A + 3
             Next
@@ -85,6 +86,7 @@ Partial Public Class 財務_收支單一覽表
             xlSheet.Cells(2, 9) = "現金餘額"
 
 
+            N1 = 2
             For A = 0 To 財務彙總_dgv.Rows.Count - 1
                 ' Left(..., 7) keeps "yyyy/MM", so every row shows the end month, for example
                 ' "2024/03".

@@ -63,6 +63,8 @@ Partial Public Class 銷售單申請
             ESTR = EDR
         ElseIf EDR > 9 And EDR < 100 Then
             ESTR = EDR
+        Else
+            ESTR = EDR
         End If
         PA2 = ESTR
 

@@ -359,6 +359,8 @@ Partial Public Class 銷售單審核
             ESTR = "" & EDR
         ElseIf EDR > 9 And EDR < 100 Then
             ESTR = "" & EDR
+        Else
+            ESTR = "" & EDR
         End If
 
         全域變數.PA2 = ESTR

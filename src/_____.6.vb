@@ -177,6 +177,9 @@ Partial Public Class 銷售單審核
                     ESTR1 = 業務_cb.Text & "0" & EDR1
                 ElseIf EDR1 > 999 And EDR1 < 10000 Then
                     ESTR1 = 業務_cb.Text & EDR1
+                Else
+                    MsgBox("此業務的客戶編號已達上限，無法新增客戶資料。")
+                    Exit Sub
                 End If
 
                 PA17 = ESTR1

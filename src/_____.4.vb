@@ -311,7 +311,7 @@ Partial Public Class 銷售單審核
             稅金_tb.Text = 刷卡稅金_tb.Text
             售價小計_tb.Text = Val(銷售合計_tb.Text) - Val(稅金_tb.Text)
 
-        ElseIf Val(稅金_tb.Text) <> 0 And Val(刷卡稅金_tb.Text) <> 0 And Val(稅金_tb.Text) > Val(刷卡稅金_tb.Text) Then
+        ElseIf Val(稅金_tb.Text) <> 0 And (Val(刷卡稅金_tb.Text) = 0 Or Val(稅金_tb.Text) > Val(刷卡稅金_tb.Text)) Then
 
             通知_lb.Text = "應所拆售價稅金大於刷卡稅金，計算正常，利潤中扣除刷卡傭金"
 

@@ -263,10 +263,10 @@ Partial Public Class 一般申請_採購單
         Else
             PA = 項次_tb.Text
             SQL_採購控制表_刪除()
+            MsgBox("已刪除選中的資料")
         End If
 
         Call Set_清單1()
-        MsgBox("已刪除選中的資料")
     End Sub
 
     Private Sub 讀取資料夾路徑_bt_Click(sender As Object, e As EventArgs) Handles 讀取資料夾路徑_bt.Click

@@ -212,7 +212,7 @@ Partial Public Class 倉儲出庫
         ' offending edit.
         If Val(銷售備註_dgv.Rows(e.RowIndex).Cells("收入").Value) <> 0 And Val(銷售備註_dgv.Rows(e.RowIndex).Cells("支出").Value) <> 0 Then
             MsgBox("支出與收入不能同時有金額")
-            Set_清單5()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Set_清單5))
             Exit Sub
         End If
         Set_合記計算()

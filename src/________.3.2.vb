@@ -284,12 +284,12 @@ Partial Public Class 一般申請_採購單
 
         '所選採購日期
         Dim S(1) As String
-        ' Setting the picker's Text parses the cell, so the cell must hold a date the picker
-        ' accepts. The value is then written back as yyyy/MM/dd with zero padding.
+        ' Setting the picker's Text parses the cell, so only a date is set and written back as
+        ' yyyy/MM/dd with zero padding; other text stays in the cell as typed.
         S(0) = 採購清單_dgv.Item("採購日期", e.RowIndex).Value.ToString
 
         If S(0) = "" Then
-        Else
+        ElseIf IsDate(S(0)) Then
             日期1_dtp.Text = S(0)
             採購清單_dgv.Rows(e.RowIndex).Cells("採購日期").Value = Format(日期1_dtp.Value, "yyyy/MM/dd")
         End If
@@ -297,7 +297,7 @@ Partial Public Class 一般申請_採購單
         S(1) = 採購清單_dgv.Item("預計進廠日", e.RowIndex).Value.ToString
 
         If S(1) = "" Then
-        Else
+        ElseIf IsDate(S(1)) Then
             日期2_dtp.Text = S(1)
             採購清單_dgv.Rows(e.RowIndex).Cells("預計進廠日").Value = Format(日期2_dtp.Value, "yyyy/MM/dd")
         End If

@@ -179,6 +179,7 @@ Partial Public Class 銷售單申請
     Private Sub 物料清單_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 物料清單_dgv.RowPostPaint
         Dim ABC As New Pen(System.Drawing.Color.Blue, 2)
         If e.RowIndex = 物料清單_dgv.Rows.Count - 1 Then
+            ABC.Dispose()
             Exit Sub
         End If
         If 物料清單_dgv.Item("供應商", e.RowIndex).Value.ToString <> 物料清單_dgv.Item("供應商", e.RowIndex + 1).Value.ToString Then
@@ -201,6 +202,7 @@ Partial Public Class 銷售單申請
                 End If
             Next
         End If
+        ABC.Dispose()
     End Sub
     ''' <summary>
     ''' The three spacing boxes act as one choice. They handle Click rather than CheckedChanged, so

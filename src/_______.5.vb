@@ -268,7 +268,9 @@ Partial Public Class 業績獎金彙總表
             Dim x As Integer = IIf(獎金明細表_dgv.RowHeadersVisible, 獎金明細表_dgv.RowHeadersWidth, 0)
             Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
             Dim Width As Integer = x + 獎金明細表_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 獎金明細表_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(New Pen(Color.Blue, 2), x, y, Width, y)
+            Using 藍筆 As New Pen(Color.Blue, 2)
+                e.Graphics.DrawLine(藍筆, x, y, Width, y)
+            End Using
         End If
     End Sub
 

@@ -175,9 +175,15 @@ Partial Public Class 採購應付帳款
     ''' All three grids share one font size. A value of zero would make the Font constructor throw.
     ''' </summary>
     Private Sub 字體_NUD_ValueChanged(sender As Object, e As EventArgs) Handles 字體_NUD.ValueChanged
+        Dim 舊字體1 As Font = 供應商1_dgv.RowsDefaultCellStyle.Font
+        Dim 舊字體2 As Font = 合計_dgv.RowsDefaultCellStyle.Font
+        Dim 舊字體3 As Font = 採購清單_dgv.RowsDefaultCellStyle.Font
         供應商1_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", Convert.ToSingle(字體_NUD.Value))
         合計_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", Convert.ToSingle(字體_NUD.Value))
         採購清單_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", Convert.ToSingle(字體_NUD.Value))
+        If 舊字體1 IsNot Nothing Then 舊字體1.Dispose()
+        If 舊字體2 IsNot Nothing AndAlso 舊字體2 IsNot 舊字體1 Then 舊字體2.Dispose()
+        If 舊字體3 IsNot Nothing AndAlso 舊字體3 IsNot 舊字體1 AndAlso 舊字體3 IsNot 舊字體2 Then 舊字體3.Dispose()
     End Sub
 
     Private Sub 應負帳款退回_bt_Click(sender As Object, e As EventArgs) Handles 應負帳款退回_bt.Click

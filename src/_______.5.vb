@@ -224,8 +224,12 @@ Partial Public Class 業績獎金彙總表
     End Sub
 
     Private Sub 字體_NUD_ValueChanged(sender As Object, e As EventArgs) Handles 字體_NUD.ValueChanged
+        Dim 舊字體1 As Font = 獎金彙總_dgv.RowsDefaultCellStyle.Font
+        Dim 舊字體2 As Font = 獎金明細表_dgv.RowsDefaultCellStyle.Font
         獎金彙總_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", CSng(字體_NUD.Value))
         獎金明細表_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", CSng(字體_NUD.Value))
+        If 舊字體1 IsNot Nothing Then 舊字體1.Dispose()
+        If 舊字體2 IsNot Nothing AndAlso 舊字體2 IsNot 舊字體1 Then 舊字體2.Dispose()
     End Sub
 
     ''' <summary>

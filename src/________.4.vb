@@ -464,9 +464,15 @@ Partial Public Class 一般申請_採購單
     ''' One size is applied to all three grids, so their row fonts always match.
     ''' </summary>
     Private Sub 字體_NUD_ValueChanged(sender As Object, e As EventArgs) Handles 字體_NUD.ValueChanged
+        Dim 舊字體1 As Font = 採購清單_dgv.RowsDefaultCellStyle.Font
+        Dim 舊字體2 As Font = 區域庫存_dgv.RowsDefaultCellStyle.Font
+        Dim 舊字體3 As Font = 物料清單_dgv.RowsDefaultCellStyle.Font
         採購清單_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", Convert.ToSingle(字體_NUD.Value))
         區域庫存_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", Convert.ToSingle(字體_NUD.Value))
         物料清單_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", Convert.ToSingle(字體_NUD.Value))
+        If 舊字體1 IsNot Nothing Then 舊字體1.Dispose()
+        If 舊字體2 IsNot Nothing AndAlso 舊字體2 IsNot 舊字體1 Then 舊字體2.Dispose()
+        If 舊字體3 IsNot Nothing AndAlso 舊字體3 IsNot 舊字體1 AndAlso 舊字體3 IsNot 舊字體2 Then 舊字體3.Dispose()
     End Sub
 
     Private Sub 轉採購_bt_Click(sender As Object, e As EventArgs) Handles 轉採購_bt.Click

@@ -253,6 +253,7 @@ Partial Public Class 倉儲出庫
         銷售資料流水號_tb.Text = 銷售明細_dgv.Item("資料流水號", e.RowIndex).Value.ToString
         倉儲資料流水號_tb.Text = 銷售明細_dgv.Item("倉儲流水號", e.RowIndex).Value.ToString
         項次_tb.Text = 銷售明細_dgv.Item("項次", e.RowIndex).Value.ToString
+        If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
         物料圖1_pb.Image = Nothing
         PA1 = 銷售明細_dgv.Item("料號", e.RowIndex).Value
         SQL_物料檔案_是否有圖()
@@ -267,6 +268,7 @@ Partial Public Class 倉儲出庫
                     Dim fotos As Byte()
                     fotos = dr("圖片")
                     Dim ms1 As New IO.MemoryStream(fotos)
+                    If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
                     物料圖1_pb.Image = Image.FromStream(ms1)
                 End While
                 conn.Close()

@@ -53,6 +53,7 @@ Partial Public Class 銷售單申請
             銷售資料流水號_tb.Text = 銷售明細_dgv.Item("資料流水號", e.RowIndex).Value.ToString
             倉儲資料流水號_tb.Text = 銷售明細_dgv.Item("倉儲流水號", e.RowIndex).Value.ToString
             項次_tb.Text = 銷售明細_dgv.Item("項次", e.RowIndex).Value.ToString
+            If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
             物料圖1_pb.Image = Nothing
             ' The picture-flag query reads PA1, while the picture query below reads PA.
             PA1 = 銷售明細_dgv.Item("料號", e.RowIndex).Value
@@ -69,6 +70,7 @@ Partial Public Class 銷售單申請
                         ' The stream is left open because Image.FromStream needs its source stream
                         ' for the lifetime of the image.
                         Dim mstream As New System.IO.MemoryStream(arrImage)
+                        If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
                         物料圖1_pb.Image = System.Drawing.Image.FromStream(mstream)
                     End While
                     conn.Close()
@@ -125,6 +127,7 @@ Partial Public Class 銷售單申請
                 最大庫存量_tb.Text = 物料清單_dgv.Item("最低庫存量", e.RowIndex).Value.ToString
                 庫存量_tb.Text = CStr(Val(物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString))
                 可申請_tb.Text = CStr(Val(物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString) - Val(物料清單_dgv.Item("未出庫", e.RowIndex).Value.ToString))
+                If 物料圖_pb.Image IsNot Nothing Then 物料圖_pb.Image.Dispose()
                 物料圖_pb.Image = Nothing
                 PA1 = 料號_tb.Text
                 SQL_物料檔案_是否有圖()
@@ -136,6 +139,7 @@ Partial Public Class 銷售單申請
                             Dim arrImage() As Byte = New Byte() {}
                             arrImage = CType(dr.Item("圖片"), Byte())
                             Dim mstream As New System.IO.MemoryStream(arrImage)
+                            If 物料圖_pb.Image IsNot Nothing Then 物料圖_pb.Image.Dispose()
                             物料圖_pb.Image = System.Drawing.Image.FromStream(mstream)
                         End While
                         conn.Close()

@@ -334,6 +334,7 @@ Partial Public Class 採購應付帳款
             PA15 = 採購清單_dgv.Item(0, e.RowIndex).Value.ToString
             採購金額1_tb.Text = 採購清單_dgv.Rows(e.RowIndex).Cells("金額").Value
             採購金額1_tb.Text = Format(Val(採購金額1_tb.Text), "#,##0")
+            If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
             物料圖1_pb.Image = Nothing
             PA1 = 採購清單_dgv.Rows(e.RowIndex).Cells("料號").Value
             SQL_物料檔案_是否有圖()
@@ -350,6 +351,7 @@ Partial Public Class 採購應付帳款
                         ' The stream is left open: an image built with Image.FromStream needs its
                         ' stream for as long as the image is in use.
                         Dim ms As New IO.MemoryStream(imageData)
+                        If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
                         物料圖1_pb.Image = Image.FromStream(ms)
                     Loop
                     conn.Close()

@@ -10,6 +10,7 @@ Partial Public Class 銷售單審核
         Me.銷售資料流水號_tb.Text = 銷售明細_dgv.Item("資料流水號", e.RowIndex).Value.ToString
         Me.倉儲資料流水號_tb.Text = 銷售明細_dgv.Item("倉儲流水號", e.RowIndex).Value.ToString
         Me.項次_tb.Text = 銷售明細_dgv.Item("項次", e.RowIndex).Value.ToString
+        If Me.物料圖1_pb.Image IsNot Nothing Then Me.物料圖1_pb.Image.Dispose()
         Me.物料圖1_pb.Image = Nothing
         PA1 = Me.銷售明細_dgv.Item("料號", e.RowIndex).Value
         Call SQL_跨介面共用.SQL_物料檔案_是否有圖()
@@ -25,6 +26,7 @@ Partial Public Class 銷售單審核
                     ' Bitmap.FromStream needs its stream to stay open for as long as the image is
                     ' used, so mstream is not disposed here. When several picture rows come back,
                     ' the last one stays on screen.
+                    If Me.物料圖1_pb.Image IsNot Nothing Then Me.物料圖1_pb.Image.Dispose()
                     Me.物料圖1_pb.Image = System.Drawing.Bitmap.FromStream(mstream)
                 Loop
                 conn.Close()
@@ -99,6 +101,7 @@ Partial Public Class 銷售單審核
             ' Available equals stock minus not yet shipped, so 50 − 12 gives 38. Val turns
             ' non-numeric text into 0.
             Me.可申請_tb.Text = Val(Me.物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString) - Val(Me.物料清單_dgv.Item("未出庫", e.RowIndex).Value.ToString)
+            If Me.物料圖_pb.Image IsNot Nothing Then Me.物料圖_pb.Image.Dispose()
             Me.物料圖_pb.Image = Nothing
             PA1 = Me.料號_tb.Text
             Call SQL_跨介面共用.SQL_物料檔案_是否有圖()
@@ -113,6 +116,7 @@ Partial Public Class 銷售單審核
                         Dim mstream As New System.IO.MemoryStream(x)
                         ' Same rule as the detail picture: the stream must outlive the image. If
                         ' several rows are returned, the last one wins.
+                        If Me.物料圖_pb.Image IsNot Nothing Then Me.物料圖_pb.Image.Dispose()
                         Me.物料圖_pb.Image = System.Drawing.Bitmap.FromStream(mstream)
                     Loop
                     conn.Close()

@@ -358,6 +358,7 @@ Partial Public Class 一般申請_採購單
             PA15 = 採購清單_dgv.Item(0, e.RowIndex).Value.ToString
             Set_清單5()
 
+            If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
             物料圖1_pb.Image = Nothing
 
             PA1 = 採購清單_dgv.Rows(e.RowIndex).Cells("料號").Value
@@ -379,6 +380,7 @@ Partial Public Class 一般申請_採購單
                         ' 將檔案放到記憶體串流
                         Dim streams As New MemoryStream(Reading)
                         ' 將記憶體串流的資料，放到picturebox
+                        If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
                         物料圖1_pb.Image = Image.FromStream(streams)
                     Loop
                     conn.Close()
@@ -402,6 +404,7 @@ Partial Public Class 一般申請_採購單
             '標題行
         Else
             版次_tb.Text = CStr(訂製圖檔_dgv.Rows(e.RowIndex).Cells("版次").Value)
+            If 物料圖2_pb.Image IsNot Nothing Then 物料圖2_pb.Image.Dispose()
             物料圖2_pb.Image = Nothing
             ' PA15 comes from 項次_tb, so a purchase row must have been clicked before a drawing
             ' version.
@@ -417,6 +420,7 @@ Partial Public Class 一般申請_採購單
                 ' 將檔案放到記憶體串流
                 Dim streams As New MemoryStream(Reading)
                 ' 將記憶體串流的資料，放到picturebox
+                If 物料圖2_pb.Image IsNot Nothing Then 物料圖2_pb.Image.Dispose()
                 物料圖2_pb.Image = Image.FromStream(streams)
             Loop
             conn.Close()
@@ -442,6 +446,7 @@ Partial Public Class 一般申請_採購單
 
                 可申請_tb.Text = Val(物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString) - Val(物料清單_dgv.Item("未出庫", e.RowIndex).Value.ToString)
 
+                If 物料圖_pb.Image IsNot Nothing Then 物料圖_pb.Image.Dispose()
                 物料圖_pb.Image = Nothing
 
                 PA1 = 料號_tb.Text
@@ -463,6 +468,7 @@ Partial Public Class 一般申請_採購單
                             ' 將檔案放到記憶體串流
                             Dim streams As New MemoryStream(Reading)
                             ' 將記憶體串流的資料，放到picturebox
+                            If 物料圖_pb.Image IsNot Nothing Then 物料圖_pb.Image.Dispose()
                             物料圖_pb.Image = Image.FromStream(streams)
                         Loop
                         conn.Close()

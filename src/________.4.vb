@@ -355,6 +355,7 @@ Partial Public Class 一般申請_採購單
                 FTP_Response.Close()
 
                 FTP資料夾_wb.Refresh()
+                If 物料圖2_pb.Image IsNot Nothing Then 物料圖2_pb.Image.Dispose()
                 物料圖2_pb.Image = Nothing
 
                 PA15 = 項次_tb.Text
@@ -367,6 +368,7 @@ Partial Public Class 一般申請_採購單
                     Dim img As Byte() = {}
                     img = CType(dr("圖片"), Byte())
                     Dim ms As New MemoryStream(img)
+                    If 物料圖2_pb.Image IsNot Nothing Then 物料圖2_pb.Image.Dispose()
                     物料圖2_pb.Image = Image.FromStream(ms)
                 End While
                 conn.Close()

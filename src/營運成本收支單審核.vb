@@ -96,12 +96,14 @@ Public Class 營運成本收支單審核
     End Sub
 
     Private Sub 圖片編碼_tb_TextChanged(sender As Object, e As EventArgs) Handles 圖片編碼_tb.TextChanged
+        If 簽名圖_pb.Image IsNot Nothing Then 簽名圖_pb.Image.Dispose()
         簽名圖_pb.Image = Nothing
         SQL_財務系統管理.SQL_營運成本收支單審核_查詢簽名檔圖片()
         While Not (dr.Read = False)
             Dim b() As Byte = {}
             b = dr.Item("簽名檔圖片")
             Dim mstream As New System.IO.MemoryStream(b)
+            If 簽名圖_pb.Image IsNot Nothing Then 簽名圖_pb.Image.Dispose()
             簽名圖_pb.Image = Image.FromStream(mstream)
         End While
         conn.Close()

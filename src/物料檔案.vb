@@ -154,6 +154,7 @@ Public Class 物料檔案
     End Sub
 
     Private Sub 圖片下載_bt_Click(sender As Object, e As EventArgs) Handles 圖片下載_bt.Click
+        If 物料圖_pb.Image IsNot Nothing Then 物料圖_pb.Image.Dispose()
         物料圖_pb.Image = Nothing
         If 料號_tb.Text = "" Then
             MsgBox("資料有缺或有誤，請重新檢查")

@@ -22,6 +22,7 @@ Public Class 簽名檔管理
 
     '簽名檔顯示
     Private Sub Set_簽名檔()
+        If 簽名檔_pb.Image IsNot Nothing Then 簽名檔_pb.Image.Dispose()
         簽名檔_pb.Image = Nothing
         SQL_資料庫系統管理.SQL_簽名檔管理_主管簽名檔查詢()
         If dr.Read AndAlso Not IsDBNull(dr("簽名檔圖片")) Then
@@ -98,6 +99,7 @@ Public Class 簽名檔管理
                     SQL_資料庫系統管理.SQL_簽名檔管理_主管簽名檔刪除()
                     conn.Close()
                     MsgBox("刪除完成")
+                    If 簽名檔_pb.Image IsNot Nothing Then 簽名檔_pb.Image.Dispose()
                     簽名檔_pb.Image = Nothing
                     圖檔編號_tb.Text = ""
             End Select

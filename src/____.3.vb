@@ -304,6 +304,7 @@ Partial Public Class 倉儲出庫
         Else
             調庫單號_tb.Text = ""
         End If
+        conn.Close()
         ' Shipping can be confirmed when all items are ready, or regardless when auto stock gain
         ' is checked.
         If 齊套_lb.Text = "產品已備齊" Then
@@ -399,5 +400,6 @@ Partial Public Class 倉儲出庫
             電話1_tb.Text = ""
             電話2_tb.Text = ""
         End If
+        conn.Close()
     End Sub
 End Class

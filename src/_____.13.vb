@@ -108,6 +108,7 @@ Partial Public Class 銷售單申請
             Else
                 調庫單號_tb.Text = ""
             End If
+            conn.Close()
         End If
     End Sub
     Private Sub 區域庫存_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 區域庫存_dgv.CellClick
@@ -385,6 +386,7 @@ Partial Public Class 銷售單申請
             電話1_tb.Text = ""
             電話2_tb.Text = ""
         End If
+        conn.Close()
     End Sub
     ''' <summary>
     ''' A customer can only be attached once an order serial exists. The dialog returns the chosen

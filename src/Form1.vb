@@ -36,6 +36,7 @@ Partial Public Class 業績獎金彙總表
 
         ' A visible summary grid selects the per-salesperson export; otherwise the detail grid is
         ' exported.
+        N1 = 0
         If 獎金彙總_dgv.Visible = True Then
             xlSheet.Cells(1, 1) = "示範商行"
             xlSheet.Cells(2, 1) = "業績獎金彙總表"
@@ -72,7 +73,7 @@ Partial Public Class 業績獎金彙總表
                 xlSheet.Cells(i + 5, 5) = 獎金彙總_dgv.Rows(i).Cells("管銷").Value
                 xlSheet.Cells(i + 5, 8) = 獎金彙總_dgv.Rows(i).Cells("稅額(發票)").Value
                 ' N1 ends as the last grid row index. With no rows the loop never runs, and N1
-                ' keeps its earlier value (0 on first use).
+                ' stays 0.
                 N1 = i
             Next
         Else

@@ -28,7 +28,7 @@ Module SQL_倉儲系統管理
     Friend Sub SQL_物料檔案_圖片修改()
 
         ConnOpen()
-        SQL1 = "UPDATE 物料資料庫 SET 是否有圖 = N'1', 圖片 = BULKCOLUMN FROM OPENROWSET ( BULK '" & SqlText(FTP物理位置) & SqlText(AA(1)) & "\" & SqlText(物料檔案.檔案名稱_tb.Text) & "', SINGLE_BLOB) AS EMPLOYEEPICTURE 
+        SQL1 = "UPDATE 物料資料庫 SET 是否有圖 = N'1', 圖片 = BULKCOLUMN FROM OPENROWSET ( BULK '" & SqlText(FTP物理位置) & SqlText(AA(1)) & "\" & SqlText(IO.Path.GetFileName(物料檔案.檔案名稱_tb.Text)) & "', SINGLE_BLOB) AS EMPLOYEEPICTURE 
                 WHERE (料號 LIKE '" & SqlText(物料檔案.料號_tb.Text) & "')"
         CmdSet_For_dr()
 

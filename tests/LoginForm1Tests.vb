@@ -38,7 +38,7 @@ Public Class LoginForm1Tests
                Dim 放入 As New Windows.Forms.Timer With {.Interval = 10, .Enabled = True} '執行檔 is put into AA(0) under the name the save dialog suggests
                AddHandler 放入.Tick, Sub()
                                        If Not 表.SaveFileDialog1.FileName.EndsWith(".exe") Then Return
-                                       IO.File.WriteAllBytes(IO.Path.Combine(目錄, "執行檔", 表.SaveFileDialog1.FileName), 內容) : 放入.Stop()
+                                       IO.File.WriteAllBytes(IO.Path.Combine(目錄, "執行檔", IO.Path.GetFileName(表.SaveFileDialog1.FileName)), 內容) : 放入.Stop()
                                    End Sub
                Try
                    IO.Directory.CreateDirectory(IO.Path.Combine(目錄, "執行檔"))

@@ -177,6 +177,8 @@ Public Class 財務_收支單一覽表Tests
                開立收支單("OE-20311105-001", "2031/11/05", {"6101006", "台幣現金", "900", "250", "100"}, {"6101006", "台幣現金", "0", "150", "0"})
                Dim 表 = CType(開啟("財務_收支單一覽表"), 財務_收支單一覽表)
                表.明細_rb.PerformClick()
+               表.支付單列印成EXCEL.PerformClick() 'no voucher chosen yet: no detail rows
+               Assert.Equal({"晨光商行-營運費用收支明細表", "收款日期", "以下空白"}, {"C1", "A2", "C3"}.Select(Function(格) 工作表(表).Range(格).Value))
                點(表.一般月_ch, "OnClick", EventArgs.Empty)
                點(表.全部_ch, "OnClick", EventArgs.Empty)
                表.中間日期_dtp.Value = #2031/12/15#

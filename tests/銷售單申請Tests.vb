@@ -183,6 +183,13 @@ Public Class 銷售單申請Tests
                表.客戶資料查詢_bt.PerformClick()
                Assert.Equal(客.Rows(0)(0), 表.客戶編號_tb.Text)
                Assert.Equal("台北市", 表.住址_tb.Text)
+               寫("INSERT INTO 客戶資料表 (流水號, 舊編, 名稱) VALUES (N'CL000000000', N'19999', N'')") 'salesperson 1's last number
+               表.客戶編號_tb.Text = "" : 表.客戶_tb.Text = "新客" & 號
+               回答.Enqueue("OK")
+               表.客戶資料驗證_bt.PerformClick()
+               寫("DELETE 客戶資料表 WHERE 流水號 = N'CL000000000'")
+               Assert.Equal("此業務的客戶編號已達上限，無法新增客戶資料。", 訊息.Last())
+               Assert.Equal(0, 查("SELECT 舊編 FROM 客戶資料表 WHERE 名稱 = N'新客" & 號 & "'").Rows.Count)
                表.Close()
            End Sub)
     End Sub
@@ -262,6 +269,7 @@ Public Class 銷售單申請Tests
                Application.DoEvents() 'the discarded row is reloaded once the screen's message loop runs
                改(表.銷售備註_dgv, 0, "備註", "安裝", "收入", 500)
                Assert.Equal({"500", "500"}, {表.收入小計_tb.Text, 表.額外收支_tb.Text})
+               寫("INSERT INTO 銷售收款事項 (資料流水號, 單號, 項次, 內容, 金額) VALUES (N'ST000000000', N'0000000', 99, N'', 0)") '項次 runs across all orders
                表.新增一筆收款事項_bt.PerformClick()
                改(表.收款事項_dgv, 列(表.收款事項_dgv, "內容", ""), "內容", "訂金", "金額", 200)
                Assert.Equal(400, CInt(表.收款事項_dgv.Item("金額", 列(表.收款事項_dgv, "內容", "未收餘額")).Value))
@@ -274,6 +282,7 @@ Public Class 銷售單申請Tests
                Assert.Equal("安裝 500", 查("SELECT 備註, 收入 FROM 銷售備註表 WHERE 單號 = '" & 號 & "'").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CInt(r(1))).Single())
                Dim 款 = Function() 查("SELECT 內容, 金額 FROM 銷售收款事項 WHERE 單號 = '" & 號 & "' ORDER BY 內容").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CInt(r(1))).ToArray()
                Assert.Equal({"未收餘額 100", "刷卡 300", "訂金 200"}, 款()) '刷卡 is listed above 未收餘額 (strokes) and comes off it
+               Assert.True(CInt(查("SELECT 項次 FROM 銷售收款事項 WHERE 單號 = '" & 號 & "' AND 內容 = N'訂金'").Rows(0)(0)) >= 100)
                點(表.收款事項_dgv, "內容", 列(表.收款事項_dgv, "內容", "未收餘額"))
                表.刪除收款事項上點選的資料_bt.PerformClick()
                Assert.Equal("不能刪除 [未收餘額] 或 [刷卡] 選項!!", 訊息.Last())
@@ -320,6 +329,7 @@ Public Class 銷售單申請Tests
                    點(表.銷售單據_dgv, "單號", 列(表.銷售單據_dgv, "單號", 選))
                Next
                明細欄位(表.銷售明細_dgv)
+               Assert.Equal("應所拆售價稅金大於刷卡稅金，計算正常，利潤中扣除刷卡傭金", 表.通知_lb.Text) 'taxed, no card: not 另's 無稅金
                Assert.Equal({"客" & 號, "銷台北", "2031/05/06", "500"}, {表.客戶_tb.Text, 表.送貨地點_cb.Text, Format(表.交貨日期_dtp.Value, "yyyy/MM/dd"), 表.司機運費_tb.Text})
                Assert.True(表.含稅_ch.Checked)
                Assert.Equal(630.0, CDbl(表.銷售明細_dgv.Item("售價", 0).Value))

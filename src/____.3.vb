@@ -114,7 +114,7 @@ Partial Public Class 倉儲出庫
             通知_lb.Text = "應刷卡稅金小，有刷卡帶入的稅金，所以拆售價以未稅顯示"
             稅金_tb.Text = 刷卡稅金_tb.Text
             售價小計_tb.Text = Val(銷售合計_tb.Text) - Val(稅金_tb.Text)
-        ElseIf Val(稅金_tb.Text) <> 0 And Val(刷卡稅金_tb.Text) <> 0 And Val(稅金_tb.Text) > Val(刷卡稅金_tb.Text) Then
+        ElseIf Val(稅金_tb.Text) <> 0 And (Val(刷卡稅金_tb.Text) = 0 Or Val(稅金_tb.Text) > Val(刷卡稅金_tb.Text)) Then
             通知_lb.Text = "應所拆售價稅金大於刷卡稅金，計算正常，利潤中扣除刷卡傭金"
         ElseIf Val(稅金_tb.Text) <> 0 And Val(刷卡稅金_tb.Text) <> 0 And Val(稅金_tb.Text) < Val(刷卡稅金_tb.Text) Then
             通知_lb.Text = "刷卡稅金大於自動計算後的稅金，邏輯有誤，請從新拆售價。"
@@ -212,7 +212,7 @@ Partial Public Class 倉儲出庫
         ' offending edit.
         If Val(銷售備註_dgv.Rows(e.RowIndex).Cells("收入").Value) <> 0 And Val(銷售備註_dgv.Rows(e.RowIndex).Cells("支出").Value) <> 0 Then
             MsgBox("支出與收入不能同時有金額")
-            Set_清單5()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Set_清單5))
             Exit Sub
         End If
         Set_合記計算()
@@ -253,6 +253,7 @@ Partial Public Class 倉儲出庫
         銷售資料流水號_tb.Text = 銷售明細_dgv.Item("資料流水號", e.RowIndex).Value.ToString
         倉儲資料流水號_tb.Text = 銷售明細_dgv.Item("倉儲流水號", e.RowIndex).Value.ToString
         項次_tb.Text = 銷售明細_dgv.Item("項次", e.RowIndex).Value.ToString
+        If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
         物料圖1_pb.Image = Nothing
         PA1 = 銷售明細_dgv.Item("料號", e.RowIndex).Value
         SQL_物料檔案_是否有圖()
@@ -267,6 +268,7 @@ Partial Public Class 倉儲出庫
                     Dim fotos As Byte()
                     fotos = dr("圖片")
                     Dim ms1 As New IO.MemoryStream(fotos)
+                    If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
                     物料圖1_pb.Image = Image.FromStream(ms1)
                 End While
                 conn.Close()
@@ -302,6 +304,7 @@ Partial Public Class 倉儲出庫
         Else
             調庫單號_tb.Text = ""
         End If
+        conn.Close()
         ' Shipping can be confirmed when all items are ready, or regardless when auto stock gain
         ' is checked.
         If 齊套_lb.Text = "產品已備齊" Then
@@ -397,5 +400,6 @@ Partial Public Class 倉儲出庫
             電話1_tb.Text = ""
             電話2_tb.Text = ""
         End If
+        conn.Close()
     End Sub
 End Class

@@ -53,6 +53,7 @@ Partial Public Class 銷售單申請
             銷售資料流水號_tb.Text = 銷售明細_dgv.Item("資料流水號", e.RowIndex).Value.ToString
             倉儲資料流水號_tb.Text = 銷售明細_dgv.Item("倉儲流水號", e.RowIndex).Value.ToString
             項次_tb.Text = 銷售明細_dgv.Item("項次", e.RowIndex).Value.ToString
+            If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
             物料圖1_pb.Image = Nothing
             ' The picture-flag query reads PA1, while the picture query below reads PA.
             PA1 = 銷售明細_dgv.Item("料號", e.RowIndex).Value
@@ -69,6 +70,7 @@ Partial Public Class 銷售單申請
                         ' The stream is left open because Image.FromStream needs its source stream
                         ' for the lifetime of the image.
                         Dim mstream As New System.IO.MemoryStream(arrImage)
+                        If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
                         物料圖1_pb.Image = System.Drawing.Image.FromStream(mstream)
                     End While
                     conn.Close()
@@ -106,6 +108,7 @@ Partial Public Class 銷售單申請
             Else
                 調庫單號_tb.Text = ""
             End If
+            conn.Close()
         End If
     End Sub
     Private Sub 區域庫存_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 區域庫存_dgv.CellClick
@@ -125,6 +128,7 @@ Partial Public Class 銷售單申請
                 最大庫存量_tb.Text = 物料清單_dgv.Item("最低庫存量", e.RowIndex).Value.ToString
                 庫存量_tb.Text = CStr(Val(物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString))
                 可申請_tb.Text = CStr(Val(物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString) - Val(物料清單_dgv.Item("未出庫", e.RowIndex).Value.ToString))
+                If 物料圖_pb.Image IsNot Nothing Then 物料圖_pb.Image.Dispose()
                 物料圖_pb.Image = Nothing
                 PA1 = 料號_tb.Text
                 SQL_物料檔案_是否有圖()
@@ -136,6 +140,7 @@ Partial Public Class 銷售單申請
                             Dim arrImage() As Byte = New Byte() {}
                             arrImage = CType(dr.Item("圖片"), Byte())
                             Dim mstream As New System.IO.MemoryStream(arrImage)
+                            If 物料圖_pb.Image IsNot Nothing Then 物料圖_pb.Image.Dispose()
                             物料圖_pb.Image = System.Drawing.Image.FromStream(mstream)
                         End While
                         conn.Close()
@@ -179,6 +184,7 @@ Partial Public Class 銷售單申請
     Private Sub 物料清單_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 物料清單_dgv.RowPostPaint
         Dim ABC As New Pen(System.Drawing.Color.Blue, 2)
         If e.RowIndex = 物料清單_dgv.Rows.Count - 1 Then
+            ABC.Dispose()
             Exit Sub
         End If
         If 物料清單_dgv.Item("供應商", e.RowIndex).Value.ToString <> 物料清單_dgv.Item("供應商", e.RowIndex + 1).Value.ToString Then
@@ -201,6 +207,7 @@ Partial Public Class 銷售單申請
                 End If
             Next
         End If
+        ABC.Dispose()
     End Sub
     ''' <summary>
     ''' The three spacing boxes act as one choice. They handle Click rather than CheckedChanged, so
@@ -379,6 +386,7 @@ Partial Public Class 銷售單申請
             電話1_tb.Text = ""
             電話2_tb.Text = ""
         End If
+        conn.Close()
     End Sub
     ''' <summary>
     ''' A customer can only be attached once an order serial exists. The dialog returns the chosen

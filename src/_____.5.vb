@@ -10,6 +10,7 @@ Partial Public Class 銷售單審核
         Me.銷售資料流水號_tb.Text = 銷售明細_dgv.Item("資料流水號", e.RowIndex).Value.ToString
         Me.倉儲資料流水號_tb.Text = 銷售明細_dgv.Item("倉儲流水號", e.RowIndex).Value.ToString
         Me.項次_tb.Text = 銷售明細_dgv.Item("項次", e.RowIndex).Value.ToString
+        If Me.物料圖1_pb.Image IsNot Nothing Then Me.物料圖1_pb.Image.Dispose()
         Me.物料圖1_pb.Image = Nothing
         PA1 = Me.銷售明細_dgv.Item("料號", e.RowIndex).Value
         Call SQL_跨介面共用.SQL_物料檔案_是否有圖()
@@ -25,6 +26,7 @@ Partial Public Class 銷售單審核
                     ' Bitmap.FromStream needs its stream to stay open for as long as the image is
                     ' used, so mstream is not disposed here. When several picture rows come back,
                     ' the last one stays on screen.
+                    If Me.物料圖1_pb.Image IsNot Nothing Then Me.物料圖1_pb.Image.Dispose()
                     Me.物料圖1_pb.Image = System.Drawing.Bitmap.FromStream(mstream)
                 Loop
                 conn.Close()
@@ -72,6 +74,7 @@ Partial Public Class 銷售單審核
         Else
             Me.調庫單號_tb.Text = ""
         End If
+        conn.Close()
     End Sub
 #End Region
 #Region "開新資料_區域庫存"
@@ -98,6 +101,7 @@ Partial Public Class 銷售單審核
             ' Available equals stock minus not yet shipped, so 50 − 12 gives 38. Val turns
             ' non-numeric text into 0.
             Me.可申請_tb.Text = Val(Me.物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString) - Val(Me.物料清單_dgv.Item("未出庫", e.RowIndex).Value.ToString)
+            If Me.物料圖_pb.Image IsNot Nothing Then Me.物料圖_pb.Image.Dispose()
             Me.物料圖_pb.Image = Nothing
             PA1 = Me.料號_tb.Text
             Call SQL_跨介面共用.SQL_物料檔案_是否有圖()
@@ -112,6 +116,7 @@ Partial Public Class 銷售單審核
                         Dim mstream As New System.IO.MemoryStream(x)
                         ' Same rule as the detail picture: the stream must outlive the image. If
                         ' several rows are returned, the last one wins.
+                        If Me.物料圖_pb.Image IsNot Nothing Then Me.物料圖_pb.Image.Dispose()
                         Me.物料圖_pb.Image = System.Drawing.Bitmap.FromStream(mstream)
                     Loop
                     conn.Close()
@@ -156,7 +161,7 @@ Partial Public Class 銷售單審核
         Dim myPen As New Pen(Color.Blue, 2)
         ' The last row has no next row to compare with. Leaving here keeps e.RowIndex + 1 inside
         ' the grid.
-        If e.RowIndex = Me.物料清單_dgv.Rows.Count - 1 Then Exit Sub
+        If e.RowIndex = Me.物料清單_dgv.Rows.Count - 1 Then myPen.Dispose() : Exit Sub
         ' A blue line under a row marks the point where the supplier changes in the next row.
         If Me.物料清單_dgv.Item("供應商", e.RowIndex).Value.ToString <> Me.物料清單_dgv.Item("供應商", e.RowIndex + 1).Value.ToString Then
             Dim rowHeaderWidth As Integer = IIf(物料清單_dgv.RowHeadersVisible, 物料清單_dgv.RowHeadersWidth, 0)
@@ -179,6 +184,7 @@ Partial Public Class 銷售單審核
                 End If
             Next
         End If
+        myPen.Dispose()
     End Sub
 #End Region
 #End Region
@@ -378,6 +384,7 @@ Partial Public Class 銷售單審核
             Me.電話1_tb.Text = ""
             Me.電話2_tb.Text = ""
         End If
+        conn.Close()
     End Sub
     Private Sub 客戶資料查詢_bt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 客戶資料查詢_bt.Click
         ' A customer can only be assigned after an order is selected or created.
@@ -465,6 +472,9 @@ Partial Public Class 銷售單審核
                     ESTR1 = 業務_cb.Text & "0" & EDR1
                 ElseIf EDR1 > 999 And EDR1 < 10000 Then
                     ESTR1 = 業務_cb.Text & EDR1
+                Else
+                    MsgBox("此業務的客戶編號已達上限，無法新增客戶資料。")
+                    Exit Sub
                 End If
                 PA17 = ESTR1
                 ' The insert runs first, using PA16, PA17 and PA18. Then PA8 through PA14 are

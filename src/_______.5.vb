@@ -224,8 +224,12 @@ Partial Public Class 業績獎金彙總表
     End Sub
 
     Private Sub 字體_NUD_ValueChanged(sender As Object, e As EventArgs) Handles 字體_NUD.ValueChanged
+        Dim 舊字體1 As Font = 獎金彙總_dgv.RowsDefaultCellStyle.Font
+        Dim 舊字體2 As Font = 獎金明細表_dgv.RowsDefaultCellStyle.Font
         獎金彙總_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", CSng(字體_NUD.Value))
         獎金明細表_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", CSng(字體_NUD.Value))
+        If 舊字體1 IsNot Nothing Then 舊字體1.Dispose()
+        If 舊字體2 IsNot Nothing AndAlso 舊字體2 IsNot 舊字體1 Then 舊字體2.Dispose()
     End Sub
 
     ''' <summary>
@@ -268,7 +272,9 @@ Partial Public Class 業績獎金彙總表
             Dim x As Integer = IIf(獎金明細表_dgv.RowHeadersVisible, 獎金明細表_dgv.RowHeadersWidth, 0)
             Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
             Dim Width As Integer = x + 獎金明細表_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 獎金明細表_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(New Pen(Color.Blue, 2), x, y, Width, y)
+            Using 藍筆 As New Pen(Color.Blue, 2)
+                e.Graphics.DrawLine(藍筆, x, y, Width, y)
+            End Using
         End If
     End Sub
 

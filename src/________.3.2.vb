@@ -284,12 +284,12 @@ Partial Public Class 一般申請_採購單
 
         '所選採購日期
         Dim S(1) As String
-        ' Setting the picker's Text parses the cell, so the cell must hold a date the picker
-        ' accepts. The value is then written back as yyyy/MM/dd with zero padding.
+        ' Setting the picker's Text parses the cell, so only a date is set and written back as
+        ' yyyy/MM/dd with zero padding; other text stays in the cell as typed.
         S(0) = 採購清單_dgv.Item("採購日期", e.RowIndex).Value.ToString
 
         If S(0) = "" Then
-        Else
+        ElseIf IsDate(S(0)) Then
             日期1_dtp.Text = S(0)
             採購清單_dgv.Rows(e.RowIndex).Cells("採購日期").Value = Format(日期1_dtp.Value, "yyyy/MM/dd")
         End If
@@ -297,7 +297,7 @@ Partial Public Class 一般申請_採購單
         S(1) = 採購清單_dgv.Item("預計進廠日", e.RowIndex).Value.ToString
 
         If S(1) = "" Then
-        Else
+        ElseIf IsDate(S(1)) Then
             日期2_dtp.Text = S(1)
             採購清單_dgv.Rows(e.RowIndex).Cells("預計進廠日").Value = Format(日期2_dtp.Value, "yyyy/MM/dd")
         End If
@@ -317,7 +317,7 @@ Partial Public Class 一般申請_採購單
             End If
         Next
 
-        Dim myPen As Pen = New Pen(Drawing.Color.Blue, 2)
+        Using myPen As Pen = New Pen(Drawing.Color.Blue, 2)
 
         ' The last row has no next row to compare with, so no separator is drawn under it.
         If e.RowIndex = 採購清單_dgv.Rows.Count - 1 Then
@@ -337,6 +337,7 @@ Partial Public Class 一般申請_採購單
             Else
             End If
         End If
+        End Using
     End Sub
 
     Private Sub 採購清單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 採購清單_dgv.CellClick
@@ -357,6 +358,7 @@ Partial Public Class 一般申請_採購單
             PA15 = 採購清單_dgv.Item(0, e.RowIndex).Value.ToString
             Set_清單5()
 
+            If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
             物料圖1_pb.Image = Nothing
 
             PA1 = 採購清單_dgv.Rows(e.RowIndex).Cells("料號").Value
@@ -378,6 +380,7 @@ Partial Public Class 一般申請_採購單
                         ' 將檔案放到記憶體串流
                         Dim streams As New MemoryStream(Reading)
                         ' 將記憶體串流的資料，放到picturebox
+                        If 物料圖1_pb.Image IsNot Nothing Then 物料圖1_pb.Image.Dispose()
                         物料圖1_pb.Image = Image.FromStream(streams)
                     Loop
                     conn.Close()
@@ -401,6 +404,7 @@ Partial Public Class 一般申請_採購單
             '標題行
         Else
             版次_tb.Text = CStr(訂製圖檔_dgv.Rows(e.RowIndex).Cells("版次").Value)
+            If 物料圖2_pb.Image IsNot Nothing Then 物料圖2_pb.Image.Dispose()
             物料圖2_pb.Image = Nothing
             ' PA15 comes from 項次_tb, so a purchase row must have been clicked before a drawing
             ' version.
@@ -416,6 +420,7 @@ Partial Public Class 一般申請_採購單
                 ' 將檔案放到記憶體串流
                 Dim streams As New MemoryStream(Reading)
                 ' 將記憶體串流的資料，放到picturebox
+                If 物料圖2_pb.Image IsNot Nothing Then 物料圖2_pb.Image.Dispose()
                 物料圖2_pb.Image = Image.FromStream(streams)
             Loop
             conn.Close()
@@ -441,6 +446,7 @@ Partial Public Class 一般申請_採購單
 
                 可申請_tb.Text = Val(物料清單_dgv.Item("庫存", e.RowIndex).Value.ToString) - Val(物料清單_dgv.Item("未出庫", e.RowIndex).Value.ToString)
 
+                If 物料圖_pb.Image IsNot Nothing Then 物料圖_pb.Image.Dispose()
                 物料圖_pb.Image = Nothing
 
                 PA1 = 料號_tb.Text
@@ -462,6 +468,7 @@ Partial Public Class 一般申請_採購單
                             ' 將檔案放到記憶體串流
                             Dim streams As New MemoryStream(Reading)
                             ' 將記憶體串流的資料，放到picturebox
+                            If 物料圖_pb.Image IsNot Nothing Then 物料圖_pb.Image.Dispose()
                             物料圖_pb.Image = Image.FromStream(streams)
                         Loop
                         conn.Close()
@@ -515,7 +522,7 @@ Partial Public Class 一般申請_採購單
 
     Private Sub 物料清單_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 物料清單_dgv.RowPostPaint
 
-        Dim myPen As Pen = New Pen(Drawing.Color.Blue, 2)
+        Using myPen As Pen = New Pen(Drawing.Color.Blue, 2)
 
         If e.RowIndex = 物料清單_dgv.Rows.Count - 1 Then
             Return
@@ -530,6 +537,7 @@ Partial Public Class 一般申請_採購單
             Else
             End If
         End If
+        End Using
     End Sub
 
 

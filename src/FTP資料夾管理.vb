@@ -35,7 +35,7 @@ Public Class FTP資料夾管理
         FTP資料夾_wb.Url = New Uri(Target1)
     End Sub
 
-    Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 資料夾清單_dgv.CellClick
+    Private Sub 資料夾清單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 資料夾清單_dgv.CellClick
         ' A header click reports row -1, which would throw when reading the cells.
         If e.RowIndex = -1 Then
             Return
@@ -47,19 +47,19 @@ Public Class FTP資料夾管理
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
+    Private Sub 新增_bt_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
         SQL_FTP資料夾管理新增()
         conn.Close()
         Set_使用者清單()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
+    Private Sub 修改_bt_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
         SQL_FTP資料夾管理修改()
         conn.Close()
         Set_使用者清單()
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
+    Private Sub 刪除_bt_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
         ' Only Ok deletes; the list is reloaded either way.
         Select Case MsgBox("確定要刪除該筆資料?", MsgBoxStyle.OkCancel)
             Case MsgBoxResult.Ok

@@ -146,7 +146,7 @@ Partial Public Class 一般申請_採購單
         End If
     End Sub
 
-    Private Sub 一般性申請採購單_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 一般申請_採購單_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = YD_ERP_SYS '顯示在MDI父視窗裡面
         Me.WindowState = FormWindowState.Maximized
         Me.AutoScroll = True
@@ -205,7 +205,7 @@ Partial Public Class 一般申請_採購單
 
     End Sub
 
-    Private Sub 一般性申請採購單_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub 一般申請_採購單_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         If 首次開啟 = True Then
             ' The part picture is shown only when this form is wider than 1220.
             If Me.Size.Width > 1220 Then

@@ -188,7 +188,7 @@ Partial Public Class 一般申請_採購單
     ''' This handles Click, not CheckedChanged, and makes the three spacing boxes act as one
     ''' exclusive choice. Grid edits are saved before the list reloads so they are not discarded.
     ''' </summary>
-    Private Sub 窄間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
+    Private Sub 小間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
         小間距_ch.Checked = True
         中間距_ch.Checked = False
         大間距_ch.Checked = False
@@ -570,11 +570,11 @@ Partial Public Class 一般申請_採購單
         Set_申請人抬頭隱藏()
     End Sub
 
-    Private Sub 狀態列_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 成本與總額_ch.Click
+    Private Sub 成本與總額_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 成本與總額_ch.Click
         Set_成本與金額隱藏()
     End Sub
 
-    Private Sub 狀態列_ch_CheckedChanged_1(sender As Object, e As EventArgs) Handles 狀態列_ch.Click
+    Private Sub 狀態列_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 狀態列_ch.Click
         Set_狀態列隱藏()
     End Sub
 

@@ -324,7 +324,7 @@ Partial Public Class 倉儲出庫
             無資料_bt.Enabled = False
         End If
     End Sub
-    Private Sub 窄間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
+    Private Sub 小間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
         小間距_ch.Checked = True
         中間距_ch.Checked = False
         大間距_ch.Checked = False

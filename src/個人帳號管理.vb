@@ -24,7 +24,7 @@ Public Class 個人帳號管理
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
+    Private Sub 修改_bt_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
         If 姓名_tb.Text = "" Or 帳號_tb.Text = "" Or 密碼_tb.Text = "" Then
             MsgBox("輸入資料有誤")
         Else

@@ -33,7 +33,7 @@ Public Class 匯率管理
         conn.Close()
     End Sub
 
-    Private Sub DataGridView4_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 歷史匯率_dgv.CellClick
+    Private Sub 歷史匯率_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 歷史匯率_dgv.CellClick
         ' A header click has row index -1.
         If e.RowIndex = -1 Then Exit Sub
         買進匯率_tb.Text = 歷史匯率_dgv.Item(2, e.RowIndex).Value.ToString
@@ -94,7 +94,7 @@ Public Class 匯率管理
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
+    Private Sub 修改_bt_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
         目前匯率_tb.Enabled = True
         買進匯率_tb.Enabled = True
         賣出匯率_tb.Enabled = True
@@ -108,7 +108,7 @@ Public Class 匯率管理
 
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles 取消_bt.Click
+    Private Sub 取消_bt_Click(sender As Object, e As EventArgs) Handles 取消_bt.Click
         目前匯率_tb.Enabled = False
         買進匯率_tb.Enabled = False
         賣出匯率_tb.Enabled = False
@@ -117,7 +117,7 @@ Public Class 匯率管理
         取消_bt.Enabled = False
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles 儲存修改_bt.Click
+    Private Sub 儲存修改_bt_Click(sender As Object, e As EventArgs) Handles 儲存修改_bt.Click
         ' The US-dollar rate may be left empty.
         If 目前匯率_tb.Text = "" Or 買進匯率_tb.Text = "" Or 賣出匯率_tb.Text = "" Then
             MsgBox("輸入資料有誤")
@@ -145,7 +145,7 @@ Public Class 匯率管理
         Set_日期()
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles 買進匯率_tb.TextChanged
+    Private Sub 買進匯率_tb_TextChanged(sender As Object, e As EventArgs) Handles 買進匯率_tb.TextChanged
         ' The middle rate is the mean of buying and selling, e.g. 4.40 and 4.60 give 4.5. Val
         ' reads only the leading number, so non-numeric text counts as 0.
         If 買進匯率_tb.Text <> "" And 賣出匯率_tb.Text <> "" Then
@@ -156,7 +156,7 @@ Public Class 匯率管理
     ''' <summary>
     ''' Both boxes recompute, so the middle rate follows whichever one changed last.
     ''' </summary>
-    Private Sub TextBox3_TextChanged(sender As Object, e As EventArgs) Handles 賣出匯率_tb.TextChanged
+    Private Sub 賣出匯率_tb_TextChanged(sender As Object, e As EventArgs) Handles 賣出匯率_tb.TextChanged
         If 買進匯率_tb.Text <> "" And 賣出匯率_tb.Text <> "" Then
             目前匯率_tb.Text = (CDbl(Val(買進匯率_tb.Text)) + CDbl(Val(賣出匯率_tb.Text))) / 2  '計算數值
         End If

@@ -433,7 +433,7 @@ Public Class 單據狀態查詢
     ''' Handles Click rather than CheckedChanged, so setting Checked in code does not re-enter. The
     ''' three boxes act like option buttons, and clicking the checked box keeps it checked.
     ''' </summary>
-    Private Sub 窄間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
+    Private Sub 小間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
         小間距_ch.Checked = True
         中間距_ch.Checked = False
         大間距_ch.Checked = False

@@ -436,7 +436,7 @@ Partial Public Class 採購應付帳款
     ''' Handled on Click so exactly one spacing box stays checked, and both affected lists are
     ''' rebuilt.
     ''' </summary>
-    Private Sub 窄間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
+    Private Sub 小間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
         小間距_ch.Checked = True
         中間距_ch.Checked = False
         大間距_ch.Checked = False

@@ -169,7 +169,7 @@ Partial Public Class 採購應付帳款
         End If
 
     End Sub
-    Private Sub 刪除_bt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 轉財務系統_bt.Click
+    Private Sub 轉財務系統_bt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 轉財務系統_bt.Click
         SQL_財務系統管理.SQL採購應負帳款_查詢明細()
         If dr.Read Then
             新支付單號 = dr("支付單號")

@@ -226,12 +226,12 @@ Partial Public Class 採購應付帳款
     ''' have the same length. The sub-account list is reloaded before the child list because the
     ''' child list follows from it.
     ''' </summary>
-    Private Sub ComboBox5_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 主會科_cb.TextChanged
+    Private Sub 主會科_cb_TextChanged(sender As Object, e As EventArgs) Handles 主會科_cb.TextChanged
         主會科編號_cb.SelectedIndex = 主會科_cb.SelectedIndex
         ComboBox3下拉表單資料載入()
         ComboBox1下拉表單資料載入()
     End Sub
-    Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 主會科編號_cb.TextChanged
+    Private Sub 主會科編號_cb_TextChanged(sender As Object, e As EventArgs) Handles 主會科編號_cb.TextChanged
         主會科_cb.SelectedIndex = 主會科編號_cb.SelectedIndex
         ComboBox3下拉表單資料載入()
         ComboBox1下拉表單資料載入()
@@ -239,19 +239,19 @@ Partial Public Class 採購應付帳款
     ''' <summary>
     ''' A change here reloads only the child list. The main account selection stays as it is.
     ''' </summary>
-    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 副會科_cb.TextChanged
+    Private Sub 副會科_cb_TextChanged(sender As Object, e As EventArgs) Handles 副會科_cb.TextChanged
         副會科編號_cb.SelectedIndex = 副會科_cb.SelectedIndex
         ComboBox1下拉表單資料載入()
     End Sub
-    Private Sub ComboBox4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 副會科編號_cb.TextChanged
+    Private Sub 副會科編號_cb_TextChanged(sender As Object, e As EventArgs) Handles 副會科編號_cb.TextChanged
         副會科_cb.SelectedIndex = 副會科編號_cb.SelectedIndex
         ComboBox1下拉表單資料載入()
     End Sub
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 子會科_cb.SelectedIndexChanged
+    Private Sub 子會科_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 子會科_cb.SelectedIndexChanged
         子會科編號_cb.SelectedIndex = 子會科_cb.SelectedIndex
     End Sub
 
-    Private Sub ComboBox6_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 子會科編號_cb.SelectedIndexChanged
+    Private Sub 子會科編號_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 子會科編號_cb.SelectedIndexChanged
         子會科_cb.SelectedIndex = 子會科編號_cb.SelectedIndex
     End Sub
     Private Sub 開啟供應商資料表_bt_Click(sender As Object, e As EventArgs) Handles 開啟供應商資料表_bt.Click

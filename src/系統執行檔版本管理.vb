@@ -24,7 +24,7 @@ Public Class 系統執行檔版本管理
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
+    Private Sub 修改_bt_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
 
         SQL_資料庫系統管理.SQL_版本號管理修改()
 
@@ -42,7 +42,7 @@ Public Class 系統執行檔版本管理
         MsgBox("修改完成")
     End Sub
 
-    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles 讀取資料夾路徑_bt.Click
+    Private Sub 讀取資料夾路徑_bt_Click(sender As Object, e As EventArgs) Handles 讀取資料夾路徑_bt.Click
         If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
             本機資料夾_wb.Navigate(FolderBrowserDialog1.SelectedPath)
         End If

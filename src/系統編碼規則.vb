@@ -560,7 +560,7 @@ Public Class 系統編碼規則
 #End Region
 
 #Region "年份清單"
-    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles 年份_新增_bt.Click
+    Private Sub 年份_新增_bt_Click(sender As Object, e As EventArgs) Handles 年份_新增_bt.Click
         If 年份_tb.Text = "" Then
             MsgBox("資料有缺或有誤，請重新檢查")
         Else
@@ -580,7 +580,7 @@ Public Class 系統編碼規則
         式共用1()
     End Sub
 
-    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles 年份_修改_bt.Click
+    Private Sub 年份_修改_bt_Click(sender As Object, e As EventArgs) Handles 年份_修改_bt.Click
         If 年份_tb.Text = "" Then
             MsgBox("資料有缺或有誤，請重新檢查")
         Else
@@ -597,7 +597,7 @@ Public Class 系統編碼規則
         式共用1()
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles 年份_刪除_bt.Click
+    Private Sub 年份_刪除_bt_Click(sender As Object, e As EventArgs) Handles 年份_刪除_bt.Click
         SQL_資料庫系統管理.SQL_年份清單刪除()
 
         SET_刪除按鈕程式共用1()

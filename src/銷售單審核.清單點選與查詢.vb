@@ -193,7 +193,7 @@ Partial Public Class 銷售單審核
     ''' These three checkboxes behave as a single choice. The clicked one is forced on and the
     ''' others off, so clicking a checked box leaves it checked. 存檔3 always runs before Set_清單4.
     ''' </summary>
-    Private Sub 窄間距_ch_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 小間距_ch.Click
+    Private Sub 小間距_ch_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 小間距_ch.Click
 
         Me.小間距_ch.Checked = True
         Me.中間距_ch.Checked = False

@@ -213,7 +213,7 @@ Partial Public Class 銷售單申請
     ''' The three spacing boxes act as one choice. They handle Click rather than CheckedChanged, so
     ''' setting Checked here does not re-enter these handlers.
     ''' </summary>
-    Private Sub 窄間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
+    Private Sub 小間距_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距_ch.Click
         小間距_ch.Checked = True
         中間距_ch.Checked = False
         大間距_ch.Checked = False

@@ -65,7 +65,7 @@ Public Class 匯出EXCEL
                     顯示選擇月份_lb.Items.Add(民國年月_tb.Text)
 
                     Dim start_index As Integer = 4
-                    xlSheet = NewMethod(xlBook)
+                    xlSheet = 新增工作表(xlBook)
                     xlApp.Sheets(1).Name = 民國年月_tb.Text
                     xlApp.Sheets(1).Select()
                     ' Application.Cells means the active sheet, so the Select above must come
@@ -357,8 +357,8 @@ Public Class 匯出EXCEL
     ''' the caller renames Sheets(1). Each new sheet is then activated, so the tabs run from the
     ''' start month on the left to the end month on the right.
     ''' </summary>
-    Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
-        Return CType(xlBook.Worksheets.Add(), Excel.Worksheet)
+    Private Shared Function 新增工作表(xlBook As Excel.Workbook) As Excel.Worksheet
+        Return xlBook.Worksheets.Add()
     End Function
 
     ''' <summary>

@@ -542,7 +542,7 @@ Partial Public Class 採購應付帳款
     ''' Passing Missing.Value for every argument lets Excel apply its defaults: one new worksheet
     ''' placed before the active sheet.
     ''' </summary>
-    Private Shared Function NewMethod(xlBook As Workbook) As Worksheet
+    Private Shared Function 新增工作表(xlBook As Workbook) As Worksheet
         Return xlBook.Worksheets.Add(System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value)
     End Function
 

@@ -7,7 +7,7 @@ Partial Public Class 採購應付帳款
         xlApp.DisplayAlerts = True
         xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMaximized
         xlBook = xlApp.Workbooks.Add
-        xlSheet = NewMethod(xlBook)
+        xlSheet = 新增工作表(xlBook)
         xlBook.Activate()
         xlSheet.Activate()
         ' Keeps the first seven characters, the yyyy/MM part.

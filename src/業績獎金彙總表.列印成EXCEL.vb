@@ -28,7 +28,7 @@ Partial Public Class 業績獎金彙總表
         xlBook = xlApp.Workbooks.Add()
         xlApp.DisplayAlerts = True
         xlBook.Activate()
-        xlSheet = NewMethod(xlBook)
+        xlSheet = 新增工作表(xlBook)
         xlSheet.Activate()
 
         xlApp.Visible = True
@@ -149,7 +149,7 @@ Partial Public Class 業績獎金彙總表
         MsgBox("列印完成。")
     End Sub
 
-    Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
+    Private Shared Function 新增工作表(xlBook As Excel.Workbook) As Excel.Worksheet
         Return xlBook.Worksheets.Add()
     End Function
 

@@ -9,7 +9,7 @@ Partial Public Class 財務_收支單一覽表
         xlBook = xlApp.Workbooks.Add()
         xlApp.DisplayAlerts = True
         xlBook.Activate()
-        xlSheet = NewMethod(xlBook)
+        xlSheet = 新增工作表(xlBook)
         xlSheet.Activate()
         xlApp.Visible = True
         xlApp.Application.WindowState = Excel.XlWindowState.xlMaximized
@@ -133,7 +133,7 @@ Partial Public Class 財務_收支單一覽表
         MsgBox("列印完成。")
     End Sub
 
-    Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
+    Private Shared Function 新增工作表(xlBook As Excel.Workbook) As Excel.Worksheet
         Return xlBook.Worksheets.Add()
     End Function
 

@@ -182,9 +182,9 @@ Partial Public Class 銷售單申請
     ''' because it has no following row to compare with.
     ''' </summary>
     Private Sub 物料清單_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 物料清單_dgv.RowPostPaint
-        Dim ABC As New Pen(System.Drawing.Color.Blue, 2)
+        Dim myPen As New Pen(System.Drawing.Color.Blue, 2)
         If e.RowIndex = 物料清單_dgv.Rows.Count - 1 Then
-            ABC.Dispose()
+            myPen.Dispose()
             Exit Sub
         End If
         If 物料清單_dgv.Item("供應商", e.RowIndex).Value.ToString <> 物料清單_dgv.Item("供應商", e.RowIndex + 1).Value.ToString Then
@@ -193,7 +193,7 @@ Partial Public Class 銷售單申請
             Dim X As Integer = IIf(物料清單_dgv.RowHeadersVisible, 物料清單_dgv.RowHeadersWidth, 0)
             Dim Y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
             Dim WidthX As Integer = X + 物料清單_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 物料清單_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(ABC, X, Y, WidthX, Y)
+            e.Graphics.DrawLine(myPen, X, Y, WidthX, Y)
         Else
             ' Every row is recoloured by available stock, 庫存 + 未入庫 − 未出庫. Order matters: zero
             ' available wins first, so stock 0 with 5 incoming and 5 outgoing is pink, not yellow.
@@ -207,7 +207,7 @@ Partial Public Class 銷售單申請
                 End If
             Next
         End If
-        ABC.Dispose()
+        myPen.Dispose()
     End Sub
     ''' <summary>
     ''' The three spacing boxes act as one choice. They handle Click rather than CheckedChanged, so

@@ -1,4 +1,4 @@
-' 主檔測試共用: small helpers of the master-data and administration screen tests (issues 18 and 19).
+' 主檔測試共用: small helpers of the master-data and administration screen tests.
 Public Module 主檔測試共用
     ''' <summary>以管理員登入 again in a run: 登入 types the account only when 使用者帳號_cb changes, and a login clears
     ''' 帳號_tb but not the box, so 帳號_tb is set to what the box says, before and after.</summary>

@@ -1,4 +1,4 @@
-' 系統畫面測試共用: small helpers of the system, sales-side and payroll screen tests (issues 15 to 17).
+' 系統畫面測試共用: small helpers of the system, sales-side and payroll screen tests.
 Imports YD_ERP_SYS.My
 
 Public Module 系統畫面測試共用

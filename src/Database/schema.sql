@@ -54,7 +54,7 @@ CREATE TABLE 人事資料表 (流水號 nvarchar(20) NULL, 舊編 nvarchar(20) N
 
 -- 流水號 is M + 9 digits, 結算日期 yyyy/MM/25, 人事資料流水號 = 人事資料表.流水號 (匯入EXCEL). The other columns
 -- are the values of the import grid that 匯出EXCEL reads back (編號, 帳號, 身份證字號, 獎金, 薪資, 領現, 薪資合計,
--- 姓名, 給付方式 帳號匯款 or 領現). Present SQL does not fix their names (Subs of the payroll issue).
+-- 姓名, 給付方式 帳號匯款 or 領現). Present SQL does not fix their names.
 CREATE TABLE 薪資轉帳表 (流水號 nvarchar(20) NULL, 人事資料流水號 nvarchar(20) NULL, 結算日期 nvarchar(20) NULL,
     編號 int NULL, 帳號 nvarchar(50) NULL, 身份證字號 nvarchar(20) NULL, 獎金 money NULL, 薪資 money NULL,
     領現 money NULL, 薪資合計 money NULL, 姓名 nvarchar(50) NULL, 給付方式 nvarchar(20) NULL);
@@ -124,7 +124,7 @@ CREATE TABLE 銷售收款事項 (資料流水號 nvarchar(20) NULL, 單號 nvarc
 CREATE TABLE 銷售衍生運費 (單號 nvarchar(20) NULL, 支出 money NULL);
 
 -- Purchasing
--- 過帳日期 is not in present SQL. 採購應付帳款 reads and writes it (SQL_採購控制表_存檔1 and _過帳, payables issue).
+-- 過帳日期 is not in present SQL. 採購應付帳款 reads and writes it (SQL_採購控制表_存檔1 and _過帳).
 CREATE TABLE 採購控制表 (資料流水號 nvarchar(20) NULL, 銷售單號 nvarchar(20) NULL, 供商編號 nvarchar(20) NULL,
     料號 nvarchar(50) NULL, 物料狀態 nvarchar(20) NULL, 訂製狀態 nvarchar(20) NULL, 倉儲狀態 nvarchar(20) NULL,
     備註 nvarchar(255) NULL, 訂製圖號 nvarchar(20) NULL, 數量 float NULL, 成本 money NULL, 採購總價 money NULL,
@@ -135,8 +135,8 @@ CREATE TABLE 採購控制表 (資料流水號 nvarchar(20) NULL, 銷售單號 nv
 CREATE TABLE 採購訂製圖庫 (資料流水號 nvarchar(20) NULL, 單號 nvarchar(20) NULL, 版次 nvarchar(10) NULL,
     圖片 varbinary(max) NULL);
 
--- The next two tables are used only by Subs that no file holds yet (採購應付帳款, payables issue). Their names
--- come from the names of those Subs and their columns from the callers. 採購對帳單 is the saved statement of a
+-- The next two tables are used only by the Subs of 採購應付帳款. Their names come from the names of those Subs and
+-- their columns from the callers. 採購對帳單 is the saved statement of a
 -- month, one row per supplier (SQL_採購對帳單_判斷是否有資料, _刪除當天, _存檔 with month PA as yyyy/MM,
 -- PA1 編號, PA2 稅金%, PA3 廣告%, PA4 其他扣款, PA5 票期, PA6 公司%, PA7 個人%).
 CREATE TABLE 採購對帳單 (月份 nvarchar(10) NULL, 編號 nvarchar(20) NULL, 稅金比例 float NULL, 廣告比例 float NULL,

@@ -60,14 +60,13 @@ Module SQL_採購系統管理
                         ORDER BY   編號"
 
             ElseIf 供應商資料表.地區編碼_cb.Text <> "9" And 供應商資料表.地區編碼_cb.Text <> "" Then
-                ' When SQL2 is OR, SQL applies AND first, so this reads prefix OR (address AND
-                ' keyword). A row with the matching code prefix is returned even when the keyword
-                ' is absent.
+                ' The code prefix and the address test are joined by SQL2 inside one pair of
+                ' brackets, so the keyword must match either way.
                 SQL1 = "SELECT 編號, 簡稱, 供應商, 公司地址, 電話1, 電話2, 電話3, 電話4, 店面地址, 店面電話, 工廠地址, 聯繫人1, 聯繫人2, 電話 AS 手機, 傳真, POS, 備註1, 備註2, 登入日期, 結算日, 
                                KR1, KR2, KR3, PEC, 停用
                         FROM   供應商資料表
-                        WHERE (編號 LIKE N'" & SQL字串(供應商資料表.地區編碼_cb.Text) & "%') " & SQL2 & " 
-                              (公司地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 店面地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 工廠地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%') AND 
+                        WHERE ((編號 LIKE N'" & SQL字串(供應商資料表.地區編碼_cb.Text) & "%') " & SQL2 & " 
+                              (公司地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 店面地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%' OR 工廠地址 LIKE '%" & SQL字串(供應商資料表.地區_cb.Text) & "%')) AND 
                               (供應商 LIKE N'%" & SQL字串(PA) & "%' OR 公司地址 LIKE N'%" & SQL字串(PA) & "%' OR 電話1 LIKE N'%" & SQL字串(PA) & "%' OR 
                                電話2 LIKE N'%" & SQL字串(PA) & "%' OR 電話3 LIKE N'%" & SQL字串(PA) & "%' OR 電話4 LIKE N'%" & SQL字串(PA) & "%' OR 店面地址 LIKE N'%" & SQL字串(PA) & "%' OR 店面電話 LIKE N'%" & SQL字串(PA) & "%' OR 
                                簡稱 LIKE N'%" & SQL字串(PA) & "%' OR 工廠地址 LIKE N'%" & SQL字串(PA) & "%' OR 聯繫人1 LIKE N'%" & SQL字串(PA) & "%' OR 聯繫人2 LIKE N'%" & SQL字串(PA) & "%' OR 電話 LIKE N'%" & SQL字串(PA) & "%' OR 
@@ -117,13 +116,13 @@ Module SQL_採購系統管理
     Friend Sub SQL_供應商資料表_修改()
         ConnOpen()
         ' Every column is written from the form, so a blank box clears the stored value. 停用 goes
-        ' in as the text of the Boolean, and the date as the DateTime's default text.
+        ' in as the text of the Boolean, and the date as yyyy/MM/dd, as 新增 writes it.
         SQL1 = "UPDATE 供應商資料表 SET 簡稱 = N'" & SQL字串(供應商資料表.簡稱_tb.Text) & "', 供應商 = N'" & SQL字串(供應商資料表.供應商_tb.Text) & "', 公司地址 = N'" & SQL字串(供應商資料表.公司地址_tb.Text) & "', 
                                         電話1 = N'" & SQL字串(供應商資料表.電話1_tb.Text) & "', 電話2 = N'" & SQL字串(供應商資料表.電話2_tb.Text) & "', 電話3 = N'" & SQL字串(供應商資料表.電話3_tb.Text) & "', 
                                         電話4 = N'" & SQL字串(供應商資料表.電話4_tb.Text) & "', 店面地址 = N'" & SQL字串(供應商資料表.店面地址_tb.Text) & "', 店面電話 = N'" & SQL字串(供應商資料表.店面電話_tb.Text) & "', 
                                         工廠地址 = N'" & SQL字串(供應商資料表.工廠地址_tb.Text) & "', 聯繫人1 = N'" & SQL字串(供應商資料表.聯繫人1_tb.Text) & "', 聯繫人2 = N'" & SQL字串(供應商資料表.聯繫人2_tb.Text) & "', 
                                         電話 = N'" & SQL字串(供應商資料表.手機_tb.Text) & "', 傳真 = N'" & SQL字串(供應商資料表.傳真_tb.Text) & "', POS = N'" & SQL字串(供應商資料表.POS_tb.Text) & "', 
-                                        備註1 = N'" & SQL字串(供應商資料表.備註1_tb.Text) & "', 備註2 = N'" & SQL字串(供應商資料表.備註2_tb.Text) & "', 登入日期 = N'" & 供應商資料表.登入日期_dtp.Value & "', 
+                                        備註1 = N'" & SQL字串(供應商資料表.備註1_tb.Text) & "', 備註2 = N'" & SQL字串(供應商資料表.備註2_tb.Text) & "', 登入日期 = N'" & Format(供應商資料表.登入日期_dtp.Value, "yyyy/MM/dd") & "', 
                                         結算日 = N'" & 供應商資料表.結算日_nud.Value & "', KR1 = N'" & 供應商資料表.KR1_nud.Value & "', KR2 = N'" & 供應商資料表.KR2_nud.Value & "', 
                                         KR3 = N'" & 供應商資料表.KR3_nud.Value & "', PEC = N'" & SQL字串(供應商資料表.PEC_cb.Text) & "', 停用 = N'" & 供應商資料表.停用_ch.Checked & "' 
                 WHERE (編號 = N'" & SQL字串(供應商資料表.編號_tb.Text) & "')"

@@ -41,6 +41,13 @@ Public Class 供應商資料表Tests
                Assert.Equal("04-22223333", 查值("SELECT 電話1 FROM 供應商資料表 WHERE 編號 = N'" & 編號 & "'"))
                Assert.Equal(3.0, CDbl(查值("SELECT KR1 FROM 供應商資料表 WHERE 編號 = N'" & 編號 & "'")))
                Assert.Equal(True, 查值("SELECT 停用 FROM 供應商資料表 WHERE 編號 = N'" & 編號 & "'"))
+               Assert.Equal(Format(表.登入日期_dtp.Value, "yyyy/MM/dd"), 查值("SELECT 登入日期 FROM 供應商資料表 WHERE 編號 = N'" & 編號 & "'"))
+
+               ' Not precise: the code or the address may match, the keyword still must.
+               表.精準查詢_ch.Checked = False
+               表.查詢_tb.Text = 名 & "無"
+               表.查詢_bt.PerformClick()
+               Assert.Equal(0, 表.供應商_dgv.Rows.Count)
 
                ' Region 9 without a keyword lists region 9 only (it used to run the previous SQL).
                表.查詢_tb.Text = ""

@@ -42,7 +42,7 @@ Public Class 匯出EXCEL
 
             Dim 計數 As Integer = 0
             Dim 計數2 As Integer = 0
-            SaveFileDialog1.Filter = "Excel files (*.xlsx)|*.xlsx|CSV Files (*.csv)|*.csv|XLS Files (*.xls)|*xls"
+            SaveFileDialog1.Filter = "Excel files (*.xlsx)|*.xlsx|CSV Files (*.csv)|*.csv|XLS Files (*.xls)|*.xls"
             SaveFileDialog1.FilterIndex = 1
             SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.Desktop
             SaveFileDialog1.FileName = "薪轉資料" + 薪轉Ex存檔名_tb.Text
@@ -338,7 +338,8 @@ Public Class 匯出EXCEL
                 xlApp.Cells.Select()
                 xlApp.Application.WindowState = Excel.XlWindowState.xlMinimized
                 '存檔
-                xlSheet.SaveAs(SaveFileDialog1.FileName)
+                ' The format follows the filter picked in the dialog, so the file is what its extension says.
+                xlSheet.SaveAs(SaveFileDialog1.FileName, {Excel.XlFileFormat.xlOpenXMLWorkbook, Excel.XlFileFormat.xlCSV, Excel.XlFileFormat.xlExcel8}(SaveFileDialog1.FilterIndex - 1))
                 ' The workbook is closed and Excel quit before the COM references are released.
                 xlBook.Close()
                 xlApp.Quit()

@@ -52,6 +52,20 @@ Public Class 匯出EXCELTests
                End Using
                IO.File.Delete(檔)
                畫面.Close()
+
+               ' The CSV file type saves the last sheet (11811) as its shown text.
+               畫面 = CType(開啟("匯出EXCEL"), 匯出EXCEL)
+               選月份(畫面, "2029", "11", "2029", "12")
+               畫面.薪轉Ex存檔名_tb.Text = 號
+               回答.Enqueue("CSV Files (*.csv)")
+               畫面.匯出EXCEL_bt.PerformClick()
+               檔 = 畫面.SaveFileDialog1.FileName
+               Assert.EndsWith("薪轉資料" & 號 & ".csv", 檔)
+               Dim 行 = IO.File.ReadAllLines(檔)
+               Assert.Equal("示範商行", 行(0).TrimEnd(","c))
+               Assert.Contains("1,0001,A1,""1,000"",""30,000"",""31,000"",甲", 行)
+               IO.File.Delete(檔)
+               畫面.Close()
            End Sub)
     End Sub
 End Class

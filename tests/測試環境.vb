@@ -99,7 +99,8 @@ Public Module 測試環境
         就緒.WaitOne()
     End Sub
 
-    ' Answers the message box or InputBox that the program shows: with the next queued answer, else its default button.
+    ' Answers the message box, InputBox or save dialog that the program shows: with the next queued answer (a button, an
+    ' input, or a file type), else its default button.
     Private Sub 關閉對話框(sender As Object, e As EventArgs)
         For Each 表 As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not 表.Modal Then Continue For
@@ -107,6 +108,8 @@ Public Module 測試環境
             Dim 文字 = If(欄 Is Nothing, 表.Text, CStr(欄.GetValue(表)))
             訊息.Add(文字)
             Dim 答 = If(回答.Count > 0, 回答.Dequeue(), "")
+            Dim 類型 = 表.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.Items.Contains(答)) '存檔對話框的檔案類型
+            If 類型 IsNot Nothing Then 類型.SelectedItem = 答 : 答 = ""
             Dim 輸入 = 表.Controls.OfType(Of TextBox).FirstOrDefault()
             If 輸入 IsNot Nothing Then 輸入.Text = 答 : 答 = "OK"
             Dim 鈕 = 表.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = 答 OrElse (答 = "" AndAlso b Is 表.AcceptButton))

@@ -45,3 +45,9 @@ Public Enum Constants
     xlContext = -5002
     xlBoth = 1
 End Enum
+
+Public Enum XlFileFormat
+    xlCSV = 6
+    xlOpenXMLWorkbook = 51
+    xlExcel8 = 56
+End Enum

@@ -52,10 +52,28 @@ Public Class Workbook
         Wrappers.Remove(sheet.XL)
     End Sub
 
-    ''' <summary>Writes the workbook as .xlsx whatever the file name's extension, as Excel does.</summary>
-    Friend Sub Write(file As String)
+    ''' <summary>
+    ''' Writes the workbook as .xlsx whatever the file name's extension, as Excel does, or as .xls
+    ''' (BIFF8, through NPOI) with each cell's value or formula.
+    ''' </summary>
+    Friend Sub Write(file As String, Optional xls As Boolean = False)
         Using stream As New FileStream(file, FileMode.Create)
-            XL.SaveAs(stream)
+            If Not xls Then XL.SaveAs(stream) : Return
+            Dim book As New NPOI.HSSF.UserModel.HSSFWorkbook()
+            For Each ws In XL.Worksheets
+                Dim sheet = book.CreateSheet(ws.Name)
+                For Each c In ws.CellsUsed()
+                    Dim cell = If(sheet.GetRow(c.Address.RowNumber - 1), sheet.CreateRow(c.Address.RowNumber - 1)).CreateCell(c.Address.ColumnNumber - 1)
+                    If c.HasFormula Then
+                        cell.SetCellFormula(c.FormulaA1.Replace(" ", ""))
+                    ElseIf c.DataType = XLDataType.Number Then
+                        cell.SetCellValue(c.GetDouble())
+                    Else
+                        cell.SetCellValue(c.GetFormattedString())
+                    End If
+                Next
+            Next
+            book.Write(stream)
         End Using
     End Sub
 End Class

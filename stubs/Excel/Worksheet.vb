@@ -67,10 +67,19 @@ Public Class Worksheet
         If Book.ActiveSheet Is Me Then Book.ActiveSheet = Book.Sheet(Book.XL.Worksheet(1))
     End Sub
 
-    ''' <summary>Saves the whole workbook, as Excel does.</summary>
-    Public Sub SaveAs(Filename As String)
-        If System.IO.Path.GetExtension(Filename) = "" Then Filename &= ".xlsx"
-        Book.Write(Filename)
+    ''' <summary>
+    ''' Saves as Excel does for each FileFormat: the whole workbook as .xlsx (the default) or .xls, or
+    ''' this sheet alone as .csv, each cell's shown text, a field with a comma or quote quoted.
+    ''' </summary>
+    Public Sub SaveAs(Filename As String, Optional FileFormat As Object = Nothing)
+        Dim format As XlFileFormat = If(FileFormat, XlFileFormat.xlOpenXMLWorkbook)
+        If System.IO.Path.GetExtension(Filename) = "" Then Filename &= If(format = XlFileFormat.xlCSV, ".csv", If(format = XlFileFormat.xlExcel8, ".xls", ".xlsx"))
+        If format = XlFileFormat.xlCSV Then
+            System.IO.File.WriteAllLines(Filename, XL.RangeUsed().Rows().Select(Function(r) String.Join(",", r.Cells().Select(Function(c) c.GetFormattedString()).Select(
+                Function(t) If(t.IndexOfAny({","c, """"c}) < 0, t, """" & t.Replace("""", """""") & """")))))
+        Else
+            Book.Write(Filename, format = XlFileFormat.xlExcel8)
+        End If
         Book.Path = Filename
     End Sub
 

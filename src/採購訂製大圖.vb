@@ -7,6 +7,7 @@ Public Class 採購訂製大圖
     Private m_MousePosY As Integer
     Private m_DeltaX As Integer
     Private m_DeltaY As Integer
+    Private m_Zoom As Single = 1
 
     Private Sub 採購訂製大圖_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
@@ -91,9 +92,10 @@ Public Class 採購訂製大圖
         objImage = 訂製圖_pb.Image
         Dim objGraphics As Graphics
         objGraphics = 訂製圖_pb.CreateGraphics
-        ' This draws on the control, not into Image, so the next repaint drops it. Each click
-        ' scales the stored image again, so it never grows past 1%: 1000x800 draws as 1010x808.
-        objGraphics.DrawImage(objImage, New Rectangle(0, 0, CInt(objImage.Width * 1.01), CInt(objImage.Height * 1.01)))
+        ' This draws on the control, not into Image, so the next repaint (復原) drops it. Each click
+        ' draws 1% larger than the last: 1000x800 draws as 1010x808, then 1020x816.
+        m_Zoom *= 1.01
+        objGraphics.DrawImage(objImage, New Rectangle(0, 0, CInt(objImage.Width * m_Zoom), CInt(objImage.Height * m_Zoom)))
         objGraphics.Dispose()
 
 
@@ -101,6 +103,7 @@ Public Class 採購訂製大圖
 
     Private Sub 復原_bt_Click(sender As Object, e As EventArgs) Handles 復原_bt.Click
         '復原
+        m_Zoom = 1
         Me.訂製圖_pb.Refresh()
 
     End Sub
@@ -133,8 +136,8 @@ Public Class 採購訂製大圖
         Dim myGraphics As Graphics = 訂製圖_pb.CreateGraphics
         myGraphics.Clear(訂製圖_pb.BackColor)
         ' m_Leftx starts at 152, so subtracting 152 here puts the first drawing at x=0; a 30-pixel
-        ' drag right then draws at x=30.
-        myGraphics.DrawImageUnscaled(myBitmap, m_Leftx - 152, m_Lefty)
+        ' drag right then draws at x=30. The picture keeps the size that 放大 gave it.
+        myGraphics.DrawImage(myBitmap, m_Leftx - 152, m_Lefty, CInt(myBitmap.Width * m_Zoom), CInt(myBitmap.Height * m_Zoom))
         myBitmap.Dispose()
         myGraphics.Dispose()
 
